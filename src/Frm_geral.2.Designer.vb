@@ -1,0 +1,56 @@
+Partial NotInheritable Class Frm_geral
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents BT_AUMENTA As System.Windows.Forms.Button
+    Private WithEvents BT_DIMINUI As System.Windows.Forms.Button
+    Private WithEvents BT_EXCLUIR As System.Windows.Forms.Button
+    Private WithEvents lbl_quantidade As System.Windows.Forms.Label
+    Private WithEvents LBL_APLICACAO As System.Windows.Forms.Label
+    Private WithEvents LBL_INFO As System.Windows.Forms.Label
+    Private WithEvents DataGridView_Consulta As System.Windows.Forms.DataGridView
+    Private WithEvents ListView_Imagens As System.Windows.Forms.ListView
+    Private WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+    Private WithEvents MenuStrip2 As System.Windows.Forms.MenuStrip
+    Private WithEvents MenuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents LimparToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents MenuAtualizaPrecos As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents SairToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ExibirToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MiniaturasToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ListaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents Menu_Misto As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents CarrinhoDeComprasToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FerramentasToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents OpcoesDoProgramaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents AjudaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SobreAEmpresaToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SobreOCatalogoToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SplitContainer_BarraLateral As System.Windows.Forms.SplitContainer
+    Private WithEvents PainelInferiorToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents SplitContainer_Imagem_Aplicacao As System.Windows.Forms.SplitContainer
+    Private WithEvents SplitContainer_Aplicacao_Equiv As System.Windows.Forms.SplitContainer
+    Private WithEvents SplitContainer_Equiv_Originais As System.Windows.Forms.SplitContainer
+    Private WithEvents LBL_CODIGO As System.Windows.Forms.Label
+    Private WithEvents TXT_CODIGO As System.Windows.Forms.TextBox
+    Private WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents Menu_PesquisaCodigo As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents Menu_Comparativo As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents StatusBar1 As System.Windows.Forms.StatusStrip
+    Private WithEvents StatusBar As System.Windows.Forms.ToolStripStatusLabel
+    Private WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Private WithEvents ProgressBar As System.Windows.Forms.ToolStripProgressBar
+    Private WithEvents LBL_DATA As System.Windows.Forms.ToolStripStatusLabel
+    Private WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Private WithEvents PictureBoxMarcaDagua As System.Windows.Forms.PictureBox
+    Private WithEvents PictureBox_Imagem As System.Windows.Forms.PictureBox
+    Private WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Private WithEvents Label3 As System.Windows.Forms.Label
+    Private WithEvents DataGridView_Pedido As System.Windows.Forms.DataGridView
+    Private WithEvents TXT_COD_ITEM As System.Windows.Forms.TextBox
+    Private WithEvents TXT_GRUPO As System.Windows.Forms.TextBox
+End Class

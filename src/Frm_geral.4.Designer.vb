@@ -1,0 +1,57 @@
+Partial Class Frm_geral
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents PromocaoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MVAToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents IPIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents ComponentesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents PrecoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents Panel_Destaque As System.Windows.Forms.Panel
+    Private WithEvents OrdenaçãoDosResultadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuItemOrdenarCodigo As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuItemOrdenarDescricao As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuItemOrdenarFabricante As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents OrdenaçãoDosResultadosToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuItemCodigoInterno As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents TimerDownloadSaldos As System.Windows.Forms.Timer
+    Private WithEvents MenuItem_PesquisarSomenteInicio As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents Panel_Telefone As System.Windows.Forms.Panel
+    Private WithEvents LBL_CELULAR As System.Windows.Forms.Label
+    Private WithEvents PIC_WHATS As System.Windows.Forms.PictureBox
+    Private WithEvents PrecoAlteradoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents PictureBoxBanner As System.Windows.Forms.PictureBox
+    Private WithEvents SplitContainer_BarraInferior As System.Windows.Forms.SplitContainer
+    Private WithEvents ItensEmDestaqueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents CHK_COM_SALDO As System.Windows.Forms.CheckBox
+    Private WithEvents FlowLayoutPanel1 As System.Windows.Forms.FlowLayoutPanel
+    Private WithEvents Panel_Aplic_PrecoQtd As System.Windows.Forms.Panel
+    Private WithEvents DataGridViewEmbalagem As System.Windows.Forms.DataGridView
+    Private WithEvents COL_EMBALAGEM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents COL_PRECO_EMBALAGEM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents LBL_APLIC As System.Windows.Forms.RichTextBox
+    Private WithEvents LinhaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents EmbalagemVendaMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents LBL_PERC As System.Windows.Forms.ToolStripStatusLabel
+    Private WithEvents LBL_USUARIO As System.Windows.Forms.ToolStripStatusLabel
+    Private WithEvents SaldoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MostrarSTToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents STToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents DataGridView_Originais As System.Windows.Forms.DataGridView
+    Private WithEvents ORIGINAL As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents FABRICANTE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents TIPO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_GRUPO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_COD_USER As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_PRECO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_PROMOCAO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_NOME As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_EMBALAGEM As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_CODIGO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents EQUIV_SALDO As System.Windows.Forms.DataGridViewTextBoxColumn
+    Private WithEvents LBL_NUM_ITENS_CESTA As System.Windows.Forms.Label
+    Private WithEvents MostrarImagensNaPesquisaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ContextMenuCOD_ALT As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents ToolStripMenuItem_OcultarCOD_ALT As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MostrarCamposToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

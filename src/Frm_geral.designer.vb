@@ -1,0 +1,57 @@
+Partial Class Frm_geral
+    Inherits System.Windows.Forms.Form
+
+    Private WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents TXT_PESQUISA As System.Windows.Forms.TextBox
+    Private WithEvents Label1 As System.Windows.Forms.Label
+    Private WithEvents Label2 As System.Windows.Forms.Label
+    Private WithEvents Picture_Cliente As System.Windows.Forms.PictureBox
+    Private WithEvents SairToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuContextoTray As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents AbrirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents MenuSobre As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents MenuUpdateImagens As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuArquivo As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuUpdate As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuSair As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents AjudaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents FerramentasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuFerramentas As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents AvançaGuiaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents CHK_PROMOCAO As System.Windows.Forms.CheckBox
+    Private WithEvents CHK_NOVIDADE As System.Windows.Forms.CheckBox
+    Private WithEvents SobreAEmpresaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ContextMenuPedido As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
+    Private WithEvents SobreToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents MenuVisualizarImagem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MostrarAplicacoesToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents RemoverItemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ExibirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents OPT_LISTA As System.Windows.Forms.RadioButton
+    Private WithEvents OPT_MISTO As System.Windows.Forms.RadioButton
+    Private WithEvents OPT_FOTO As System.Windows.Forms.RadioButton
+    Private WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Private WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Private WithEvents BT_INTERROMPER As System.Windows.Forms.Button
+    Private WithEvents MiniaturasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripProgressBar1 As System.Windows.Forms.ToolStripProgressBar
+    Private WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Private WithEvents ListaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents Label5 As System.Windows.Forms.Label
+    Private WithEvents SobreOCatalogoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ImageList2 As System.Windows.Forms.ImageList
+    Private WithEvents TXT_NAO_CONTER As System.Windows.Forms.TextBox
+    Private WithEvents Timer1 As System.Windows.Forms.Timer
+    Private WithEvents lbl_msg As System.Windows.Forms.Label
+    Private WithEvents ContextMenuConsulta As System.Windows.Forms.ContextMenuStrip
+    Private WithEvents VisualizarImagemToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents MenuItemDetalhes As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripSeparator
+    Private WithEvents MenuIncluirPedido As System.Windows.Forms.ToolStripMenuItem
+    Private WithEvents BT_PEDIDOS As System.Windows.Forms.Button
+    Private WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+End Class
