@@ -261,7 +261,7 @@ Partial Public Class ClassDados
         ' Every name, including the last, is followed by "<;>". The joined text is then zipped and
         ' sent as base64.
         Dim sb As New StringBuilder
-        For Each imagem In listaImagens
+        For Each imagem As String In listaImagens
             sb.Append(imagem & "<;>")
         Next
         Return CompactaConteudoAndTransformaEmBase64(sb.ToString)

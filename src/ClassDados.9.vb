@@ -47,13 +47,6 @@ Partial Public Class ClassDados
 
 #Region "Vars para filtro de Pesquisa"
 
-    'Linhas
-    Structure RetornoLinhas
-        Dim ListaSiglasLinhas As List(Of String)
-        Dim HashSiglaNome As Dictionary(Of String, String)
-
-
-    End Structure
 
 
     Structure ColunasGridConsulta

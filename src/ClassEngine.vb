@@ -382,7 +382,7 @@ Public Class ClassEngine
             Dim codigoClienteStr As String = conteudos(0)
 
             'se o [Cliente já votou no item], seu voto anterior será excluido.
-            If Cliente.CodigoCliente() = Tr.TransformaInteger(codigoClienteStr) Then
+            If Cliente.CodigoCliente = Tr.TransformaInteger(codigoClienteStr) Then
                 Continue For
             End If
 

@@ -308,7 +308,7 @@ Partial Public NotInheritable Class Frm_geral
                                                  Dim i As Integer
                                                  For Each row As DataGridViewRow In DataGridView_Consulta.Rows
                                                      If (row.Cells("PERC_IPI").Value.ToString) <> "" Then
-                                                         If Not String.IsNullOrEmpty(.TXT_DESCRICAO.Text) Then
+                                                         If Not String.IsNullOrEmpty(.TXT_PESQUISA.Text) Then
                                                          End If
                                                      End If
                                                      i += 1

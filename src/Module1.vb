@@ -124,6 +124,7 @@ Module Module1
     Public TemPromocoes As Boolean = True
     Public TemSegundaViaSicredi As Boolean = False
     Public TemSegundaViaBoletoRest As Boolean = False
+    Public TemSegundaViaBelterel As Boolean = False
     Public TemST As Boolean = False
     Public Const TemEquivalencias As Boolean = True
     Public TemPrecoPorQuantidade As Boolean = False
@@ -162,12 +163,17 @@ Module Module1
         PriviMexDistr
         Brateto
         TalreNix
+        SomaDistr
+        TotalMotos
+        Jaltetra
+        LanvazaDistr
     End Enum
 
     Public Enum MyOpcaoCodigo
         CodigoInterno = 0
         ReferenciaAcesso = 1
         CodigoFabricante = 2
+        CodigoUsuario = 3
     End Enum
 
 

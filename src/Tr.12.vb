@@ -10,7 +10,7 @@ Partial Public Class Tr
 
     Public Shared m_SeparatorDecimalEhVirgula As Boolean
 
-    Public Shared vbCr As Char = vbCr
+    Public Shared vbCr As Char = Microsoft.VisualBasic.vbCr
 
     Public Enum HorizontalAlignment As Integer
         Left = 0
