@@ -1,0 +1,3 @@
+Public Class Frm_legenda
+    Inherits Form
+End Class

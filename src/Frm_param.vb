@@ -1,0 +1,3 @@
+Public Class Frm_param
+    Inherits Form
+End Class

@@ -1,0 +1,4 @@
+Partial Class Frm_geral
+    Private Sub InitializeComponent()
+    End Sub
+End Class
