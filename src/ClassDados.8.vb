@@ -302,15 +302,15 @@ Partial Public Class ClassDados
     End Function
 
     ''' <summary>
-    ''' Random.Next excludes its upper bound, so positions run from 1 to totalItens - 2. With 10
-    ''' items the draw is 1 to 8. Fewer than 2 items gives 0.
+    ''' Random.Next excludes its upper bound, so positions run from 1 to totalItens. With 10 items
+    ''' the draw is 1 to 10. Fewer than 2 items gives 0.
     ''' </summary>
     Private Shared Function SorteiaIndiceItem(totalItens As Integer, ByRef generator As Random) As Integer
         Dim somatorio As Integer = totalItens - 1
         If somatorio < 1 Then
             Return 0
         End If
-        Dim numeroItemSorteado As Integer = generator.Next(1, totalItens - 1)
+        Dim numeroItemSorteado As Integer = generator.Next(1, totalItens + 1)
         Return numeroItemSorteado
     End Function
 
@@ -373,7 +373,7 @@ Partial Public Class ClassDados
             If somatorio < 1 Then
                 somatorio = 0
             Else
-                somatorio = generator.Next(1, totalItensCadastrados - 1)
+                somatorio = generator.Next(0, totalItensCadastrados)
             End If
 
             Dim contador As Integer = 0

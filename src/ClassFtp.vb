@@ -15,8 +15,10 @@ Public Class ClassFtp
     Public Function VerificaSeTemInternetMultiplosTestes() As Boolean
         Dim description As Integer
 
-        Dim result = InternetGetConnectedState(description, 0)
-        If result Then Return True
+        Try
+            If InternetGetConnectedState(description, 0) Then Return True
+        Catch ex As Exception
+        End Try
 
         ' Ping failures such as an unresolved host name are swallowed so the interface checks
         ' below still run.

@@ -50,6 +50,7 @@ Friend NotInheritable Class Frm_idu
         Else
             RestauraConfiguracoesColunasDefault()
             Cat.ThreadAtualizaUsuariosForcado()
+            ThreadAtualizaForcado = New Threading.Thread(AddressOf Cat.ThreadAtualizaItensAndGruposForcado)
             ThreadAtualizaForcado.Start()
         End If
     End Sub
