@@ -1,4 +1,0 @@
-Partial Class Frm_geral
-    Private Sub InitializeComponent()
-    End Sub
-End Class
