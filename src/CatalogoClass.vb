@@ -586,7 +586,7 @@ Public Class CatalogoClass
                 SyncLock TravaContador
                     consultas = m_NumeroConsultas
                 End SyncLock
-                Dim drive As String = IO.Path.GetPathRoot(Environment.SystemDirectory)
+                Dim drive As String = IO.Path.GetPathRoot(Tr.GetPath())
                 ClassDados.SalvaClienteCatalogoEletronico(Cliente.CodigoCliente, DriveSerialNumberNew(drive), ID_EMPRESA, Environment.MachineName, Tr.GetVersion(False), consultas)
                 SyncLock TravaContador
                     m_NumeroConsultas -= consultas

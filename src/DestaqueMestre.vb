@@ -88,6 +88,10 @@ Public Class DestaqueMestre
             i += 1
         Next
 
+        ' Mono lays anchored controls out in the client area instead of the AutoScrollMinSize area,
+        ' which leaves the cards too short for their labels; the grid gets the scroll area's height.
+        TableLayoutPanel1.Height = Math.Max(AutoScrollMinSize.Height, ClientSize.Height) - TableLayoutPanel1.Top
+
         MyBase.ResumeLayout(False)
         MyBase.PerformLayout()
     End Sub
