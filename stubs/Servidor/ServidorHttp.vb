@@ -81,7 +81,7 @@ Public Class ServidorHttp
         Dim tipo As String = "application/octet-stream"
         ' Proxy-form requests carry the whole address; direct ones only the path.
         Dim alvo As Uri = Nothing
-        If Not Uri.TryCreate(pedido.RawUrl, UriKind.Absolute, alvo) Then alvo = pedido.Url
+        If Not Uri.TryCreate(pedido.RawUrl, UriKind.Absolute, alvo) OrElse Not alvo.Scheme.StartsWith("http") Then alvo = pedido.Url
         Try
             If Not IPAddress.IsLoopback(pedido.RemoteEndPoint.Address) Then
                 status = 403
@@ -105,7 +105,7 @@ Public Class ServidorHttp
             corpo = Encoding.UTF8.GetBytes(ex.Message)
             tipo = "text/plain; charset=utf-8"
         End Try
-        If status <> 200 AndAlso corpo Is Nothing Then corpo = Encoding.UTF8.GetBytes(status & " " & CType(status, HttpStatusCode).ToString())
+        If status <> 200 AndAlso corpo Is Nothing Then corpo = Encoding.UTF8.GetBytes(status & " " & CType(status, HttpStatusCode).ToString() & " (servidor substituto)")
         Registra(pedido.HttpMethod & " " & alvo.AbsoluteUri & " -> " & status & " (" & corpo.Length & " bytes)")
         Try
             resposta.StatusCode = status
