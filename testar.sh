@@ -8,4 +8,4 @@ dotnet build tests/CatalogoPecas.Tests/CatalogoPecas.Tests.vbproj
 RUNNER=$(find "$(dotnet nuget locals global-packages -l | sed 's/^[^:]*: *//')/xunit.runner.console/2.9.3/tools/net48" -name xunit.console.exe | head -1)
 HOME_TESTES=$(mktemp -d)
 trap 'rm -rf "$HOME_TESTES"' EXIT
-HOME="$HOME_TESTES" LANG=pt_BR.UTF-8 MONO_IOMAP=all http_proxy=http://127.0.0.1:18089 xvfb-run -a mono "$RUNNER" tests/CatalogoPecas.Tests/bin/Debug/net48/CatalogoPecas.Tests.dll
+HOME="$HOME_TESTES" LANG=pt_BR.UTF-8 MONO_IOMAP=all http_proxy=http://127.0.0.1:18089 https_proxy=http://127.0.0.1:18089 xvfb-run -a mono "$RUNNER" tests/CatalogoPecas.Tests/bin/Debug/net48/CatalogoPecas.Tests.dll

@@ -1,0 +1,24 @@
+Imports Xunit
+
+''' <summary>
+''' J1: the published sample files load as the splash screen loads them.
+''' </summary>
+Public Class InicioTests
+
+    <Fact>
+    Public Sub CatalogoPublicadoCarregaGruposEItens()
+        ServidorDeTeste.InstalaCatalogo()
+        Tr.DefineCultura()
+        ClassDados.CarregaId_Cli()
+        Assert.Equal("VALVAFEN", ID_EMPRESA)
+
+        Assert.True(ClassDados.CarregaListaItens(""))
+
+        Assert.True(ListaObjetosItem.Count >= 30)
+        Assert.Contains("FLT", ClassDados.GetListaTodosGrupos())
+        Dim item As CatalogoClass.MyStructItem = ListaObjetosItem(101)
+        Assert.False(String.IsNullOrEmpty(item.Nome))
+        Assert.True(item.PrecoAtacado > 0)
+    End Sub
+
+End Class

@@ -1,0 +1,56 @@
+Imports System.IO
+Imports CatalogoPecas.Servidor
+
+''' <summary>
+''' The sample catalogue of stubs/dados, copied to a folder of the tests' own (so a test may publish a
+''' change), installed in the tests' program folder (Tr.GetPath) as the installer would, and served by the
+''' stand-in server on the port testar.sh points http_proxy at.
+''' </summary>
+Friend Module ServidorDeTeste
+
+    Public Const Porta As Integer = 18089
+    Public Const Empresa As String = "VALVAFEN"
+    Public ReadOnly PastaDados As String = Path.Combine(Path.GetTempPath(), "catalogo-testes-" & Process.GetCurrentProcess().Id, "dados")
+    Public ReadOnly PastaRecebidos As String = Path.Combine(Path.GetTempPath(), "catalogo-testes-" & Process.GetCurrentProcess().Id, "recebidos")
+    Private m_Servidor As Threading.Thread
+
+    ''' <summary>
+    ''' Copies the sample (once) and installs its files in the program folder.
+    ''' </summary>
+    Public Sub InstalaCatalogo()
+        If Not Directory.Exists(PastaDados) Then CopiaPasta(Path.Combine(Tr.GetPath(), "..", "..", "..", "..", "..", "stubs", "dados"), PastaDados)
+        Dim publicacao As New Publicacao(PastaDados)
+        publicacao.Instala(Tr.GetPath(), Empresa)
+    End Sub
+
+    ''' <summary>
+    ''' Installs the catalogue and starts the stand-in server once for the whole run.
+    ''' </summary>
+    Public Sub IniciaServidor()
+        InstalaCatalogo()
+        If m_Servidor IsNot Nothing Then Return
+        Dim servidor As New ServidorHttp(Porta, PastaDados, PastaRecebidos)
+        m_Servidor = New Threading.Thread(AddressOf servidor.Executa) With {.IsBackground = True}
+        m_Servidor.Start()
+        For tentativa As Integer = 1 To 50
+            Try
+                Using conexao As New Net.Sockets.TcpClient("127.0.0.1", Porta)
+                    Return
+                End Using
+            Catch ex As Net.Sockets.SocketException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
+    End Sub
+
+    Private Sub CopiaPasta(origem As String, destino As String)
+        Directory.CreateDirectory(destino)
+        For Each arquivo As String In Directory.GetFiles(origem)
+            File.Copy(arquivo, Path.Combine(destino, Path.GetFileName(arquivo)))
+        Next
+        For Each pasta As String In Directory.GetDirectories(origem)
+            CopiaPasta(pasta, Path.Combine(destino, Path.GetFileName(pasta)))
+        Next
+    End Sub
+
+End Module
