@@ -112,7 +112,8 @@ Partial Public Class ClassDados
             .temFiltroCodigo = temFiltroCodigo, _
             .temFiltroBloqueadosOpcao = temFiltroBloqueadosOpcao, _
             .filtroDescricao = camposFiltro.descricao, _
-            .temFiltroSomenteInicio = FiltrarSomenteInicio _
+            .temFiltroSomenteInicio = FiltrarSomenteInicio, _
+            .temFiltroSomenteComSaldo = camposFiltro.somenteComSaldo _
         }
 
 
@@ -158,10 +159,10 @@ Partial Public Class ClassDados
             End If
 
             numItensCarregados += 1
-            ' Matches are counted before loading, and while the count is below numeroGuia they are
-            ' passed over without loading their images.
+            ' Matches are counted before loading, and while the count is at or below numeroGuia
+            ' (the matches of the earlier pages) they are passed over without loading their images.
             If (numeroGuia > 0) Then
-                If (CInt(numeroGuia) > numItensCarregados) Then Continue For
+                If (CInt(numeroGuia) >= numItensCarregados) Then Continue For
             End If
 
             Dim caminhoImagem As String = (Imagem.GetPathImagemCatalogo(codigoInterno, 1))
@@ -195,12 +196,13 @@ Partial Public Class ClassDados
                     imageList.Images.Add(codigoInterno, camposFiltro.picImagem.Image)
                 End If
                 myListView.Items.Add(DescricaoFinal, codigoInterno)
-                numItensCarregados += 1
             Catch ex As Exception
 
             End Try
 
             ProgressbarIncrement(barraProgresso, 1)
+            ' Lets a click on Interromper reach its handler while the images load.
+            Tr.FgDoevents()
 
             ' The flag is reset here so the next search runs in full. It is checked only after an
             ' item has been processed.

@@ -413,7 +413,7 @@ Partial Public Class ClassDados
                 .Columns.Add(New DataColumn("MOTIVO_BLOQ_PED"))
                 .Columns.Add(New DataColumn("COD_INTERNO", Type.GetType("System.Int32")))
                 .Columns.Add(New DataColumn("COMPONENTE"))
-                .Columns.Add(New DataColumn("CHK_MOSTRA_ITEM"))
+                .Columns.Add(New DataColumn("CHK_MOSTRA_ITEM", GetType(Boolean)))
                 .Columns.Add(New DataColumn("ICONE_COMPONENTE", GetType(Object)))
                 .Columns.Add(New DataColumn("SALDO"))
                 .Columns.Add(New DataColumn("MATCH"))
@@ -615,7 +615,7 @@ Partial Public Class ClassDados
         row("BLOQ_PED") = ConverteBooleanToString(subItem.BloqPedido)
         row("MOTIVO_BLOQ_PED") = subItem.MotivoBloqueio
         row("COD_INTERNO") = codigoInterno
-        row("COMPONENTE") = subItem.TemListaFilhos
+        row("COMPONENTE") = Cat.GetListaFilhosFromRegistroPesquisa(subItem.Pesquisa).Count
         row("CHK_MOSTRA_ITEM") = True
 
         If subItem.TemListaFilhos Then

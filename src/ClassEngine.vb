@@ -33,11 +33,11 @@ Public Class ClassEngine
 
         Dim indice As Integer = listView_Imagens.FocusedItem.Index
         Dim linha As String = listView_Imagens.Items(indice).Text
-        ' The list item text is expected as "group - internal code". The code taken here is the
-        ' part after " - ".
+        ' The list item text is "group - user code - description", and its image key is the
+        ' internal code.
         Dim dados() As String = Tr.Split(linha, " - ")
         Dim grupo As String = dados(0)
-        Dim codigoInterno As String = dados(1)
+        Dim codigoInterno As String = listView_Imagens.Items(indice).ImageKey
 
         Dim dadosVeiculo As New List(Of String)
         ' At most two image windows are opened through these flags. When both are set, the action

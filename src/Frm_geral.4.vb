@@ -62,6 +62,10 @@ Partial Public Class Frm_geral
         ' Visible is the inverse of the hide option. Checking it hides rows with BLOQ_PED = "S",
         ' and unchecking shows them again. Other rows are never touched.
         Dim w_ocultar = Not MenuItemOcultarItensBloqueados.Checked
+        ' The row at the grid's current position cannot be hidden, so the current cell first moves
+        ' to the first row that stays visible.
+        Dim linhaLivre = DataGridView_Consulta.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells("BLOQ_PED").Value.ToString <> "S")
+        If Not w_ocultar AndAlso linhaLivre IsNot Nothing AndAlso DataGridView_Consulta.CurrentCell IsNot Nothing Then DataGridView_Consulta.CurrentCell = linhaLivre.Cells(DataGridView_Consulta.CurrentCell.ColumnIndex)
         Try
             Dim b As Integer
             For b = DataGridView_Consulta.RowCount - 1 To 0 Step -1

@@ -437,7 +437,7 @@ Partial Public NotInheritable Class Frm_geral
         ' Fields are read back by position in CarregaPesquisaVoltar, so this order fixes indexes 0
         ' to 10. Every field ends with "<$>", so the split yields one extra empty element at the
         ' end. A text field that itself contains "<$>" would shift every later index.
-        Sb.Append(TXT_GRUPO.Text & "<$>")
+        Sb.Append(CB_GRUPO.SelectedValue & "<$>")
         Sb.Append(TXT_PESQUISA.Text & "<$>")
         Sb.Append(TXT_NAO_CONTER.Text & "<$>")
         ' Booleans join as "True" or "False", which TransformaBoolean reads back at indexes 3 and

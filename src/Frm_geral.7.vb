@@ -472,7 +472,7 @@ Partial Public NotInheritable Class Frm_geral
         inicial += 50
         ListView_Imagens.Tag = inicial
 
-        Consultar(True)
+        Consultar(True, True)
         LNK_ANTERIOR.Enabled = True
     End Sub
 
@@ -492,7 +492,7 @@ Partial Public NotInheritable Class Frm_geral
         ' From an offset of 100 this goes back to 50 and searches again.
         inicial -= 50
         ListView_Imagens.Tag = inicial
-        Consultar(True)
+        Consultar(True, True)
 
     End Sub
     Private Sub AplicacaoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AplicacaoToolStripMenuItem.Click

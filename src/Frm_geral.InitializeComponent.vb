@@ -1044,6 +1044,7 @@ Partial Class Frm_geral
         '
         'TXT_CODIGO
         '
+        Me.TXT_CODIGO.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.TXT_CODIGO.Location = New System.Drawing.Point(300, 31)
         Me.TXT_CODIGO.Name = "TXT_CODIGO"
         Me.TXT_CODIGO.Size = New System.Drawing.Size(100, 20)
@@ -1060,6 +1061,7 @@ Partial Class Frm_geral
         '
         'TXT_PESQUISA
         '
+        Me.TXT_PESQUISA.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.TXT_PESQUISA.Location = New System.Drawing.Point(70, 31)
         Me.TXT_PESQUISA.Name = "TXT_PESQUISA"
         Me.TXT_PESQUISA.Size = New System.Drawing.Size(180, 20)
@@ -1491,8 +1493,6 @@ Partial Class Frm_geral
         '
         'LBL_INFO
         '
-        Me.LBL_INFO.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
-            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LBL_INFO.BackColor = System.Drawing.Color.White
         Me.LBL_INFO.Font = New System.Drawing.Font("Segoe UI", 15.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LBL_INFO.Location = New System.Drawing.Point(25, 150)
@@ -1531,13 +1531,11 @@ Partial Class Frm_geral
         Me.DataGridView_Consulta.AllowUserToDeleteRows = False
         Me.DataGridView_Consulta.AllowUserToOrderColumns = True
         Me.DataGridView_Consulta.AllowUserToResizeRows = False
-        Me.DataGridView_Consulta.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
-            Or System.Windows.Forms.AnchorStyles.Left) _
-            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DataGridView_Consulta.BackgroundColor = System.Drawing.Color.White
         Me.DataGridView_Consulta.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridView_Consulta.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.IMAGEM_ITEM_CONSULTA, Me.ICONE_COMPONENTE, Me.CHK_MOSTRA_ITEM, Me.GRUPO, Me.SIGLA_LINHA, Me.CODIGO, Me.NOME, Me.UNIDADE, Me.PRECO, Me.PROMOCAO, Me.SALDO, Me.APLICACAO, Me.NCM, Me.PATH_IMAGEM, Me.MVA, Me.CEST, Me.REF_ACESSO, Me.EMBALAGEM_VENDA, Me.MARCAS, Me.PERC_IPI, Me.BLOQ_PED, Me.MOTIVO_BLOQ_PED, Me.COD_INTERNO, Me.COMPONENTE, Me.MATCH, Me.DT_PRECO, Me.PERC_ST})
         Me.DataGridView_Consulta.ContextMenuStrip = Me.ContextMenuConsulta
+        Me.DataGridView_Consulta.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridView_Consulta.Location = New System.Drawing.Point(0, 0)
         Me.DataGridView_Consulta.MultiSelect = False
         Me.DataGridView_Consulta.Name = "DataGridView_Consulta"
@@ -1799,10 +1797,8 @@ Partial Class Frm_geral
         '
         'GroupBox1
         '
-        Me.GroupBox1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
-            Or System.Windows.Forms.AnchorStyles.Left) _
-            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.GroupBox1.Controls.Add(Me.SplitContainer1)
+        Me.GroupBox1.Dock = System.Windows.Forms.DockStyle.Fill
         Me.GroupBox1.Location = New System.Drawing.Point(1, -5)
         Me.GroupBox1.Name = "GroupBox1"
         Me.GroupBox1.Size = New System.Drawing.Size(563, 525)
@@ -1870,7 +1866,7 @@ Partial Class Frm_geral
         '
         Me.TXT_COD_USER.BackColor = System.Drawing.Color.White
         Me.TXT_COD_USER.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TXT_COD_USER.Location = New System.Drawing.Point(112, 3)
+        Me.TXT_COD_USER.Location = New System.Drawing.Point(127, 3)
         Me.TXT_COD_USER.Name = "TXT_COD_USER"
         Me.TXT_COD_USER.ReadOnly = True
         Me.TXT_COD_USER.Size = New System.Drawing.Size(150, 20)
@@ -1896,7 +1892,7 @@ Partial Class Frm_geral
         '
         Me.PictureBoxComponente.Cursor = System.Windows.Forms.Cursors.Hand
         Me.PictureBoxComponente.Image = CType(resources.GetObject("PictureBoxComponente.Image"), System.Drawing.Image)
-        Me.PictureBoxComponente.Location = New System.Drawing.Point(268, 1)
+        Me.PictureBoxComponente.Location = New System.Drawing.Point(283, 1)
         Me.PictureBoxComponente.Name = "PictureBoxComponente"
         Me.PictureBoxComponente.Size = New System.Drawing.Size(24, 24)
         Me.PictureBoxComponente.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
@@ -1908,7 +1904,7 @@ Partial Class Frm_geral
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(298, 6)
+        Me.Label16.Location = New System.Drawing.Point(313, 6)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(50, 13)
         Me.Label16.TabIndex = 5
@@ -1917,7 +1913,7 @@ Partial Class Frm_geral
         'PictureBoxOpinioes
         '
         Me.PictureBoxOpinioes.Image = My.Resources.Resources.rating0star
-        Me.PictureBoxOpinioes.Location = New System.Drawing.Point(350, 4)
+        Me.PictureBoxOpinioes.Location = New System.Drawing.Point(365, 4)
         Me.PictureBoxOpinioes.Name = "PictureBoxOpinioes"
         Me.PictureBoxOpinioes.Size = New System.Drawing.Size(80, 16)
         Me.PictureBoxOpinioes.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
@@ -1928,7 +1924,7 @@ Partial Class Frm_geral
         'LBL_VOTOS
         '
         Me.LBL_VOTOS.AutoSize = True
-        Me.LBL_VOTOS.Location = New System.Drawing.Point(435, 6)
+        Me.LBL_VOTOS.Location = New System.Drawing.Point(450, 6)
         Me.LBL_VOTOS.Name = "LBL_VOTOS"
         Me.LBL_VOTOS.Size = New System.Drawing.Size(97, 13)
         Me.LBL_VOTOS.TabIndex = 7
@@ -2597,6 +2593,7 @@ Partial Class Frm_geral
         '
         'TXT_NAO_CONTER
         '
+        Me.TXT_NAO_CONTER.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
         Me.TXT_NAO_CONTER.Location = New System.Drawing.Point(76, 11)
         Me.TXT_NAO_CONTER.Name = "TXT_NAO_CONTER"
         Me.TXT_NAO_CONTER.Size = New System.Drawing.Size(180, 20)

@@ -405,7 +405,11 @@ Partial Public NotInheritable Class Frm_geral
         Consultar(True)
     End Sub
 
-    Private Sub Consultar(adicionaHistoricoPesquisa As Boolean)
+    Private Sub Consultar(adicionaHistoricoPesquisa As Boolean, Optional paginando As Boolean = False)
+        ' A new search starts at the first page of thumbnails. Only Proximo/Anterior keep the
+        ' offset they set.
+        If Not paginando Then ListView_Imagens.Tag = 0
+
         'diminui a area de filtros para nao atrapalhar a consulta
         If MostraPainelPesquisaAvancada Then
             OcultaCamposPesquisaAvancada()

@@ -1,0 +1,224 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports System.Drawing
+Imports Xunit
+
+''' <summary>
+''' Search and browse in the main window (J5-J15) and its display settings (J34-J40): the data sources
+''' Frm_geral binds (ClassDados.CreateDataSource_Itens for list and mixed view, CriaListViewImagens for
+''' thumbnails) with their filter fields filled as Frm_geral fills them, the side panel's and the
+''' featured cards' sources, the settings store the menus use, and hidden items.
+''' </summary>
+Public Class PesquisaTests
+
+    Public Sub New()
+        ServidorDeTeste.IniciaServidor()
+        Tr.DefineCultura()
+        ClassDados.CarregaId_Cli()
+        OpcaoCodigoUsuario = MyOpcaoCodigo.CodigoFabricante
+        ClassDados.CarregaListaItens("")
+        Assert.True(ClassDados.ValidaLogin("1001", "ABC123"))
+        m_tipoPreco = MyPreco.ValorBruto
+        OpcaoOrdenacao = MyOpcaoOrdenacao.Descricao
+        FiltrarSomenteInicio = False
+        FiltroSomenteCodigoExato = False
+        MostrarItensOcultos = False
+        HashItensOcultos = New HashSet(Of String)
+        ListaSaldos = New Dictionary(Of Integer, Decimal)
+        Interromper = False
+        Imagem.ImagemNaoDisponivel = New Bitmap(8, 8)
+        Cat.SalvaConfiguracao("OCULTA_ITENS_BLOQUEADOS", "0")
+    End Sub
+
+    ''' <summary>
+    ''' The filter fields as Frm_geral.ConsultarModoListaOuMisto fills them (texts are never Nothing).
+    ''' </summary>
+    Private Shared Function Campos(Optional descricao As String = "", Optional grupo As String = "", Optional codigo As String = "", Optional naoConter As String = "") As ClassDados.CamposPesquisa
+        Return New ClassDados.CamposPesquisa With {.grupo = grupo, .descricao = descricao, .codigoItem = codigo, .naoConter = naoConter, .dataNovidade = Date.Now.AddDays(-30)}
+    End Function
+
+    Private Shared Function Pesquisa(campos As ClassDados.CamposPesquisa) As DataTable
+        Return ClassDados.CreateDataSource_Itens(campos, New Bitmap(1, 1), New Bitmap(1, 1))
+    End Function
+
+    Private Shared Function Codigos(tabela As DataTable) As Integer()
+        Return tabela.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("COD_INTERNO"))).OrderBy(Function(c) c).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The thumbnail search as Frm_geral.ConsultarModoImagens calls it, with the page offset in the list's Tag.
+    ''' </summary>
+    Private Shared Function Miniaturas(campos As ClassDados.CamposPesquisa, Optional pagina As Integer = 0, Optional ByRef temMais As Boolean = False) As Integer()
+        Dim parametro As New ClassDados.MyStructListaImagens With {.grupo = campos.grupo, .descricao = campos.descricao, .naoConter = campos.naoConter,
+            .codigoItem = campos.codigoItem, .filtroPromocao = campos.filtroPromocao, .somenteComSaldo = campos.somenteComSaldo,
+            .dataNovidade = campos.dataNovidade, .picImagem = New PictureBox, .picMarcaDagua = New PictureBox}
+        Dim lista As New ListView With {.Tag = pagina}
+        ClassDados.CriaListViewImagens(lista, New ImageList, parametro, New ToolStripProgressBar, temMais)
+        Return lista.Items.Cast(Of ListViewItem).Select(Function(i) CInt(i.ImageKey)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub J5_PesquisaPorDescricaoELinha_ComPrecoConformeOLogin()
+        ' VALVAFEN shows lines instead of groups, so the group filter holds a line code.
+        Dim tabela = Pesquisa(Campos("FILTRO OLEO", "LV"))
+        Assert.Equal({101, 102, 108}, Codigos(tabela))
+        Assert.False(IsDBNull(tabela.Select("COD_INTERNO = 101")(0)("PRECO")))
+        Assert.Equal(0, Pesquisa(Campos("XYZ")).Rows.Count)
+
+        Assert.True(ClassDados.ValidaLogin("1004", "FREIO4"))
+        Assert.True(Pesquisa(Campos("FILTRO OLEO", "LV")).Rows.Cast(Of DataRow).All(Function(r) IsDBNull(r("PRECO"))))
+    End Sub
+
+    <Fact>
+    Public Sub J6_MiniaturasEmPaginasQueNaoSeSobrepoem()
+        For codigo As Integer = 9001 To 9060
+            ListaObjetosItem(codigo) = Cat.GetInformacoesStruct("FLT<;>" & codigo & "<;>PECA DE PAGINA<;>PC<;>1.00<;>0<;>20261020<;>0<;>1<;>0<;><;>PG" & codigo & "<;><E><;><;><;>0<;>0<;>N<;><;>5<;><;><;><;><;><;><;><;><;><;>LV<;>")
+        Next
+        Dim temMais As Boolean
+        Dim pagina1 = Miniaturas(Campos("PAGINA"), 0, temMais)
+        Assert.Equal(50, pagina1.Length)
+        Assert.True(temMais)
+        Dim pagina2 = Miniaturas(Campos("PAGINA"), 50, temMais)
+        Assert.Equal(10, pagina2.Length)
+        Assert.False(temMais)
+        Assert.Empty(pagina1.Intersect(pagina2))
+    End Sub
+
+    <Fact>
+    Public Sub J7_NovidadesAPartirDaDataDoCalendario()
+        Dim c = Campos()
+        c.filtroNovidades = True
+        c.dataNovidade = New Date(2026, 12, 10)
+        Assert.Equal({118, 121, 133, 135, 138}, Codigos(Pesquisa(c)))
+    End Sub
+
+    <Fact>
+    Public Sub J9_PainelLateralDoItem()
+        Assert.Contains("FIAT STRADA 1.4 2005/2020", ClassDados.MontaAplicacoesNew("101"))
+        Dim equivalentes As New DataGridView With {.BindingContext = New BindingContext, .AllowUserToAddRows = False}
+        ClassDados.MontaEquivalenciasNew("101", equivalentes)
+        Assert.Equal("FM-PH5548E", equivalentes.Rows(0).Cells("EQUIV_COD_USER").Value)
+        Dim originais As New DataGridView With {.BindingContext = New BindingContext, .AllowUserToAddRows = False}
+        ClassDados.MontaOriginaisDatagrid("101", originais)
+        Assert.Contains("55223177", originais.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ORIGINAL").Value.ToString))
+        Assert.Equal(2, ClassDados.MontaGridPrecoQuantidade(Cat.GetListaPrecosQuantidadeFromRegistroPesquisa(ListaObjetosItem(101).Pesquisa)).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub J13_InterromperParaAsMiniaturasNoItemSeguinte()
+        Interromper = True
+        Assert.Single(Miniaturas(Campos("FILTRO")))
+        ' The flag is spent, so the next search runs in full.
+        Assert.False(Interromper)
+        Assert.Equal(10, Miniaturas(Campos("FILTRO")).Length)
+    End Sub
+
+    <Fact>
+    Public Sub J15_CartaoDeDestaqueComPrecoConformeOLogin()
+        Assert.InRange(ClassDados.GetItensDestaque.Count, 1, 9)
+        Dim cartao As New DestaqueItem
+        cartao.CarregaProduto("118")
+        Assert.StartsWith("R$", cartao.Controls.Find("LBL_PRECO", True)(0).Text)
+
+        Assert.True(ClassDados.ValidaLogin("1004", "FREIO4"))
+        cartao = New DestaqueItem
+        cartao.CarregaProduto("118")
+        Assert.Equal("Consulte Preço", cartao.Controls.Find("LBL_PRECO", True)(0).Text)
+    End Sub
+
+    ''' <summary>
+    ''' The column, original-codes, images, start-only and blocked-items menus save CByte(Checked) ("255" or
+    ''' "0") and Load reads it back with CarregaConfiguracaoBoolean, whatever that key's default.
+    ''' </summary>
+    <Fact>
+    Public Sub J34_OpcaoDeExibicaoMantidaAoReiniciar()
+        Cat.SalvaConfiguracao("EXIBE_NCM", CStr(CByte(False)))
+        Assert.False(Cat.CarregaConfiguracaoBoolean("EXIBE_NCM", True))
+        Cat.SalvaConfiguracao("EXIBE_NCM", CStr(CByte(True)))
+        Assert.True(Cat.CarregaConfiguracaoBoolean("EXIBE_NCM", False))
+    End Sub
+
+    <Fact>
+    Public Sub J39_OrdemDosResultados()
+        OpcaoOrdenacao = MyOpcaoOrdenacao.CodigoItem
+        Dim codigos = Pesquisa(Campos("FREIO")).Rows.Cast(Of DataRow).Select(Function(r) r("CODIGO").ToString).ToList()
+        Assert.Equal(codigos.OrderBy(Function(c) c, StringComparer.Ordinal), codigos)
+        OpcaoOrdenacao = MyOpcaoOrdenacao.Descricao
+        Assert.Equal("CILINDRO MESTRE DE FREIO FORD KA 2008/2013", Pesquisa(Campos("FREIO")).Rows(0)("NOME"))
+    End Sub
+
+    <Fact>
+    Public Sub J40_ItensOcultosPeloGerenciadorEMostrarItensOcultos()
+        Using gerenciar As New Frm_gerenciar_itens
+            gerenciar.GetType().GetMethod("GravaItensOcultos", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(gerenciar, {New List(Of String), New List(Of String) From {"102"}})
+        End Using
+        HashItensOcultos = New HashSet(Of String)
+        Cat.MontaHashItensOcultos()
+        Dim tabela = Pesquisa(Campos("FILTRO OLEO", "LV"))
+        Assert.Equal({101, 108}, Codigos(tabela))
+        ' The manager lists every item ticked as shown until it unticks the hidden ones.
+        Assert.Equal(Of Object)(True, tabela.Rows(0)("CHK_MOSTRA_ITEM"))
+        MostrarItensOcultos = True
+        Assert.Equal({101, 102, 108}, Codigos(Pesquisa(Campos("FILTRO OLEO", "LV"))))
+
+        Using gerenciar As New Frm_gerenciar_itens
+            gerenciar.GetType().GetMethod("GravaItensOcultos", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(gerenciar, {New List(Of String) From {"102"}, New List(Of String)})
+        End Using
+        Assert.False(IO.File.Exists(Cat.GetCaminhoArquivoItensOcultos()))
+    End Sub
+
+    ''' <summary>
+    ''' The filter rules both searches share (ClassDados.PrecisaPularPesquisa): promotion, blocked items
+    ''' (the hide option), stock ("Com saldo", also in thumbnails), start of the description, "nao conter".
+    ''' </summary>
+    <Fact>
+    Public Sub Filtros_PromocaoBloqueadosSaldoInicioENaoConter()
+        Dim c = Campos()
+        c.filtroPromocao = True
+        Assert.Equal({101, 110, 114, 117, 123, 133, 138}, Codigos(Pesquisa(c)))
+
+        Assert.Contains(115, Codigos(Pesquisa(Campos("FREIO"))))
+        Cat.SalvaConfiguracao("OCULTA_ITENS_BLOQUEADOS", "255")
+        Assert.DoesNotContain(115, Codigos(Pesquisa(Campos("FREIO"))))
+        Assert.DoesNotContain(116, Miniaturas(Campos("FREIO")))
+
+        c = Campos()
+        c.somenteComSaldo = True
+        Assert.Empty(Codigos(Pesquisa(c)).Intersect({112, 132}))
+        Assert.Empty(Miniaturas(c).Intersect({112, 132}))
+        Assert.Equal(Pesquisa(c).Rows.Count, Miniaturas(c).Length)
+
+        c = Campos("OLEO")
+        c.somenteInicio = True
+        Assert.Equal({138}, Codigos(Pesquisa(c)))
+        Assert.Equal(5, Pesquisa(Campos("OLEO")).Rows.Count)
+
+        Assert.Equal({103, 104, 105, 107, 109, 136}, Codigos(Pesquisa(Campos("FILTRO", naoConter:="OLEO"))))
+    End Sub
+
+    ''' <summary>
+    ''' The code box searches the internal code, or the manufacturer code and then the access reference.
+    ''' </summary>
+    <Fact>
+    Public Sub Filtros_TiposDeCodigo()
+        Assert.Equal({101, 102}, Codigos(Pesquisa(Campos(codigo:="PH5548"))))
+        Assert.Equal({110}, Codigos(Pesquisa(Campos(codigo:="PF110"))))
+        Assert.Empty(Codigos(Pesquisa(Campos(codigo:="XYZ"))))
+        ' The items carry the code the option shows, so the catalogue is read again under the option.
+        OpcaoCodigoUsuario = MyOpcaoCodigo.CodigoInterno
+        ClassDados.CarregaListaItens("")
+        Assert.Equal({133}, Codigos(Pesquisa(Campos(codigo:="133"))))
+    End Sub
+
+    ''' <summary>
+    ''' Frm_geral reads COMPONENTE as a number: above zero enables "Mostrar componentes" and the
+    ''' components icon, "0" ignores a click on it.
+    ''' </summary>
+    <Fact>
+    Public Sub Kits_ColunaComponenteEhONumeroDeComponentes()
+        Dim tabela = Pesquisa(Campos("FILTRO OLEO", "LV"))
+        Assert.Equal(3, Tr.TransformaInteger(tabela.Select("COD_INTERNO = 108")(0)("COMPONENTE").ToString))
+        Assert.Equal("0", tabela.Select("COD_INTERNO = 101")(0)("COMPONENTE").ToString)
+    End Sub
+
+End Class
