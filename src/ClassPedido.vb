@@ -639,7 +639,9 @@ Public Class ClassPedido
         If dataGridView.Columns.Contains("GRUPO") Then  'Busca Por Produto
             Grupo = dataGridView.Item("GRUPO", linhaAtual).Value.ToString
         Else
-            Grupo = dataGridView.Item("PEDIDO_GRUPO", linhaAtual).Value.ToString
+            ' PEDIDO_GRUPO shows the line when MostraLinhaNoLugarDoGrupo is on; the cart is keyed
+            ' by the item's group.
+            Grupo = ClassDados.GetStructItem(dataGridView.Item("PEDIDO_COD_INTERNO", linhaAtual).Value.ToString).Grupo
         End If
 
         Dim Cod_Interno As String
@@ -1171,11 +1173,15 @@ Public Class ClassPedido
             Return New RetornoEnvio With {.DeuCerto = False, .MensagemErro = msg}
         End Try
 
-        ChavePedidoAtual = GeraNumeroPedido()
+        ' As on the representative path, a re-send leaves the cart and history as they are, and
+        ' the history gets the key that was sent before the key is renewed.
+        If Not ehReenvio Then
+            Dim ok As Boolean = ColocaPedidoHistorico(MyDestinoPedido.Empresa, siglaFilialDestino)
+            If Not ok Then
+                FgMsgBoxVB("FALHA AO COLOCAR O PEDIDO NO HISTÓRICO", "Atenção")
+            End If
 
-        Dim ok As Boolean = ColocaPedidoHistorico(MyDestinoPedido.Empresa, siglaFilialDestino)
-        If Not ok Then
-            FgMsgBoxVB("FALHA AO COLOCAR O PEDIDO NO HISTÓRICO", "Atenção")
+            ChavePedidoAtual = GeraNumeroPedido()
         End If
 
         Return New RetornoEnvio With {.DeuCerto = True}
