@@ -171,7 +171,7 @@ Partial Public NotInheritable Class Frm_geral
         ' value.
         Dim quantidade As Integer = Tr.TransformaInteger(TXT_QUANTIDADE.Increment)
 
-        TXT_QUANTIDADE.Text = Tr.TransformaString(m_Pedido.AumentaItem(TXT_COD_ITEM.Text, quantidade))
+        TXT_QUANTIDADE.Value = m_Pedido.AumentaItem(TXT_COD_ITEM.Text, quantidade)
         Engine.AtuatizaItemPedido2(Tr.TransformaInteger(TXT_QUANTIDADE.Value.ToString), TXT_GRUPO.Text, TXT_COD_ITEM.Text)
         RemontaListaPedidos()
 
@@ -180,7 +180,7 @@ Partial Public NotInheritable Class Frm_geral
     Private Sub BT_DIMINUI_Click(sender As Object, e As EventArgs) Handles BT_DIMINUI.Click
 
         Dim quantidade As Integer = Tr.TransformaInteger(TXT_QUANTIDADE.Increment)
-        TXT_QUANTIDADE.Text = Tr.TransformaString(m_Pedido.DiminuiItem(TXT_COD_ITEM.Text, quantidade))
+        TXT_QUANTIDADE.Value = m_Pedido.DiminuiItem(TXT_COD_ITEM.Text, quantidade)
 
         ' A quantity below 1 removes the item instead of saving it. In that case the cart list is
         ' rebuilt only in mixed mode.
@@ -776,7 +776,9 @@ Partial Public NotInheritable Class Frm_geral
             Case "REMOVER"
 
                 Dim codigoInternoPedido As String = DataGridView_Pedido.Item("PEDIDO_COD_INTERNO", index).Value.ToString
-                Dim grupoPedido As String = DataGridView_Pedido.Item("PEDIDO_GRUPO", index).Value.ToString
+                ' PEDIDO_GRUPO shows the line when MostraLinhaNoLugarDoGrupo is on; the cart is keyed
+                ' by the item's group.
+                Dim grupoPedido As String = ClassDados.GetStructItem(codigoInternoPedido).Grupo
 
                 Dim codigoPrintPedido As String
                 If DataGridView_Pedido.Columns.Contains("CODIGO") Then

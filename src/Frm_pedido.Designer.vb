@@ -154,7 +154,7 @@ Partial NotInheritable Class Frm_pedido
         Me.LBL_TOTAL_PEDIDO.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LBL_TOTAL_PEDIDO.Location = New System.Drawing.Point(172, 500)
         Me.LBL_TOTAL_PEDIDO.Name = "LBL_TOTAL_PEDIDO"
-        Me.LBL_TOTAL_PEDIDO.Size = New System.Drawing.Size(162, 13)
+        Me.LBL_TOTAL_PEDIDO.Size = New System.Drawing.Size(162, 20)
         Me.LBL_TOTAL_PEDIDO.TabIndex = 17
         Me.LBL_TOTAL_PEDIDO.Text = "LBL_TOTAL_PEDIDO"
         '
