@@ -105,9 +105,10 @@ Friend NotInheritable Class Frm_pedido
             Dim Saldo As String = DataGridView_Pedido.Item("PEDIDO_SALDO", i).Value.ToString
             Dim Qtd As String = DataGridView_Pedido.Item("QUANTIDADE", i).Value.ToString
             ' A row whose quantity exceeds stock gets PaleGoldenrod, the same colour as the
-            ' LEGENDA_SALDO_INSUFICIENTE legend.
+            ' LEGENDA_SALDO_INSUFICIENTE legend. The row gets a style of its own, as Mono lets the rows
+            ' share the row template's style, which would colour every row.
             If (DestacaSaldoInsuficiente = True AndAlso Tr.TransformaCurrency(Qtd) > Tr.TransformaCurrency(Saldo)) Then
-                DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle.BackColor() = Color.PaleGoldenrod
+                DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle = New DataGridViewCellStyle(DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle) With {.BackColor = Color.PaleGoldenrod}
                 TemSaldoInsuficiente = True
             End If
 
