@@ -585,13 +585,18 @@ Public Class ClassPedido
     Public Sub AbreLinkBrowser(ByVal link As String)
 
         ' UseShellExecute lets the shell open the file or link with its default program. If that
-        ' throws, iexplore.exe is started with the same path.
+        ' throws, iexplore.exe is started with the same path; where neither opens it, the path is
+        ' logged.
         Dim startInfo As New ProcessStartInfo(link)
         startInfo.UseShellExecute = True
         Try
             Process.Start(startInfo)
         Catch ex As Exception
-            Process.Start("iexplore.exe", startInfo.FileName)
+            Try
+                Process.Start("iexplore.exe", startInfo.FileName)
+            Catch ex2 As Exception
+                Cat.GravaMensagemLogCataloto("AbreLinkBrowser " & link & " -> " & ex2.Message)
+            End Try
         End Try
 
     End Sub
