@@ -659,6 +659,7 @@ Public Class CatalogoClass
                                               Uri.EscapeDataString(ID_EMPRESA), Uri.EscapeDataString(codigoItem), numeroImagem, Uri.EscapeDataString(If(grupo, "")))
             Using cliente As New Net.WebClient
                 cliente.Headers.Add("Authorization", My.Resources.Token)
+                cliente.Proxy = ClassFtp.GetProxy()
                 Dim conteudo As String = cliente.DownloadString(url).Trim().Trim(""""c)
                 If Not ClassDados.IsBase64String(conteudo) OrElse conteudo = "" Then Return New ResultDownloadPicture
                 Return New ResultDownloadPicture With {.DeuCerto = True, .PathArquivoDownload = conteudo}

@@ -264,7 +264,10 @@ Partial Public Class ClassDados
         Dim requestXML As String = MontaStringEnvelope("<HelloWorld xmlns='http://www.dordetec.com.br/'/>")
 
         Dim listaEnderecosWebservices As List(Of String) = GetListaEnderecosWebservices()
-        Dim retorno As String = ChamaWebserviceWebRequest(requestXML, soapAction, "HelloWorldResult", listaEnderecosWebservices).Retorno
+        Dim resultado As RetornoWebRequest = ChamaWebserviceWebRequest(requestXML, soapAction, "HelloWorldResult", listaEnderecosWebservices)
+        ' A failed call is thrown, so Frm_download's Testar Conexao reports it instead of a success.
+        If Not resultado.DeuCerto Then Throw New WebException("Não foi possível conectar ao servidor" & Environment.NewLine & resultado.Retorno)
+        Dim retorno As String = resultado.Retorno
 
         Return retorno
 
@@ -495,20 +498,21 @@ Partial Public Class ClassDados
 
 
         Dim retornoVazio As String = ""
-        ' Addresses are tried in list order. Only an exception moves on to the next one, so a
-        ' reply that parses but lacks the result tag still ends the loop. A reply that is not
-        ' valid XML throws in GetConteudoFromSoapResultString and is caught here.
+        ' Addresses are tried in list order. Only an exception or an address that can't be
+        ' reached moves on to the next one, so a reply that parses but lacks the result tag still
+        ' ends the loop. A reply that is not valid XML throws in GetConteudoFromSoapResultString
+        ' and is caught here.
         For Each urlWebService As String In listaWebServices
             Try
 
                 Dim soapEnvelopeXml As XmlDocument = CreateSoapEnvelopeXml(soapEnvelope)
                 Dim webRequest As HttpWebRequest = CreateWebRequest(urlWebService, action)
                 Dim resultInsertSoap As Boolean = InsertSoapEnvelopeIntoWebRequest(soapEnvelopeXml, webRequest)
-                ' If the request body can't be written, this returns at once and the remaining
-                ' addresses are not tried.
+                ' If the request body can't be written (the address can't be reached), the next
+                ' address is tried.
                 If (resultInsertSoap = False) Then
-                    Dim rWr As New RetornoWebRequest() With {.DeuCerto = False, .Retorno = "false"}
-                    Return rWr
+                    retornoVazio = "false"
+                    Continue For
                 End If
 
                 Dim soapResultString As String = ""
@@ -535,8 +539,8 @@ Partial Public Class ClassDados
             End Try
         Next
 
-        ' Reached only when every address threw. Retorno holds the last exception message, or ""
-        ' when the list is empty.
+        ' Reached only when every address failed. Retorno holds the last exception message, "false"
+        ' when the last address could not be reached, or "" when the list is empty.
         Dim r As New RetornoWebRequest() With {.DeuCerto = False, .Retorno = retornoVazio}
         Return r
     End Function
@@ -634,6 +638,7 @@ Partial Public Class ClassDados
         webRequest.ContentType = "text/xml;charset=""utf-8"""
         webRequest.Accept = "text/xml"
         webRequest.Method = "POST"
+        webRequest.Proxy = ClassFtp.GetProxy()
         Return webRequest
     End Function
 

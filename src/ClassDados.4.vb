@@ -128,8 +128,9 @@ Partial Public Class ClassDados
         End Try
 
 
-        ' This runs whatever the login result was, unless the early return above was taken.
-        If String.IsNullOrWhiteSpace(SIGLA_FILIAL) Then
+        ' This runs while the branch is unknown, whatever the login result was, and after every
+        ' valid login, so a new user gets their own branch. The early return above skips it.
+        If String.IsNullOrWhiteSpace(SIGLA_FILIAL) OrElse ValidaLogin Then
             CarregaId_Cli()
             CarregaSigla_Filial()
             SalvaLocalCatalogo()

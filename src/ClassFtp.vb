@@ -454,6 +454,27 @@ Public Class ClassFtp
         Dim numeroTentativas As Integer
     End Structure
 
+    ''' <summary>
+    ''' The proxy saved in Frm_download (address, port, and user and password when given), read from
+    ''' the settings the first time; without an address, the default proxy.
+    ''' </summary>
+    Public Shared Function GetProxy() As IWebProxy
+        Try
+            If Cliente.ProxyIP Is Nothing Then Cliente.ProxyIP = Cat.CarregaConfiguracao("PROXY_ENDERECO")
+            If Cliente.ProxyPorta Is Nothing Then Cliente.ProxyPorta = Cat.CarregaConfiguracao("PROXY_PORTA")
+            If Cliente.ProxyUser Is Nothing Then Cliente.ProxyUser = Cat.CarregaConfiguracao("PROXY_USER")
+            If Cliente.ProxyPwd Is Nothing Then Cliente.ProxyPwd = Cat.CarregaConfiguracao("PROXY_PWD")
+            If Not String.IsNullOrWhiteSpace(Cliente.ProxyIP) Then
+                Dim proxy As New WebProxy(Cliente.ProxyIP.Trim(), If(TransformaInteger(Cliente.ProxyPorta) > 0, TransformaInteger(Cliente.ProxyPorta), 80))
+                If Not String.IsNullOrEmpty(Cliente.ProxyUser) Then proxy.Credentials = New NetworkCredential(Cliente.ProxyUser, Cliente.ProxyPwd)
+                Return proxy
+            End If
+        Catch ex As Exception
+            Cat.GravaMensagemLogCataloto("GetProxy -> " & ex.Message)
+        End Try
+        Return WebRequest.DefaultWebProxy
+    End Function
+
     Public Function OpenUrl(myUrl As String) As String
         ' The failure flag is discarded, so a caller can tell a failure only by the "ERRO: "
         ' prefix.
@@ -523,6 +544,7 @@ Public Class ClassFtp
     Public Function OpenUrlAsBase64(myUrl As String) As RetornoOpenBytes
         Dim client As New WebClient
         Try
+            client.Proxy = GetProxy()
             Dim arquivoZipado = client.DownloadData(myUrl)
             Dim arquivoZipadoBytes = Zip(arquivoZipado)
             Dim arquivoBase64 = Convert.ToBase64String(arquivoZipadoBytes)
@@ -551,6 +573,7 @@ Public Class ClassFtp
 
             Dim resposta As String = ""
             Dim request As HttpWebRequest = WebRequest.Create(uri)
+            request.Proxy = GetProxy()
             ' ContentLength is -1 when the header is absent, so only an explicit zero length skips
             ' reading and leaves Dados empty.
             If request.GetResponse().ContentLength <> 0 Then

@@ -151,11 +151,11 @@ Friend NotInheritable Class Frm_download
 
         Try
 
-            Cliente.ProxyIP = TXT_IP_PROXY.Text
-
             ' If the key is missing, GetValue returns Nothing instead of the default, and ?. turns
             ' that into an empty field rather than an exception.
             TXT_IP_PROXY.Text = Registry.GetValue(CaminhoRegistro, "PROXY_ENDERECO", String.Empty)?.ToString()
+
+            Cliente.ProxyIP = TXT_IP_PROXY.Text
 
         Catch ex As Exception
             TXT_IP_PROXY.Text = ""
@@ -163,11 +163,11 @@ Friend NotInheritable Class Frm_download
 
         Try
 
-            Cliente.ProxyPorta = TXT_PORTA_PROXY.Text
-
             ' When the key exists without PROXY_PORTA, the field is set to empty, replacing the
             ' designer's default of 80.
             TXT_PORTA_PROXY.Text = Registry.GetValue(CaminhoRegistro, "PROXY_PORTA", String.Empty)?.ToString()
+
+            Cliente.ProxyPorta = TXT_PORTA_PROXY.Text
 
         Catch ex As Exception
             TXT_PORTA_PROXY.Text = ""

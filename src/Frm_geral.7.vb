@@ -620,14 +620,14 @@ Partial Public NotInheritable Class Frm_geral
     End Sub
 
     ''' <summary>
-    ''' The timer switches itself off first, so a slow tick cannot start the same work twice.
+    ''' The timer switches itself off first, so a slow tick cannot start the same work twice, and
+    ''' back on at the end for the next tick.
     ''' </summary>
     Private Sub TimerDownloadSaldos_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerDownloadSaldos.Tick
 
         TimerDownloadSaldos.Enabled = False
-        ' A Thread object cannot be started again once it has run. Start then throws
-        ' ThreadStateException, which the Catch absorbs, so stock levels are refreshed only while
-        ' that thread object is fresh.
+        ' Cat hands out a new thread once the previous one has ended, so stock levels are
+        ' refreshed on every tick where the last refresh is over.
         If Not Cat.ThreadAtualizaSaldos.IsAlive Then
             Try
                 Cat.ThreadAtualizaSaldos.Start()
@@ -643,6 +643,8 @@ Partial Public NotInheritable Class Frm_geral
             StopWatchAtualizacao.Restart()
             Cat.ThreadAtualizaDadosCatalogo.Start()
         End If
+
+        TimerDownloadSaldos.Enabled = True
 
     End Sub
 

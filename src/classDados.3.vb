@@ -24,6 +24,7 @@ Partial Public Class ClassDados
             Dim contents As String = ObtemConteudoArquivoMultiVersao(arquivoGrupo)
             Cat.GravaMensagemLogCataloto("Thread.CarregaListaGrupos#2")
             Dim linhas As String() = Tr.Split(contents, Environment.NewLine)
+            ListaGrupos.Clear()
             For Each Linha As String In linhas
                 ' "<INFO>" marks the end of the group list. That line and everything after it is
                 ' never added.

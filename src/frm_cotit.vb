@@ -200,6 +200,7 @@ Public Class frm_cotit
         request.ContentLength = parametersString.Length
         request.Method = "POST"
         request.Headers.Add("Authorization", My.Resources.Token)
+        request.Proxy = ClassFtp.GetProxy()
 
         Using stream As System.IO.Stream = request.GetRequestStream()
             stream.Write(parametersString, 0, parametersString.Length)

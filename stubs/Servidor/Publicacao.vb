@@ -33,7 +33,7 @@ Public Class Publicacao
 
     ''' <summary>
     ''' The sources of the distributor: grupos.txt, one folder per branch (itens.txt, saldos.txt,
-    ''' filial.txt) and imagens/ (&lt;codigo&gt;_&lt;n&gt;.png|jpg item photos, REPR&lt;n&gt; photos).
+    ''' filial.txt, Files/&lt;cliente&gt;.txt) and imagens/ (&lt;codigo&gt;_&lt;n&gt;.png|jpg item photos, REPR&lt;n&gt; photos).
     ''' </summary>
     Private Sub PublicaEmpresa(empresa As String, pastaEmpresa As String)
         Dim raiz As String = "catalogo/" & empresa & "/"
@@ -65,6 +65,18 @@ Public Class Publicacao
             Dim fonteFilial As String = Path.Combine(pastaFilial, "filial.txt")
             If File.Exists(fonteFilial) Then
                 AdicionaDados(raiz & sigla & "/CatalogoFilial2", Criptografa(MontaArquivoGrupo(LeFonte(fonteFilial), pastaEmpresa)))
+            End If
+            ' Per-client prices (used when the group file has <PRECO_POR_CLIENTE>S): Files/<cliente>.txt,
+            ' one "cod;preco;ipi;st" per line, published as records ending in "#".
+            Dim pastaPrecos As String = Path.Combine(pastaFilial, "Files")
+            If Directory.Exists(pastaPrecos) Then
+                For Each fontePrecos As String In Directory.GetFiles(pastaPrecos, "*.txt")
+                    Dim registros As New StringBuilder
+                    For Each linha As String In LinhasFonte(LeFonte(fontePrecos))
+                        registros.Append(linha).Append("#")
+                    Next
+                    AdicionaDados(raiz & sigla & "/Files/" & Path.GetFileNameWithoutExtension(fontePrecos), Criptografa(registros.ToString()))
+                Next
             End If
         Next
 
