@@ -36,6 +36,7 @@ Public Class AtualizacaoTests
     Private Shared Sub Restaura(fonte As String, original As String)
         File.WriteAllText(Path.Combine(ServidorDeTeste.PastaDados, ServidorDeTeste.Empresa, fonte), original)
         ServidorDeTeste.InstalaCatalogo()
+        ClassDados.CarregaListaItens("")
     End Sub
 
     Private Shared Sub AtualizaCatalogo()
@@ -199,6 +200,7 @@ Public Class AtualizacaoTests
             File.Delete(Cat.GetCaminhoArquivoInformacoesFilial())
             SIGLA_FILIAL = "MTZ"
             ServidorDeTeste.InstalaCatalogo()
+            ClassDados.CarregaListaItens("")
         End Try
     End Sub
 
