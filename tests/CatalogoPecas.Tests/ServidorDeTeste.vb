@@ -8,7 +8,8 @@ Imports CatalogoPecas.Servidor
 ''' </summary>
 Friend Module ServidorDeTeste
 
-    Public Const Porta As Integer = 18089
+    ''' <summary>The port of the http_proxy that testar.sh sets (18089 unless PORTA_TESTES says otherwise).</summary>
+    Public ReadOnly Porta As Integer = New Uri(If(Environment.GetEnvironmentVariable("http_proxy"), "http://127.0.0.1:18089")).Port
     Public Const Empresa As String = "VALVAFEN"
     Public ReadOnly PastaDados As String = Path.Combine(Path.GetTempPath(), "catalogo-testes-" & Process.GetCurrentProcess().Id, "dados")
     Public ReadOnly PastaRecebidos As String = Path.Combine(Path.GetTempPath(), "catalogo-testes-" & Process.GetCurrentProcess().Id, "recebidos")
