@@ -331,9 +331,9 @@ Public Class CatalogoClass
 #Region "Precos"
 
     ''' <summary>
-    ''' The unit price after the price tier for the quantity, the promotion, the price mode
-    ''' (m_tipoPreco with multiplicador), the client's cluster markup and group discount, times the
-    ''' quantity. "Consulte" when prices may not be shown.
+    ''' The unit price after the price tier for the quantity, the price mode (m_tipoPreco with
+    ''' multiplicador), the client's cluster markup and group discount, or the promotion where it is
+    ''' lower, times the quantity. "Consulte" when prices may not be shown.
     ''' </summary>
     Public Function MontaPreco(precoBase As String, quantidade As Double, multiplicador As Double, precoPromocional As String, item As MyStructItem) As String
         If Not PodeMostrarPreco() Then Return "Consulte"
@@ -342,9 +342,6 @@ Public Class CatalogoClass
 
         Dim precoQuantidade As Decimal = ClassDados.GetPrecoQuantidade(item, quantidade)
         If precoQuantidade > 0 AndAlso precoQuantidade < preco Then preco = precoQuantidade
-
-        Dim promocao As Decimal = Tr.TransformaCurrency(precoPromocional)
-        If TemPromocoes AndAlso Cliente.TemPromocao AndAlso promocao > 0 AndAlso promocao < preco Then preco = promocao
 
         Select Case m_tipoPreco
             Case MyPreco.ValorLiquido
@@ -367,6 +364,11 @@ Public Class CatalogoClass
             Next
         End If
         If desconto <> 0 Then preco = preco * (1 - desconto / 100)
+
+        ' The promotional price is a final price: it replaces the client's price only when lower, so
+        ' the callers that drop a promotion above that price get lines that add up.
+        Dim promocao As Decimal = Tr.TransformaCurrency(precoPromocional)
+        If TemPromocoes AndAlso Cliente.TemPromocao AndAlso promocao > 0 AndAlso promocao < preco Then preco = promocao
 
         Return Tr.FormatMoney(Math.Round(preco, 2) * CDec(quantidade), False, 2)
     End Function
