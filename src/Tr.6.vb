@@ -24,10 +24,10 @@ Partial Public Class Tr
 
 
     ''' <summary>
-    ''' Retorna a versão do assembly de entrada (ou a deste programa, quando não há um) no formato Major.Minor.Revision, ou a versão completa com plusZero
+    ''' Retorna a versão do assembly de entrada no formato Major.Minor.Revision, ou a versão completa com plusZero
     ''' </summary>
     Public Shared Function GetVersion(Optional plusZero As Boolean = False) As String
-        Dim versao As Version = If(Assembly.GetEntryAssembly, Assembly.GetExecutingAssembly).GetName.Version
+        Dim versao As Version = Assembly.GetEntryAssembly.GetName.Version
 
         If plusZero Then
             Return versao.ToString()
