@@ -142,9 +142,7 @@ Friend NotInheritable Class Frm_idu
 
     Private Sub TXT_PWD_KeyUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TXT_PWD.KeyUp
         If e.KeyData = Keys.Enter Then
-            ' Enter here only saves and closes. The second-password, open-order and login checks
-            ' in OK_Button_Click are not run.
-            Funcao_ok()
+            OK_Button_Click(sender, e)
         End If
     End Sub
 
@@ -168,7 +166,7 @@ Friend NotInheritable Class Frm_idu
         If TemAutenticacao2Fatores Then
             ' Root of the system drive, for example "C:\". The tooltip keeps the raw serial and
             ' the label the split form.
-            Dim Drive As String = System.IO.Path.GetPathRoot(System.Environment.SystemDirectory)
+            Dim Drive As String = System.IO.Path.GetPathRoot(If(String.IsNullOrEmpty(System.Environment.SystemDirectory), Tr.GetPath(), System.Environment.SystemDirectory))
             Dim SerialNumber As String = Cat.DriveSerialNumberNew(Drive)
             LBL_SERIAL.Text = SeparaTexto(SerialNumber, 2)
             ToolTip1.SetToolTip(LBL_SERIAL, SerialNumber)
@@ -247,11 +245,15 @@ Friend NotInheritable Class Frm_idu
         If String.IsNullOrEmpty(TXT_PWD.Text) OrElse String.IsNullOrEmpty(TXT_USER.Text) Then
             LBL_STATUS.Text = "X"
         Else
+            ' ValidaLogin logs the typed client in; the status only shows it, so the session is put
+            ' back and changes only through OK (second password, open order).
+            Dim ClienteAtual As StructCliente = Cliente
             If ClassDados.ValidaLogin(TXT_USER.Text, TXT_PWD.Text) Then
                 LBL_STATUS.Text = "OK"
             Else
                 LBL_STATUS.Text = "X"
             End If
+            Cliente = ClienteAtual
         End If
 
     End Sub
@@ -267,11 +269,13 @@ Friend NotInheritable Class Frm_idu
         If String.IsNullOrEmpty(TXT_PWD.Text) OrElse String.IsNullOrEmpty(TXT_USER.Text) Then
             LBL_STATUS.Text = "X"
         Else
+            Dim ClienteAtual As StructCliente = Cliente
             If ClassDados.ValidaLogin(TXT_USER.Text, TXT_PWD.Text) Then
                 LBL_STATUS.Text = "OK"
             Else
                 LBL_STATUS.Text = "X"
             End If
+            Cliente = ClienteAtual
         End If
     End Sub
 

@@ -15,12 +15,13 @@ Friend Module ServidorDeTeste
     Private m_Servidor As Threading.Thread
 
     ''' <summary>
-    ''' Copies the sample (once) and installs its files in the program folder.
+    ''' Copies the sample (once) and installs the files of a distributor (VALVAFEN unless named) in the
+    ''' program folder.
     ''' </summary>
-    Public Sub InstalaCatalogo()
+    Public Sub InstalaCatalogo(Optional empresaInstalada As String = Empresa)
         If Not Directory.Exists(PastaDados) Then CopiaPasta(Path.Combine(Tr.GetPath(), "..", "..", "..", "..", "..", "stubs", "dados"), PastaDados)
         Dim publicacao As New Publicacao(PastaDados)
-        publicacao.Instala(Tr.GetPath(), Empresa)
+        publicacao.Instala(Tr.GetPath(), empresaInstalada)
     End Sub
 
     ''' <summary>
