@@ -518,8 +518,8 @@ Partial Public Class ClassDados
 
                 ' The open invoices for the customer are stored Base64-encoded and compressed.
                 Dim titulosDescompactados As String = DescompactaBase64(titulos)
-                titulos = Nothing
                 Dim camposBoleto = MontaStructCamposBoleto(titulosDescompactados, titulos)
+                titulos = Nothing
                 titulosDescompactados = Nothing
 
 
