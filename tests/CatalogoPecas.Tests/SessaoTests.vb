@@ -3,8 +3,8 @@ Imports System.Windows.Forms
 Imports Xunit
 
 ''' <summary>
-''' A: log in (Frm_idu and the rules of ClassDados.ValidaLogin), the second password, the program
-''' options (Frm_param) and the tray's Abrir.
+''' A: log in (Frm_idu and the rules of ClassDados.ValidaLogin), the second password and the program
+''' options (Frm_param).
 ''' </summary>
 Public Class SessaoTests
 
