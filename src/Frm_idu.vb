@@ -245,15 +245,15 @@ Friend NotInheritable Class Frm_idu
         If String.IsNullOrEmpty(TXT_PWD.Text) OrElse String.IsNullOrEmpty(TXT_USER.Text) Then
             LBL_STATUS.Text = "X"
         Else
-            ' ValidaLogin logs the typed client in; the status only shows it, so the session is put
-            ' back and changes only through OK (second password, open order).
-            Dim ClienteAtual As StructCliente = Cliente
+            ' ValidaLogin logs the typed client in (and loads its branch); the status only shows it, so
+            ' the session is put back and changes only through OK (second password, open order).
+            Dim ClienteAtual As StructCliente = Cliente, FilialAtual As String = SIGLA_FILIAL
             If ClassDados.ValidaLogin(TXT_USER.Text, TXT_PWD.Text) Then
                 LBL_STATUS.Text = "OK"
             Else
                 LBL_STATUS.Text = "X"
             End If
-            Cliente = ClienteAtual
+            Cliente = ClienteAtual : SIGLA_FILIAL = FilialAtual
         End If
 
     End Sub
@@ -269,13 +269,13 @@ Friend NotInheritable Class Frm_idu
         If String.IsNullOrEmpty(TXT_PWD.Text) OrElse String.IsNullOrEmpty(TXT_USER.Text) Then
             LBL_STATUS.Text = "X"
         Else
-            Dim ClienteAtual As StructCliente = Cliente
+            Dim ClienteAtual As StructCliente = Cliente, FilialAtual As String = SIGLA_FILIAL
             If ClassDados.ValidaLogin(TXT_USER.Text, TXT_PWD.Text) Then
                 LBL_STATUS.Text = "OK"
             Else
                 LBL_STATUS.Text = "X"
             End If
-            Cliente = ClienteAtual
+            Cliente = ClienteAtual : SIGLA_FILIAL = FilialAtual
         End If
     End Sub
 
