@@ -39,22 +39,9 @@ Public Class PedidoTests
         m_Pedido = New ClassPedido
     End Sub
 
-    ''' <summary>Runs acao, answering each message box the program opens meanwhile with resposta.</summary>
-    Private Shared Sub RespondeMensagens(resposta As DialogResult, acao As Action)
-        Using relogio As New Windows.Forms.Timer With {.Interval = 100}
-            AddHandler relogio.Tick, Sub()
-                                         For Each janela As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                             If janela.GetType().Name = "MessageBoxForm" Then janela.DialogResult = resposta
-                                         Next
-                                     End Sub
-            relogio.Start()
-            acao()
-        End Using
-    End Sub
-
-    ''' <summary>A control or menu item of a form (the designers keep them private).</summary>
-    Private Shared Function Membro(Of T)(objeto As Object, nome As String) As T
-        Return CType(objeto.GetType().GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(objeto), T)
+    ''' <summary>A menu item of a form (the designers keep them private).</summary>
+    Private Shared Function Menu(formulario As Form, nome As String) As ToolStripMenuItem
+        Return CType(formulario.GetType().GetProperty(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(formulario), ToolStripMenuItem)
     End Function
 
     Private Shared Function Quantidade(codigo As String) As Integer
@@ -82,9 +69,9 @@ Public Class PedidoTests
         Using janela As New Frm_incluir
             janela.CarregaAplicacaoAndEquivalencias(ClassDados.CarregaInformacoesItem("114"), "114")
             janela.Show()
-            Assert.Equal(12D, Membro(Of NumericUpDown)(janela, "TXT_QTD").Value)
-            Membro(Of Button)(janela, "BT_AUMENTA").PerformClick()
-            Membro(Of Button)(janela, "BT_INCLUIR").PerformClick()
+            Assert.Equal(12D, SessaoTests.Controle(Of NumericUpDown)(janela, "TXT_QTD").Value)
+            SessaoTests.Controle(Of Button)(janela, "BT_AUMENTA").PerformClick()
+            SessaoTests.Controle(Of Button)(janela, "BT_INCLUIR").PerformClick()
         End Using
 
         Assert.Equal(24, Quantidade("114"))
@@ -122,7 +109,9 @@ Public Class PedidoTests
                 janela.Show()
                 Assert.Equal("LV", grade.Item("PEDIDO_GRUPO", 0).Value)
                 grade.CurrentCell = grade.Item("PEDIDO_NOME", 0)
-                RespondeMensagens(DialogResult.Yes, Sub() m_Pedido.ExcluirFromDatagrid(grade))
+                Using mensagens As New RespostaMensagens(DialogResult.Yes)
+                    m_Pedido.ExcluirFromDatagrid(grade)
+                End Using
             End Using
         End Using
 
@@ -143,11 +132,11 @@ Public Class PedidoTests
         Using janela As New Frm_pedido
             janela.Show()
             GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(janela, {EventArgs.Empty})
-            Dim grade As DataGridView = Membro(Of DataGridView)(janela, "DataGridView_Pedido")
+            Dim grade As DataGridView = SessaoTests.Controle(Of DataGridView)(janela, "DataGridView_Pedido")
 
             Assert.Equal(2, grade.RowCount)
-            Assert.Equal(Tr.FormatMoney(m_Pedido.GetValorTotalPedido(), False, 2), Membro(Of Label)(janela, "LBL_TOTAL_PEDIDO").Text)
-            Assert.True(Membro(Of LinkLabel)(janela, "LNK_ENVIAR_PEDIDO").Enabled)
+            Assert.Equal(Tr.FormatMoney(m_Pedido.GetValorTotalPedido(), False, 2), SessaoTests.Controle(Of Label)(janela, "LBL_TOTAL_PEDIDO").Text)
+            Assert.True(SessaoTests.Controle(Of LinkLabel)(janela, "LNK_ENVIAR_PEDIDO").Enabled)
             Assert.Equal(Color.LightCoral, grade.Item("PEDIDO_PRECO", 0).Style.ForeColor)
             Assert.NotEqual(Color.PaleGoldenrod, grade.Rows(0).DefaultCellStyle.BackColor)
             Assert.Equal(Color.PaleGoldenrod, grade.Rows(1).DefaultCellStyle.BackColor)
@@ -166,9 +155,9 @@ Public Class PedidoTests
         Using janela As New Frm_pedido
             janela.Show()
             GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(janela, {EventArgs.Empty})
-            Assert.True(Membro(Of Label)(janela, "LBL_INFO").Visible)
-            Assert.False(Membro(Of LinkLabel)(janela, "LNK_ENVIAR_PEDIDO").Enabled)
-            Assert.False(Membro(Of LinkLabel)(janela, "LNK_PEDIDO_REPR").Enabled)
+            Assert.True(SessaoTests.Controle(Of Label)(janela, "LBL_INFO").Visible)
+            Assert.False(SessaoTests.Controle(Of LinkLabel)(janela, "LNK_ENVIAR_PEDIDO").Enabled)
+            Assert.False(SessaoTests.Controle(Of LinkLabel)(janela, "LNK_PEDIDO_REPR").Enabled)
         End Using
     End Sub
 
@@ -246,14 +235,13 @@ Public Class PedidoTests
         WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", CType(ouvinte.LocalEndpoint, IPEndPoint).Port)
         ouvinte.Stop()
         Try
-            Dim empresa, representante As ClassPedido.RetornoEnvio
-            RespondeMensagens(DialogResult.OK, Sub() empresa = m_Pedido.EnviaPedidoWebEmpresa(False, "", ""))
-            RespondeMensagens(DialogResult.OK, Sub() representante = m_Pedido.EnviaPedidoWebRepresentante(False))
-
-            Assert.False(empresa.DeuCerto)
-            Assert.StartsWith("FALHA AO TRANSMITIR O PEDIDO", empresa.MensagemErro)
-            Assert.False(representante.DeuCerto)
-            Assert.StartsWith("Não foi possível enviar o pedido para o Representante", representante.MensagemErro)
+            Using mensagens As New RespostaMensagens
+                Assert.False(m_Pedido.EnviaPedidoWebEmpresa(False, "", "").DeuCerto)
+                Assert.False(m_Pedido.EnviaPedidoWebRepresentante(False).DeuCerto)
+                Assert.Equal(2, mensagens.Textos.Count)
+                Assert.StartsWith("FALHA AO TRANSMITIR O PEDIDO", mensagens.Textos(0))
+                Assert.StartsWith("Não foi possível enviar o pedido para o Representante", mensagens.Textos(1))
+            End Using
         Finally
             WebRequest.DefaultWebProxy = proxyPadrao
         End Try
@@ -277,18 +265,21 @@ Public Class PedidoTests
 
         Using janela As New frm_historico_pedidos
             janela.Show()
-            Dim pedidos As DataGridView = Membro(Of DataGridView)(janela, "DataGridViewTotais")
+            Dim pedidos As DataGridView = SessaoTests.Controle(Of DataGridView)(janela, "DataGridViewTotais")
             Assert.Equal(2, pedidos.RowCount)
             Assert.Equal("R", pedidos.Item("COLUNA_TIPO_DESTINO", 0).Value)
-            Assert.Equal(ClassDados.CarregaInformacoesItem("117").codigoItemUsuario, Membro(Of DataGridView)(janela, "DataGridView_Pedido").Item("PEDIDO_CODIGO", 0).Value)
+            Assert.Equal(ClassDados.CarregaInformacoesItem("117").codigoItemUsuario, SessaoTests.Controle(Of DataGridView)(janela, "DataGridView_Pedido").Item("PEDIDO_CODIGO", 0).Value)
 
             pedidos.CurrentCell = pedidos.Item("DATA_PED", 1)
             Dim chave As String = pedidos.Item("CHAVE_COTACAO", 1).Value.ToString()
-            Membro(Of ToolStripMenuItem)(janela, "ImprimirPedidoToolStripMenuItem").PerformClick()
+            Menu(janela, "ImprimirPedidoToolStripMenuItem").PerformClick()
             Assert.Contains(ClassDados.CarregaInformacoesItem("110").codigoItemUsuario, UltimoHtml())
 
             Dim enviados As Integer = Directory.GetFiles(PastaPedidos, "*_" & chave & "_empresa*").Length
-            RespondeMensagens(DialogResult.OK, Sub() Membro(Of ToolStripMenuItem)(janela, "ToolStripMenuItemReEnviarPedido").PerformClick())
+            Using mensagens As New RespostaMensagens
+                Menu(janela, "ToolStripMenuItemReEnviarPedido").PerformClick()
+                Assert.Equal({"PEDIDO RE-ENVIADO COM SUCESSO"}, mensagens.Textos)
+            End Using
             Assert.Equal(enviados + 1, Directory.GetFiles(PastaPedidos, "*_" & chave & "_empresa*").Length)
             Assert.Contains("<;>FRM<;>110<;>1<;>", RecebidoComChave(chave))
         End Using
