@@ -77,7 +77,7 @@ Partial Public Class ClassDados
             unidade = StrucItem.Unidade
             mva = Tr.TransformaString(StrucItem.PercMVA)
             multV = Tr.TransformaString(StrucItem.QuantidadeEmbalagemVenda)
-            If Module1.Cat.PodeMostrarPreco() Then
+            If Not Module1.Cat.PodeMostrarPreco() Then
                 pBruto = "Consulte"
                 pPromo = ""
             Else
@@ -615,7 +615,7 @@ Partial Public Class ClassDados
         row("BLOQ_PED") = ConverteBooleanToString(subItem.BloqPedido)
         row("MOTIVO_BLOQ_PED") = subItem.MotivoBloqueio
         row("COD_INTERNO") = codigoInterno
-        row("COMPONENTE") = subItem.TemListaFilhos
+        row("COMPONENTE") = Cat.GetListaFilhosFromRegistroPesquisa(subItem.Pesquisa).Count
         row("CHK_MOSTRA_ITEM") = True
 
         If subItem.TemListaFilhos Then

@@ -34,7 +34,7 @@ Partial Class Frm_comparar
 	''' that opened the search, and 0 means no result is waiting. Slots are numbered 1, 2, 3, 4, 6
 	''' and 7, with no case for 5.
 	''' </summary>
-	Private Sub Frm_comparar_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub Frm_comparar_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
 		If RESPOSTA > 0 Then
 			Select Case RESPOSTA
 				Case 1
@@ -70,13 +70,15 @@ Partial Class Frm_comparar
 												m_RefAcesso7, m_ImagemInformada7)
 					Sai_Item7()
 			End Select
+			' The result is taken once, so a later activation keeps what the user typed since.
+			RESPOSTA = 0
 		End If
 	End Sub
 	''' <summary>
 	''' Escape closes the form; keys pressed inside a child control reach this form's KeyUp only
 	''' when KeyPreview is True.
 	''' </summary>
-	Private Sub Frm_comparar_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+	Private Sub Frm_comparar_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyUp
 		If e.KeyCode = Keys.Escape Then
 			Me.Close()
 		End If
@@ -85,7 +87,7 @@ Partial Class Frm_comparar
 	''' <summary>
 	''' Formulario receives this form's name before anything else runs.
 	''' </summary>
-	Private Sub Frm_comparar_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub Frm_comparar_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
 		Formulario = Me.Name
 
 		' Versão do sistema
@@ -127,7 +129,7 @@ Partial Class Frm_comparar
 	''' <summary>
 	''' On first show, tab index 0 puts the cursor in slot 6 and any other tab in slot 1.
 	''' </summary>
-	Private Sub Frm_comparar_Shown(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub Frm_comparar_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 		If TabControl1.SelectedIndex = 0 Then
 			TXT_COD_ITEM6.Focus()
 		Else

@@ -222,6 +222,7 @@ Partial Friend NotInheritable Class Frm_comparar
                     ListView_Aplic1.Text = ""
 
                     LBL_GRUPO1.Text = ""
+                    LBL_COD_FABRICA_1.Text = ""
                     TXT_COD_ITEM1.Text = ""
                     LBL_N_ITEM1.Text = ""
                     LBL_UNID1.Text = ""
@@ -238,6 +239,7 @@ Partial Friend NotInheritable Class Frm_comparar
                     ListView_Aplic2.Text = ""
 
                     LBL_GRUPO2.Text = ""
+                    LBL_COD_FABRICA_2.Text = ""
                     TXT_COD_ITEM2.Text = ""
                     LBL_N_ITEM2.Text = ""
                     LBL_UNID2.Text = ""
@@ -249,11 +251,12 @@ Partial Friend NotInheritable Class Frm_comparar
 
                 Case 3    'COD ITEM 3
 
-                    PictureBox9.Image = Nothing
+                    PictureBox12.Image = Nothing
                     LimpaDataSource(DataGridView_Equiv3)
                     ListView_Aplic3.Text = ""
 
                     LBL_GRUPO3.Text = ""
+                    LBL_COD_FABRICA_3.Text = ""
                     TXT_COD_ITEM3.Text = ""
                     LBL_N_ITEM3.Text = ""
                     LBL_UNID3.Text = ""
@@ -265,11 +268,12 @@ Partial Friend NotInheritable Class Frm_comparar
 
                 Case 4    'COD ITEM 4
 
-                    PictureBox12.Image = Nothing
+                    PictureBox9.Image = Nothing
                     LimpaDataSource(DataGridView_Equiv4)
                     ListView_Aplic4.Text = ""
 
                     LBL_GRUPO4.Text = ""
+                    LBL_COD_FABRICA_4.Text = ""
                     TXT_COD_ITEM4.Text = ""
                     LBL_N_ITEM4.Text = ""
                     LBL_UNID4.Text = ""
@@ -286,6 +290,7 @@ Partial Friend NotInheritable Class Frm_comparar
                     ListView_Aplic6.Text = ""
 
                     LBL_GRUPO6.Text = ""
+                    LBL_COD_FABRICA_6.Text = ""
                     TXT_COD_ITEM6.Text = ""
                     LBL_N_ITEM6.Text = ""
                     LBL_UNID6.Text = ""
@@ -302,6 +307,7 @@ Partial Friend NotInheritable Class Frm_comparar
                     ListView_Aplic7.Text = ""
 
                     LBL_GRUPO7.Text = ""
+                    LBL_COD_FABRICA_7.Text = ""
                     TXT_COD_ITEM7.Text = ""
                     LBL_N_ITEM7.Text = ""
                     LBL_UNID7.Text = ""

@@ -320,8 +320,9 @@ Public Class Frm_componente
     Private Sub TXT_QTD_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_QTD.ValueChanged
         CalculaTotal()
         ' "LBL_GRUPO" is the designer text, so quantities are not pushed to the order until a
-        ' component's details have been shown.
-        If LBL_GRUPO.Text = "LBL_GRUPO" Then Exit Sub
+        ' component's details have been shown. The designer sets the quantity before that text,
+        ' while no component is loaded yet.
+        If String.IsNullOrEmpty(m_codigoItem) OrElse LBL_GRUPO.Text = "LBL_GRUPO" Then Exit Sub
 
         Engine.AtuatizaItemPedido2(Tr.TransformaInteger(TXT_QTD.Value.ToString), LBL_GRUPO.Text, m_codigoItem)
 

@@ -489,13 +489,17 @@ Friend NotInheritable Class Frm_pedido
         Else
             Dim myProcess As System.Diagnostics.ProcessStartInfo
             ' This builds a skype: URI for a chat, for example "skype:name?chat". If no handler
-            ' starts, the same URI is passed to iexplore.exe, which is outside the Try.
+            ' starts, the same URI is passed to iexplore.exe; if that fails too, it is logged.
             Dim Caminho As String = "skype:" & LBL_SKYPE.Text & "?chat"
             myProcess = New System.Diagnostics.ProcessStartInfo(Caminho)
             Try
                 System.Diagnostics.Process.Start(myProcess)
             Catch ex As Exception
-                System.Diagnostics.Process.Start("iexplore.exe", myProcess.FileName)
+                Try
+                    System.Diagnostics.Process.Start("iexplore.exe", myProcess.FileName)
+                Catch ex2 As Exception
+                    Cat.GravaMensagemLogCataloto("AcionaSkype -> " & ex2.Message)
+                End Try
             End Try
         End If
     End Sub
