@@ -232,9 +232,10 @@ Public Class ClassEngine
 
     Public Sub AtuatizaItemPedido2(ByVal quantidade As Integer, ByVal auxGrupo As String, auxCodigo As String)
 
-        ' A quantity of zero removes the item from the order instead of adding it.
+        ' A quantity of zero removes the item from the order instead of adding it. Both use the
+        ' item's own group, since auxGrupo may hold the line shown in its place.
         If quantidade = 0 Then
-            m_Pedido.RemoveItem(auxGrupo, auxCodigo)
+            m_Pedido.RemoveItem(ClassDados.CarregaInformacoesItem(auxCodigo).Detalhes.Grupo, auxCodigo)
             Exit Sub
         End If
 

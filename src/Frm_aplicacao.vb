@@ -452,7 +452,12 @@ Friend Class Frm_aplicacao
 
         qtd_pedido = Tr.TransformaInteger(Me.TXT_QTD.Value.ToString)
 
-        m_Pedido.AddItem(resultCarrega.Detalhes.Grupo, codigoItem, qtd_pedido, resultCarrega.Detalhes.RefAcesso, True)
+        ' Zero removes the item from the order instead of adding it, as in the other item windows.
+        If qtd_pedido = 0 Then
+            m_Pedido.RemoveItem(resultCarrega.Detalhes.Grupo, codigoItem)
+        Else
+            m_Pedido.AddItem(resultCarrega.Detalhes.Grupo, codigoItem, qtd_pedido, resultCarrega.Detalhes.RefAcesso, True)
+        End If
         Me.Close()
 
     End Sub

@@ -154,7 +154,9 @@ Public Class Frm_componente
         ' The step is the sales packaging unit, which AddItem and the +/- buttons rely on.
         TXT_QTD.Increment = Tr.TransformaCurrency(resultado.embalagemVenda)
 
-        If String.IsNullOrEmpty(resultado.precoPromocao) OrElse resultado.precoPromocao = "0" OrElse precoConsulte Then
+        ' As in the other item windows, a promotional price above the unit price is dropped.
+        If String.IsNullOrEmpty(resultado.precoPromocao) OrElse resultado.precoPromocao = "0" OrElse precoConsulte _
+           OrElse Tr.TransformaCurrency(preco) < Tr.TransformaCurrency(resultado.precoPromocao) Then
             LabelPromocao.Visible = False
             LBL_PROMOCAO.Text = ""
         Else
