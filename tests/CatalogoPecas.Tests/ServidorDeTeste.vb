@@ -8,19 +8,21 @@ Imports CatalogoPecas.Servidor
 ''' </summary>
 Friend Module ServidorDeTeste
 
-    Public Const Porta As Integer = 18089
+    ''' <summary>The port of the http_proxy that testar.sh sets (18089 unless PORTA_TESTES says otherwise).</summary>
+    Public ReadOnly Porta As Integer = New Uri(If(Environment.GetEnvironmentVariable("http_proxy"), "http://127.0.0.1:18089")).Port
     Public Const Empresa As String = "VALVAFEN"
     Public ReadOnly PastaDados As String = Path.Combine(Path.GetTempPath(), "catalogo-testes-" & Process.GetCurrentProcess().Id, "dados")
     Public ReadOnly PastaRecebidos As String = Path.Combine(Path.GetTempPath(), "catalogo-testes-" & Process.GetCurrentProcess().Id, "recebidos")
     Private m_Servidor As Threading.Thread
 
     ''' <summary>
-    ''' Copies the sample (once) and installs its files in the program folder.
+    ''' Copies the sample (once) and installs the files of a distributor (VALVAFEN unless named) in the
+    ''' program folder.
     ''' </summary>
-    Public Sub InstalaCatalogo()
+    Public Sub InstalaCatalogo(Optional empresaInstalada As String = Empresa)
         If Not Directory.Exists(PastaDados) Then CopiaPasta(Path.Combine(Tr.GetPath(), "..", "..", "..", "..", "..", "stubs", "dados"), PastaDados)
         Dim publicacao As New Publicacao(PastaDados)
-        publicacao.Instala(Tr.GetPath(), Empresa)
+        publicacao.Instala(Tr.GetPath(), empresaInstalada)
     End Sub
 
     ''' <summary>
