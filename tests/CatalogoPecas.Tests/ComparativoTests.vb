@@ -25,13 +25,13 @@ Public Class ComparativoTests
     End Sub
 
     Private Sub Digita(slot As Integer, codigo As String)
-        Dim caixa = Controle(Of TextBox)(frm, "TXT_COD_ITEM" & slot)
+        Dim caixa = SessaoTests.Controle(Of TextBox)(frm, "TXT_COD_ITEM" & slot)
         caixa.Text = codigo
         Dispara(caixa, "OnLeave", EventArgs.Empty)
     End Sub
 
     Private Function Texto(nome As String) As String
-        Return Controle(Of Control)(frm, nome).Text
+        Return SessaoTests.Controle(Of Control)(frm, nome).Text
     End Function
 
     <Fact>
@@ -50,27 +50,27 @@ Public Class ComparativoTests
         ' An unknown code leaves the slot empty and shows the picture of a missing photo.
         Digita(1, "999")
         Assert.Equal("", Texto("LBL_N_ITEM1"))
-        Assert.Same(Imagem.ImagemNaoDisponivel, Controle(Of PictureBox)(frm, "PictureBox3").Image)
+        Assert.Same(Imagem.ImagemNaoDisponivel, SessaoTests.Controle(Of PictureBox)(frm, "PictureBox3").Image)
     End Sub
 
     <Fact>
     Public Sub Comparar_F4LimpaSoOSlotEAFotoDele()
         Digita(3, "123")
         Digita(4, "117")
-        Dispara(Controle(Of TextBox)(frm, "TXT_COD_ITEM3"), "OnKeyDown", New KeyEventArgs(Keys.F4))
+        Dispara(SessaoTests.Controle(Of TextBox)(frm, "TXT_COD_ITEM3"), "OnKeyDown", New KeyEventArgs(Keys.F4))
 
         Assert.Equal("", Texto("TXT_COD_ITEM3"))
         Assert.Equal("", Texto("LBL_N_ITEM3"))
         Assert.Equal("", Texto("LBL_COD_FABRICA_3"))
-        Assert.Null(Controle(Of PictureBox)(frm, "PictureBox12").Image)
-        Assert.NotNull(Controle(Of PictureBox)(frm, "PictureBox9").Image)
+        Assert.Null(SessaoTests.Controle(Of PictureBox)(frm, "PictureBox12").Image)
+        Assert.NotNull(SessaoTests.Controle(Of PictureBox)(frm, "PictureBox9").Image)
         Assert.Equal("VELA DE IGNICAO FIAT FIRE 1.0/1.4 8V", Texto("LBL_N_ITEM4"))
     End Sub
 
     <Fact>
     Public Sub Comparar_F7F8TrocamAbaEEscFecha()
-        Dim abas = Controle(Of TabControl)(frm, "TabControl1")
-        Dim menu = DirectCast(Controle(Of MenuStrip)(frm, "MainMenu1").Items("arquivo"), ToolStripMenuItem).DropDownItems
+        Dim abas = SessaoTests.Controle(Of TabControl)(frm, "TabControl1")
+        Dim menu = DirectCast(SessaoTests.Controle(Of MenuStrip)(frm, "MainMenu1").Items("arquivo"), ToolStripMenuItem).DropDownItems
 
         menu("avanca").PerformClick()
         Assert.Equal(1, abas.SelectedIndex)

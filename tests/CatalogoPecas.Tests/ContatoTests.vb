@@ -48,7 +48,7 @@ Public Class ContatoTests
     <Fact>
     Public Sub Skype_AbreAConversaOuSegueSemHandler()
         Dim frm As New Frm_pedido
-        Dim skype = Controle(Of Windows.Forms.Label)(frm, "LBL_SKYPE")
+        Dim skype = SessaoTests.Controle(Of Windows.Forms.Label)(frm, "LBL_SKYPE")
         skype.Text = "carlos.valvafen"
         Assert.True(Abriu("skype:carlos.valvafen?chat", Sub() Dispara(skype, "OnClick", EventArgs.Empty)))
         ' With no handler for the address the click is logged and the program goes on.

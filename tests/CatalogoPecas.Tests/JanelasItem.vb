@@ -5,7 +5,7 @@ Imports System.Windows.Forms
 ''' <summary>
 ''' What the item windows find when the program reaches them: the sample catalogue loaded as the
 ''' splash screen loads it, the photo folders, client 1001 of the sample logged in with prices shown
-''' and an empty order. Also how a test reaches a window's controls and raises their events.
+''' and an empty order. Also how a test raises the events of a window's controls.
 ''' </summary>
 Friend Module JanelasItem
 
@@ -24,13 +24,6 @@ Friend Module JanelasItem
         File.Delete(Path.Combine(Tr.GetPath(), ArquivoPedido))
         m_Pedido = New ClassPedido
     End Sub
-
-    ''' <summary>
-    ''' A control of a window, found by its designer name.
-    ''' </summary>
-    Public Function Controle(Of T As Control)(janela As Control, nome As String) As T
-        Return DirectCast(janela.Controls.Find(nome, True)(0), T)
-    End Function
 
     ''' <summary>
     ''' Raises an event of a control as Windows Forms raises it on a click, a key or a change of

@@ -20,14 +20,14 @@ Public Class JanelasItemTests
         Dim frm = MyProject.Forms.Frm_aplicacao
 
         Assert.Equal("LV - FM-PH5548", frm.Text)
-        Assert.Contains("FIAT SIENA 1.4 2008/2016", Controle(Of RichTextBox)(frm, "LBL_APLIC").Text)
-        Assert.Equal("FM-PH5548E", Controle(Of DataGridView)(frm, "DataGridView_Equiv").Rows(0).Cells("EQUIV_COD_USER").Value)
-        Assert.Equal(2, Controle(Of ListView)(frm, "ListView_Originais").Items.Count)
-        Assert.True(Controle(Of RadioButton)(frm, "OPT_FOTO2").Enabled)
-        Assert.False(Controle(Of RadioButton)(frm, "OPT_FOTO3").Enabled)
+        Assert.Contains("FIAT SIENA 1.4 2008/2016", SessaoTests.Controle(Of RichTextBox)(frm, "LBL_APLIC").Text)
+        Assert.Equal("FM-PH5548E", SessaoTests.Controle(Of DataGridView)(frm, "DataGridView_Equiv").Rows(0).Cells("EQUIV_COD_USER").Value)
+        Assert.Equal(2, SessaoTests.Controle(Of ListView)(frm, "ListView_Originais").Items.Count)
+        Assert.True(SessaoTests.Controle(Of RadioButton)(frm, "OPT_FOTO2").Enabled)
+        Assert.False(SessaoTests.Controle(Of RadioButton)(frm, "OPT_FOTO3").Enabled)
 
         Engine.MostraAplicacao("115")
-        Assert.Equal("ITEM BLOQUEADO PARA COMPRA! PRODUTO FORA DE LINHA", Controle(Of Label)(frm, "LBL_MOTIVO_BLOQUEIO").Text)
+        Assert.Equal("ITEM BLOQUEADO PARA COMPRA! PRODUTO FORA DE LINHA", SessaoTests.Controle(Of Label)(frm, "LBL_MOTIVO_BLOQUEIO").Text)
         frm.Close()
     End Sub
 
@@ -35,7 +35,7 @@ Public Class JanelasItemTests
     Public Sub Detalhes_QuantidadeZeroTiraOItemDoPedido()
         Engine.MostraAplicacao("101")
         Dim frm = MyProject.Forms.Frm_aplicacao
-        Dim quantidade = Controle(Of NumericUpDown)(frm, "TXT_QTD")
+        Dim quantidade = SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD")
 
         quantidade.Value = 2
         Assert.Equal(2, m_Pedido.GetQuantidadePedido("101"))
@@ -52,17 +52,17 @@ Public Class JanelasItemTests
         Dim frm As New frm_imagem
         frm.Show()
         frm.CarregaItem("123")
-        Dim abas = Controle(Of TabControl)(frm, "TabControl1")
+        Dim abas = SessaoTests.Controle(Of TabControl)(frm, "TabControl1")
 
         Dispara(frm, "OnKeyUp", New KeyEventArgs(Keys.F8))
         Assert.Equal(1, abas.SelectedIndex)
-        Assert.Same(Imagem.ImagemNaoDisponivel, Controle(Of PictureBox)(frm, "PictureBox2").Image)
+        Assert.Same(Imagem.ImagemNaoDisponivel, SessaoTests.Controle(Of PictureBox)(frm, "PictureBox2").Image)
         abas.SelectedIndex = 2
-        Assert.NotSame(Imagem.ImagemNaoDisponivel, Controle(Of PictureBox)(frm, "PictureBox3").Image)
+        Assert.NotSame(Imagem.ImagemNaoDisponivel, SessaoTests.Controle(Of PictureBox)(frm, "PictureBox3").Image)
         Dispara(frm, "OnKeyUp", New KeyEventArgs(Keys.F7))
         Assert.Equal(0, abas.SelectedIndex)
 
-        Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 3
+        SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 3
         Assert.Equal(3, m_Pedido.GetQuantidadePedido("123"))
         frm.Close()
     End Sub
@@ -72,12 +72,12 @@ Public Class JanelasItemTests
         Dim frm = MyProject.Forms.Frm_componente
         frm.Show()
         frm.RecebeItem("108")
-        Dim grade = Controle(Of DataGridView)(frm, "DataGridViewComponentes")
+        Dim grade = SessaoTests.Controle(Of DataGridView)(frm, "DataGridViewComponentes")
 
         ' Opening the window puts nothing in the order.
         Assert.Equal(0, m_Pedido.Count)
         Assert.Equal({"101", "109", "104"}, grade.Rows.Cast(Of DataGridViewRow).Select(Function(l) l.Cells("CODIGO_INTERNO").Value.ToString))
-        Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 2
+        SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 2
         Assert.Equal(2, m_Pedido.GetQuantidadePedido("101"))
         frm.Close()
     End Sub
@@ -89,10 +89,10 @@ Public Class JanelasItemTests
         Dim frm = MyProject.Forms.Frm_componente
         frm.Show()
         frm.RecebeItem("108")
-        Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 2
+        SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 2
 
-        Assert.Equal("", Controle(Of Label)(frm, "LBL_PROMOCAO").Text)
-        Assert.Equal(2 * Tr.TransformaCurrency(Controle(Of Label)(frm, "LBL_PRECO").Text), Tr.TransformaCurrency(Controle(Of Label)(frm, "LBL_TOTAL").Text))
+        Assert.Equal("", SessaoTests.Controle(Of Label)(frm, "LBL_PROMOCAO").Text)
+        Assert.Equal(2 * Tr.TransformaCurrency(SessaoTests.Controle(Of Label)(frm, "LBL_PRECO").Text), Tr.TransformaCurrency(SessaoTests.Controle(Of Label)(frm, "LBL_TOTAL").Text))
         frm.Close()
     End Sub
 

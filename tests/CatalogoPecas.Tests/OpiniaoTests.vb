@@ -21,16 +21,16 @@ Public Class OpiniaoTests
         Dim frm = MyProject.Forms.Frm_opiniao
         frm.Show()
         frm.RecebeItem("101")
-        Dispara(Controle(Of PictureBox)(frm, "PictureBox4"), "OnClick", EventArgs.Empty)
-        Controle(Of TextBox)(frm, "TXT_OPINIAO").Text = "Bom filtro"
-        Controle(Of Button)(frm, "BT_ENVIAR").PerformClick()
+        Dispara(SessaoTests.Controle(Of PictureBox)(frm, "PictureBox4"), "OnClick", EventArgs.Empty)
+        SessaoTests.Controle(Of TextBox)(frm, "TXT_OPINIAO").Text = "Bom filtro"
+        SessaoTests.Controle(Of Button)(frm, "BT_ENVIAR").PerformClick()
 
         Assert.Contains("101<@><+>1001<;>4<;>Bom filtro", File.ReadAllText(Path.Combine(Tr.GetPath(), ArquivoVotosTemp)))
         frm = MyProject.Forms.Frm_opiniao
         frm.Show()
         frm.RecebeItem("101")
-        Assert.Equal("Sua Classificação", Controle(Of Label)(frm, "LBL_CLASSIFICAR").Text)
-        Dim opinioes = Controle(Of DataGridView)(frm, "DataGridViewOpinioes")
+        Assert.Equal("Sua Classificação", SessaoTests.Controle(Of Label)(frm, "LBL_CLASSIFICAR").Text)
+        Dim opinioes = SessaoTests.Controle(Of DataGridView)(frm, "DataGridViewOpinioes")
         Assert.Equal("Bom filtro", opinioes.Rows(0).Cells("OPINIAO").Value)
         Assert.Equal(1, Engine.GetNumeroTotalVotos("101"))
         frm.Close()
