@@ -154,7 +154,9 @@ Public Class Frm_componente
         ' The step is the sales packaging unit, which AddItem and the +/- buttons rely on.
         TXT_QTD.Increment = Tr.TransformaCurrency(resultado.embalagemVenda)
 
-        If String.IsNullOrEmpty(resultado.precoPromocao) OrElse resultado.precoPromocao = "0" OrElse precoConsulte Then
+        ' As in the other item windows, a promotional price above the unit price is dropped.
+        If String.IsNullOrEmpty(resultado.precoPromocao) OrElse resultado.precoPromocao = "0" OrElse precoConsulte _
+           OrElse Tr.TransformaCurrency(preco) < Tr.TransformaCurrency(resultado.precoPromocao) Then
             LabelPromocao.Visible = False
             LBL_PROMOCAO.Text = ""
         Else
@@ -320,8 +322,9 @@ Public Class Frm_componente
     Private Sub TXT_QTD_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TXT_QTD.ValueChanged
         CalculaTotal()
         ' "LBL_GRUPO" is the designer text, so quantities are not pushed to the order until a
-        ' component's details have been shown.
-        If LBL_GRUPO.Text = "LBL_GRUPO" Then Exit Sub
+        ' component's details have been shown. The designer sets the quantity before that text,
+        ' while no component is loaded yet.
+        If String.IsNullOrEmpty(m_codigoItem) OrElse LBL_GRUPO.Text = "LBL_GRUPO" Then Exit Sub
 
         Engine.AtuatizaItemPedido2(Tr.TransformaInteger(TXT_QTD.Value.ToString), LBL_GRUPO.Text, m_codigoItem)
 
