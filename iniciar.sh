@@ -2,8 +2,9 @@
 # Starts the program as its users run it, against the stand-in server of stubs/: builds it, installs the
 # sample catalogue in the program folder (as the installer would), starts the stand-in on 127.0.0.1 and
 # the program with http_proxy pointing at it, so every request stays on this machine. Without a display
-# the program runs under xvfb-run (with openbox as window manager when it is installed). PORTA chooses the stand-in's port (default 8765), EMPRESA the sample
-# distributor installed (default VALVAFEN; DIFERENCIAL asks for the second password).
+# the program runs under xvfb-run (with openbox as window manager when it is installed). PORTA chooses
+# the stand-in's port (default 8765), EMPRESA the sample distributor installed (default VALVAFEN;
+# DIFERENCIAL asks for the second password).
 set -eu
 cd "$(dirname "$0")"
 PORTA=${PORTA:-8765}
