@@ -522,9 +522,21 @@ Public Class CatalogoClass
         End Try
     End Sub
 
+    ''' <summary>
+    ''' After a login: refreshes the group file (client list) and reloads what the splash screen loads
+    ''' for the client, so the representative, televendas, titles and cluster markup are the new
+    ''' client's.
+    ''' </summary>
     Public Sub ThreadAtualizaUsuariosForcado()
         Try
             ClassDados.AtualizaGrupo(Nothing, Nothing, True)
+            ClassDados.CarregaVendedores()
+            Televendas = New StructRepresentanteTelevendas
+            ClassDados.CarregaTelevendas()
+            ListaTitulos.Clear()
+            ClassDados.CarregaTitulos()
+            Cliente.PercentualAdicionalSobrePreco = 0
+            ClassDados.CarregaTabelaCluster()
         Catch ex As Exception
             GravaMensagemLogCataloto("ThreadAtualizaUsuariosForcado -> " & ex.Message)
         End Try

@@ -17,10 +17,13 @@ Friend Module ServidorDeTeste
 
     ''' <summary>
     ''' Copies the sample (once) and installs the files of a distributor (VALVAFEN unless named) in the
-    ''' program folder.
+    ''' program folder; files a branch login downloaded earlier (branch info, per-branch items) are removed.
     ''' </summary>
     Public Sub InstalaCatalogo(Optional empresaInstalada As String = Empresa)
         If Not Directory.Exists(PastaDados) Then CopiaPasta(Path.Combine(Tr.GetPath(), "..", "..", "..", "..", "..", "stubs", "dados"), PastaDados)
+        For Each baixado As String In Directory.GetFiles(Tr.GetPath(), "Catalogo*_*.dll").Concat({Cat.GetCaminhoArquivoInformacoesFilial()})
+            File.Delete(baixado)
+        Next
         Dim publicacao As New Publicacao(PastaDados)
         publicacao.Instala(Tr.GetPath(), empresaInstalada)
     End Sub

@@ -71,6 +71,20 @@ Public Class SessaoTests
         End Using
     End Sub
 
+    ''' <summary>J2: after a change of client, the representative, titles and cluster markup are the new client's.</summary>
+    <Fact>
+    Public Sub Login_TrocaDeClienteRecarregaRepresentanteTitulosEMarkup()
+        For Each login As String() In {New String() {"1001", "ABC123", "10", "5", "2"}, New String() {"1002", "PECA22", "11", "2", "1"}, New String() {"1004", "FREIO4", "10", "0", "0"}}
+            Using mensagens As New RespostaMensagens, formulario As Frm_idu = AbreLogin(login(0), login(1))
+                Controle(Of Button)(formulario, "OK_Button").PerformClick()
+                ThreadAtualizaForcado.Join()
+            End Using
+            Assert.Equal(login(2), Representante.Codigo)
+            Assert.Equal(CDec(login(3)), Cliente.PercentualAdicionalSobrePreco)
+            Assert.Equal(CInt(login(4)), ListaTitulos.Count)
+        Next
+    End Sub
+
     ''' <summary>J2: changing the client with an open order of another asks first; No keeps order and login.</summary>
     <Fact>
     Public Sub Login_PedidoEmAndamentoDeOutroClienteAvisa()
