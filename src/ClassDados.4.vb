@@ -128,8 +128,9 @@ Partial Public Class ClassDados
         End Try
 
 
-        ' This runs whatever the login result was, unless the early return above was taken.
-        If String.IsNullOrWhiteSpace(SIGLA_FILIAL) Then
+        ' This runs while the branch is unknown, whatever the login result was, and after every
+        ' valid login, so a new user gets their own branch. The early return above skips it.
+        If String.IsNullOrWhiteSpace(SIGLA_FILIAL) OrElse ValidaLogin Then
             CarregaId_Cli()
             CarregaSigla_Filial()
             SalvaLocalCatalogo()
@@ -518,8 +519,8 @@ Partial Public Class ClassDados
 
                 ' The open invoices for the customer are stored Base64-encoded and compressed.
                 Dim titulosDescompactados As String = DescompactaBase64(titulos)
-                titulos = Nothing
                 Dim camposBoleto = MontaStructCamposBoleto(titulosDescompactados, titulos)
+                titulos = Nothing
                 titulosDescompactados = Nothing
 
 

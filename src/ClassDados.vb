@@ -77,7 +77,7 @@ Partial Public Class ClassDados
             unidade = StrucItem.Unidade
             mva = Tr.TransformaString(StrucItem.PercMVA)
             multV = Tr.TransformaString(StrucItem.QuantidadeEmbalagemVenda)
-            If Module1.Cat.PodeMostrarPreco() Then
+            If Not Module1.Cat.PodeMostrarPreco() Then
                 pBruto = "Consulte"
                 pPromo = ""
             Else

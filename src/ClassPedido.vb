@@ -585,13 +585,18 @@ Public Class ClassPedido
     Public Sub AbreLinkBrowser(ByVal link As String)
 
         ' UseShellExecute lets the shell open the file or link with its default program. If that
-        ' throws, iexplore.exe is started with the same path.
+        ' throws, iexplore.exe is started with the same path; where neither opens it, the path is
+        ' logged.
         Dim startInfo As New ProcessStartInfo(link)
         startInfo.UseShellExecute = True
         Try
             Process.Start(startInfo)
         Catch ex As Exception
-            Process.Start("iexplore.exe", startInfo.FileName)
+            Try
+                Process.Start("iexplore.exe", startInfo.FileName)
+            Catch ex2 As Exception
+                Cat.GravaMensagemLogCataloto("AbreLinkBrowser " & link & " -> " & ex2.Message)
+            End Try
         End Try
 
     End Sub
@@ -639,7 +644,9 @@ Public Class ClassPedido
         If dataGridView.Columns.Contains("GRUPO") Then  'Busca Por Produto
             Grupo = dataGridView.Item("GRUPO", linhaAtual).Value.ToString
         Else
-            Grupo = dataGridView.Item("PEDIDO_GRUPO", linhaAtual).Value.ToString
+            ' PEDIDO_GRUPO shows the line when MostraLinhaNoLugarDoGrupo is on; the cart is keyed
+            ' by the item's group.
+            Grupo = ClassDados.GetStructItem(dataGridView.Item("PEDIDO_COD_INTERNO", linhaAtual).Value.ToString).Grupo
         End If
 
         Dim Cod_Interno As String
@@ -1171,11 +1178,15 @@ Public Class ClassPedido
             Return New RetornoEnvio With {.DeuCerto = False, .MensagemErro = msg}
         End Try
 
-        ChavePedidoAtual = GeraNumeroPedido()
+        ' As on the representative path, a re-send leaves the cart and history as they are, and
+        ' the history gets the key that was sent before the key is renewed.
+        If Not ehReenvio Then
+            Dim ok As Boolean = ColocaPedidoHistorico(MyDestinoPedido.Empresa, siglaFilialDestino)
+            If Not ok Then
+                FgMsgBoxVB("FALHA AO COLOCAR O PEDIDO NO HISTÓRICO", "Atenção")
+            End If
 
-        Dim ok As Boolean = ColocaPedidoHistorico(MyDestinoPedido.Empresa, siglaFilialDestino)
-        If Not ok Then
-            FgMsgBoxVB("FALHA AO COLOCAR O PEDIDO NO HISTÓRICO", "Atenção")
+            ChavePedidoAtual = GeraNumeroPedido()
         End If
 
         Return New RetornoEnvio With {.DeuCerto = True}

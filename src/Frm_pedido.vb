@@ -105,9 +105,10 @@ Friend NotInheritable Class Frm_pedido
             Dim Saldo As String = DataGridView_Pedido.Item("PEDIDO_SALDO", i).Value.ToString
             Dim Qtd As String = DataGridView_Pedido.Item("QUANTIDADE", i).Value.ToString
             ' A row whose quantity exceeds stock gets PaleGoldenrod, the same colour as the
-            ' LEGENDA_SALDO_INSUFICIENTE legend.
+            ' LEGENDA_SALDO_INSUFICIENTE legend. The row gets a style of its own, as Mono lets the rows
+            ' share the row template's style, which would colour every row.
             If (DestacaSaldoInsuficiente = True AndAlso Tr.TransformaCurrency(Qtd) > Tr.TransformaCurrency(Saldo)) Then
-                DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle.BackColor() = Color.PaleGoldenrod
+                DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle = New DataGridViewCellStyle(DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle) With {.BackColor = Color.PaleGoldenrod}
                 TemSaldoInsuficiente = True
             End If
 
@@ -489,13 +490,17 @@ Friend NotInheritable Class Frm_pedido
         Else
             Dim myProcess As System.Diagnostics.ProcessStartInfo
             ' This builds a skype: URI for a chat, for example "skype:name?chat". If no handler
-            ' starts, the same URI is passed to iexplore.exe, which is outside the Try.
+            ' starts, the same URI is passed to iexplore.exe; if that fails too, it is logged.
             Dim Caminho As String = "skype:" & LBL_SKYPE.Text & "?chat"
             myProcess = New System.Diagnostics.ProcessStartInfo(Caminho)
             Try
                 System.Diagnostics.Process.Start(myProcess)
             Catch ex As Exception
-                System.Diagnostics.Process.Start("iexplore.exe", myProcess.FileName)
+                Try
+                    System.Diagnostics.Process.Start("iexplore.exe", myProcess.FileName)
+                Catch ex2 As Exception
+                    Cat.GravaMensagemLogCataloto("AcionaSkype -> " & ex2.Message)
+                End Try
             End Try
         End If
     End Sub
