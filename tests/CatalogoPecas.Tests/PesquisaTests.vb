@@ -12,11 +12,20 @@ Imports Xunit
 Public Class PesquisaTests
 
     Public Sub New()
+        ' Frm_geral's grid saves column widths under the entry assembly's name; the runner's test
+        ' domain has none until one runs in it: the stand-in's, which only prints its usage.
+        If Assembly.GetEntryAssembly() Is Nothing Then
+            Dim saidaDeErros As IO.TextWriter = Console.Error
+            Console.SetError(IO.TextWriter.Null)
+            AppDomain.CurrentDomain.ExecuteAssembly(GetType(Servidor.Publicacao).Assembly.Location)
+            Console.SetError(saidaDeErros)
+        End If
         ServidorDeTeste.IniciaServidor()
         Tr.DefineCultura()
         ClassDados.CarregaId_Cli()
         OpcaoCodigoUsuario = MyOpcaoCodigo.CodigoFabricante
         ClassDados.CarregaListaItens("")
+        ClassDados.CarregaLinhas()
         Assert.True(ClassDados.ValidaLogin("1001", "ABC123"))
         m_tipoPreco = MyPreco.ValorBruto
         OpcaoOrdenacao = MyOpcaoOrdenacao.Descricao
@@ -57,6 +66,35 @@ Public Class PesquisaTests
         Return lista.Items.Cast(Of ListViewItem).Select(Function(i) CInt(i.ImageKey)).ToArray()
     End Function
 
+    Private Shared Function Menu(menus As ToolStrip, nome As String) As ToolStripMenuItem
+        Return Menu(menus.Items, nome)
+    End Function
+
+    Private Shared Function Menu(itens As ToolStripItemCollection, nome As String) As ToolStripMenuItem
+        For Each item In itens.OfType(Of ToolStripMenuItem)
+            If item.Name = nome Then Return item
+            Dim achado = Menu(item.DropDownItems, nome)
+            If achado IsNot Nothing Then Return achado
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' The main window with its group filter filled as its Load fills it (Load itself runs the splash).
+    ''' </summary>
+    Private Shared Function JanelaPrincipal() As Frm_geral
+        Dim geral As New Frm_geral
+        Dim grupo = SessaoTests.Controle(Of ComboBox)(geral, "CB_GRUPO")
+        grupo.BindingContext = New BindingContext
+        grupo.DataSource = ClassDados.CreateDataSource_Grupos()
+        grupo.Text = ""
+        Return geral
+    End Function
+
+    Private Shared Sub Executa(geral As Frm_geral, rotina As String, ParamArray argumentos() As Object)
+        GetType(Frm_geral).GetMethod(rotina, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(geral, argumentos)
+    End Sub
+
     <Fact>
     Public Sub J5_PesquisaPorDescricaoELinha_ComPrecoConformeOLogin()
         ' VALVAFEN shows lines instead of groups, so the group filter holds a line code.
@@ -93,6 +131,21 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
+    Public Sub J8_MiniaturasEMistoPeloMenuExibir()
+        Using geral = JanelaPrincipal()
+            Dim lateral = SessaoTests.Controle(Of SplitContainer)(geral, "SplitContainer_BarraLateral")
+            Menu(geral.MainMenuStrip, "MiniaturasToolStripMenuItem1").PerformClick()
+            Assert.True(SessaoTests.Controle(Of RadioButton)(geral, "OPT_FOTO").Checked)
+            Assert.True(lateral.Panel2Collapsed)
+            Assert.Equal(38, SessaoTests.Controle(Of ListView)(geral, "ListView_Imagens").Items.Count)
+            Menu(geral.MainMenuStrip, "Menu_Misto").PerformClick()
+            Assert.True(SessaoTests.Controle(Of RadioButton)(geral, "OPT_MISTO").Checked)
+            Assert.False(lateral.Panel2Collapsed)
+            Assert.Equal(38, SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta").RowCount)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J9_PainelLateralDoItem()
         Assert.Contains("FIAT STRADA 1.4 2005/2020", ClassDados.MontaAplicacoesNew("101"))
         Dim equivalentes As New DataGridView With {.BindingContext = New BindingContext, .AllowUserToAddRows = False}
@@ -105,12 +158,60 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
+    Public Sub J11_VoltarRestauraOFiltroDeGrupoDaPesquisa()
+        Using geral = JanelaPrincipal()
+            Dim grupo = SessaoTests.Controle(Of ComboBox)(geral, "CB_GRUPO")
+            Dim descricao = SessaoTests.Controle(Of TextBox)(geral, "TXT_PESQUISA")
+            grupo.SelectedValue = "LV"
+            descricao.Text = "FILTRO OLEO"
+            ' The side panel shows an item of group FLT while the search filters on line LV.
+            SessaoTests.Controle(Of TextBox)(geral, "TXT_GRUPO").Text = "FLT"
+            Executa(geral, "GuardaPesquisaHistorico")
+            grupo.SelectedValue = "MT"
+            descricao.Text = "VELA"
+            Executa(geral, "GuardaPesquisaHistorico")
+
+            Executa(geral, "CarregaPesquisaVoltar")
+
+            Assert.Equal("LV", grupo.SelectedValue)
+            Assert.Equal("FILTRO OLEO", descricao.Text)
+            Assert.Equal(3, SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta").RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J12_LimparApagaFiltrosEResultados()
+        Using geral = JanelaPrincipal()
+            SessaoTests.Controle(Of TextBox)(geral, "TXT_PESQUISA").Text = "FILTRO"
+            Executa(geral, "Consultar", True, False)
+            Assert.Equal(10, SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta").RowCount)
+            Menu(geral.MainMenuStrip, "LimparToolStripMenuItem1").PerformClick()
+            Assert.Equal("", SessaoTests.Controle(Of TextBox)(geral, "TXT_PESQUISA").Text)
+            Assert.Equal(0, SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta").RowCount)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub J13_InterromperParaAsMiniaturasNoItemSeguinte()
         Interromper = True
         Assert.Single(Miniaturas(Campos("FILTRO")))
         ' The flag is spent, so the next search runs in full.
         Assert.False(Interromper)
         Assert.Equal(10, Miniaturas(Campos("FILTRO")).Length)
+    End Sub
+
+    <Fact>
+    Public Sub J14_MaisEMenosFiltros()
+        Using geral = JanelaPrincipal()
+            Dim resultados = SessaoTests.Controle(Of SplitContainer)(geral, "SplitContainer_BarraInferior")
+            Dim botao = SessaoTests.Controle(Of Button)(geral, "BT_MAIS_FILTROS")
+            Executa(geral, "BT_MAIS_FILTROS_Click", botao, EventArgs.Empty)
+            Assert.Equal(131, resultados.Top)
+            Assert.Equal("Menos Filtros", botao.Text)
+            Executa(geral, "BT_MAIS_FILTROS_Click", botao, EventArgs.Empty)
+            Assert.Equal(90, resultados.Top)
+            Assert.Equal("Mais Filtros", botao.Text)
+        End Using
     End Sub
 
     <Fact>
@@ -127,15 +228,68 @@ Public Class PesquisaTests
     End Sub
 
     ''' <summary>
-    ''' The column, original-codes, images, start-only and blocked-items menus save CByte(Checked) ("255" or
-    ''' "0") and Load reads it back with CarregaConfiguracaoBoolean, whatever that key's default.
+    ''' Both menus toggle the column, the twin item follows, and the choice is saved as Load reads it.
     ''' </summary>
     <Fact>
-    Public Sub J34_OpcaoDeExibicaoMantidaAoReiniciar()
-        Cat.SalvaConfiguracao("EXIBE_NCM", CStr(CByte(False)))
-        Assert.False(Cat.CarregaConfiguracaoBoolean("EXIBE_NCM", True))
-        Cat.SalvaConfiguracao("EXIBE_NCM", CStr(CByte(True)))
-        Assert.True(Cat.CarregaConfiguracaoBoolean("EXIBE_NCM", False))
+    Public Sub J34_ColunaPelosDoisMenusGuardadaParaOReinicio()
+        Using geral = JanelaPrincipal()
+            Dim grade = SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta")
+            Dim menuExibir = Menu(geral.MainMenuStrip, "MenuNCM")
+            Dim menuContexto = Menu(grade.ContextMenuStrip, "NCMToolStripMenuItem")
+            menuExibir.PerformClick()
+            Assert.True(grade.Columns("NCM").Visible)
+            Assert.True(menuContexto.Checked)
+            Assert.True(Cat.CarregaConfiguracaoBoolean("EXIBE_NCM", False))
+            menuContexto.PerformClick()
+            Assert.False(grade.Columns("NCM").Visible)
+            Assert.False(menuExibir.Checked)
+            Assert.False(Cat.CarregaConfiguracaoBoolean("EXIBE_NCM", True))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J35_ListaDeCodigosOriginaisOcultaEMostrada()
+        Using geral = JanelaPrincipal()
+            Dim painel = SessaoTests.Controle(Of SplitContainer)(geral, "SplitContainer_Equiv_Originais")
+            Menu(SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Originais").ContextMenuStrip, "ToolStripMenuItem_OcultarCOD_ALT").PerformClick()
+            Assert.True(painel.Panel2Collapsed)
+            Assert.False(Cat.CarregaConfiguracaoBoolean("EXIBE_LISTA_COD_ALT", True))
+            Menu(SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Equiv").ContextMenuStrip, "MenuItem_MostraCOD_ALT").PerformClick()
+            Assert.False(painel.Panel2Collapsed)
+            Assert.True(Cat.CarregaConfiguracaoBoolean("EXIBE_LISTA_COD_ALT", False))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub J36_ImagensNaPesquisaConformeAOpcao()
+        Using geral = JanelaPrincipal()
+            Dim grade = SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta")
+            Cat.SalvaConfiguracao("EXIBE_IMAGENS_PESQUISA", "0")
+            Executa(geral, "CarregaConfiguracaoImagensPesquisa")
+            Assert.False(grade.Columns("IMAGEM_ITEM_CONSULTA").Visible)
+            Assert.Equal(18, grade.RowTemplate.Height)
+            Cat.SalvaConfiguracao("EXIBE_IMAGENS_PESQUISA", "255")
+            Executa(geral, "CarregaConfiguracaoImagensPesquisa")
+            Assert.True(grade.Columns("IMAGEM_ITEM_CONSULTA").Visible)
+            Assert.Equal(60, grade.RowTemplate.Height)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The option hides the blocked rows of the results on screen, the current one too.
+    ''' </summary>
+    <Fact>
+    Public Sub J38_OcultarBloqueadosNaGradeDaPesquisa()
+        Using geral = JanelaPrincipal()
+            Dim grade = SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta")
+            grade.DataSource = Pesquisa(Campos("FREIO"))
+            grade.CurrentCell = grade.Rows(0).Cells("NOME")
+            Assert.Equal("S", grade.Rows(0).Cells("BLOQ_PED").Value)
+            Menu(geral.MainMenuStrip, "MenuItemOcultarItensBloqueados").PerformClick()
+            Assert.Equal({False, False}, grade.Rows.Cast(Of DataGridViewRow).Where(Function(r) r.Cells("BLOQ_PED").Value.ToString = "S").Select(Function(r) r.Visible))
+            Assert.Equal(6, grade.Rows.GetRowCount(DataGridViewElementStates.Visible))
+            Assert.True(Cat.CarregaConfiguracaoBoolean("OCULTA_ITENS_BLOQUEADOS", False))
+        End Using
     End Sub
 
     <Fact>
