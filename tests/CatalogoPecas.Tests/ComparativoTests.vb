@@ -11,14 +11,6 @@ Public Class ComparativoTests
     Private ReadOnly frm As Frm_comparar
 
     Public Sub New()
-        ' The title shows Tr.GetVersion, the entry assembly's version; the runner's test domain has
-        ' none until one runs in it: the stand-in's, which only prints its usage.
-        If Reflection.Assembly.GetEntryAssembly() Is Nothing Then
-            Dim saidaDeErros As IO.TextWriter = Console.Error
-            Console.SetError(IO.TextWriter.Null)
-            AppDomain.CurrentDomain.ExecuteAssembly(GetType(Servidor.Publicacao).Assembly.Location)
-            Console.SetError(saidaDeErros)
-        End If
         JanelasItem.PreparaCatalogo()
         frm = MyProject.Forms.Frm_comparar
         frm.Show()

@@ -9,14 +9,6 @@ Imports Xunit
 Public Class InformacoesTests
 
     Public Sub New()
-        ' The forms show Tr.GetVersion, the entry assembly's version; the runner's test domain has
-        ' none until one runs in it: the stand-in's, which only prints its usage.
-        If Reflection.Assembly.GetEntryAssembly() Is Nothing Then
-            Dim saidaDeErros As TextWriter = Console.Error
-            Console.SetError(TextWriter.Null)
-            AppDomain.CurrentDomain.ExecuteAssembly(GetType(Servidor.Publicacao).Assembly.Location)
-            Console.SetError(saidaDeErros)
-        End If
         ServidorDeTeste.IniciaServidor()
         Tr.DefineCultura()
         ClassDados.CarregaId_Cli()

@@ -16,14 +16,6 @@ Public Class PedidoTests
 
     ''' <summary>A client logged in as Frm_idu leaves it, with gross prices and no cart or history.</summary>
     Private Shared Sub Prepara(Optional codigo As String = "1001", Optional senha As String = "ABC123")
-        ' Sending and the forms read Tr.GetVersion, the entry assembly's version; the runner's test
-        ' domain has none until one runs in it: the stand-in's, which only prints its usage.
-        If Reflection.Assembly.GetEntryAssembly() Is Nothing Then
-            Dim saidaDeErros As TextWriter = Console.Error
-            Console.SetError(TextWriter.Null)
-            AppDomain.CurrentDomain.ExecuteAssembly(GetType(Servidor.Publicacao).Assembly.Location)
-            Console.SetError(saidaDeErros)
-        End If
         ServidorDeTeste.IniciaServidor()
         Tr.DefineCultura()
         ClassDados.CarregaId_Cli()

@@ -12,14 +12,6 @@ Imports Xunit
 Public Class PesquisaTests
 
     Public Sub New()
-        ' Frm_geral's grid saves column widths under the entry assembly's name; the runner's test
-        ' domain has none until one runs in it: the stand-in's, which only prints its usage.
-        If Assembly.GetEntryAssembly() Is Nothing Then
-            Dim saidaDeErros As IO.TextWriter = Console.Error
-            Console.SetError(IO.TextWriter.Null)
-            AppDomain.CurrentDomain.ExecuteAssembly(GetType(Servidor.Publicacao).Assembly.Location)
-            Console.SetError(saidaDeErros)
-        End If
         ServidorDeTeste.IniciaServidor()
         Tr.DefineCultura()
         ClassDados.CarregaId_Cli()

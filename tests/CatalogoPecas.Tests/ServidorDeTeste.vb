@@ -32,6 +32,15 @@ Friend Module ServidorDeTeste
     ''' Installs the catalogue and starts the stand-in server once for the whole run.
     ''' </summary>
     Public Sub IniciaServidor()
+        ' The forms show Tr.GetVersion and Frm_geral's grid saves column widths under the entry
+        ' assembly's name; the runner's test domain has none until one runs in it: the stand-in's,
+        ' which only prints its usage.
+        If Reflection.Assembly.GetEntryAssembly() Is Nothing Then
+            Dim saidaDeErros As TextWriter = Console.Error
+            Console.SetError(TextWriter.Null)
+            AppDomain.CurrentDomain.ExecuteAssembly(GetType(Publicacao).Assembly.Location)
+            Console.SetError(saidaDeErros)
+        End If
         InstalaCatalogo()
         If m_Servidor IsNot Nothing Then Return
         Dim servidor As New ServidorHttp(Porta, PastaDados, PastaRecebidos)
