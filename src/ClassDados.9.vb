@@ -297,8 +297,8 @@ Partial Public Class ClassDados
                             opcaoPreco = "BRUTO"
                         End If
 
-                        ' Only the registry is updated here. This call returns opcaoPreco as read,
-                        ' and later calls find the per-company value and skip this branch.
+                        ' The value is stored per company and this call returns what was stored,
+                        ' as later calls read it; later calls find it and skip this branch.
                         If opcaoPreco = "LIQUIDO" OrElse opcaoPreco = "BRUTO" Then
                             'Grava a configuração para ficar por usuário
                             Registry.SetValue("HKEY_CURRENT_USER\Software\VB and VBA Program Settings\Estoque\Catalogo", "PRECO" + ID_EMPRESA, opcaoPreco)
@@ -320,10 +320,12 @@ Partial Public Class ClassDados
                                 Dim preco As String = partes(1)
 
                                 Registry.SetValue("HKEY_CURRENT_USER\Software\VB and VBA Program Settings\Estoque\Catalogo", "PRECO" + ID_EMPRESA, preco)
+                                opcaoPreco = preco
                             Else    'pode ter valores inválidos gravados
                                 ' LIQUIDO is written even when net prices are unavailable. The
-                                ' check above turns it into BRUTO on the next read.
+                                ' check above turns it into BRUTO on the next read, as here.
                                 Registry.SetValue("HKEY_CURRENT_USER\Software\VB and VBA Program Settings\Estoque\Catalogo", "PRECO" + ID_EMPRESA, "LIQUIDO")
+                                opcaoPreco = If(tempLiquido, "LIQUIDO", "BRUTO")
                             End If
 
                         End If

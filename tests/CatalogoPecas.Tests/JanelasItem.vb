@@ -13,6 +13,7 @@ Friend Module JanelasItem
         ServidorDeTeste.IniciaServidor()
         Tr.DefineCultura()
         ClassDados.CarregaId_Cli()
+        OpcaoCodigoUsuario = MyOpcaoCodigo.CodigoFabricante
         ClassDados.CarregaListaItens("")
         Imagem.DiretorioImagens1 = Tr.GetPath() & "Imagens"
         Imagem.DiretorioImagens2 = Tr.GetPath() & "Imagens2"

@@ -176,6 +176,17 @@ Public Class SessaoTests
         End Try
     End Sub
 
+    ''' <summary>J3: with no price option saved yet, the first start uses the option it saves, as the next starts do.</summary>
+    <Fact>
+    Public Sub OpcaoPreco_PrimeiraLeituraDevolveOQueGravou()
+        Using chave As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\VB and VBA Program Settings\Estoque\Catalogo")
+            chave.DeleteValue("PRECO" & ID_EMPRESA, False)
+            chave.DeleteValue("PRECO", False)
+        End Using
+        Assert.Equal("LIQUIDO", ClassDados.CarregaConfiguracaoPreco().OpcaoPreco)
+        Assert.Equal("LIQUIDO", ClassDados.CarregaConfiguracaoPreco().OpcaoPreco)
+    End Sub
+
     ''' <summary>J3: the price option and the desktop icon are saved by OK and left as they were by Cancel.</summary>
     <Fact>
     Public Sub Opcoes_OkGravaECancelarNaoMuda()
