@@ -1465,6 +1465,8 @@ Partial Class Frm_geral
         'SplitContainer_BarraLateral
         '
         Me.SplitContainer_BarraLateral.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.SplitContainer_BarraLateral.FixedPanel = System.Windows.Forms.FixedPanel.Panel2
+        Me.SplitContainer_BarraLateral.Panel2MinSize = 400
         Me.SplitContainer_BarraLateral.Location = New System.Drawing.Point(0, 0)
         Me.SplitContainer_BarraLateral.Name = "SplitContainer_BarraLateral"
         '
