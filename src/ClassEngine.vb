@@ -235,7 +235,7 @@ Public Class ClassEngine
         ' A quantity of zero removes the item from the order instead of adding it. Both use the
         ' item's own group, since auxGrupo may hold the line shown in its place.
         If quantidade = 0 Then
-            m_Pedido.RemoveItem(ClassDados.CarregaInformacoesItem(auxCodigo).Detalhes.Grupo, auxCodigo)
+            m_Pedido.RemoveItem(ClassDados.GetGrupoDoItem(auxCodigo), auxCodigo)
             Exit Sub
         End If
 

@@ -646,7 +646,7 @@ Public Class ClassPedido
         Else
             ' PEDIDO_GRUPO shows the line when MostraLinhaNoLugarDoGrupo is on; the cart is keyed
             ' by the item's group.
-            Grupo = ClassDados.GetStructItem(dataGridView.Item("PEDIDO_COD_INTERNO", linhaAtual).Value.ToString).Grupo
+            Grupo = ClassDados.GetGrupoDoItem(dataGridView.Item("PEDIDO_COD_INTERNO", linhaAtual).Value.ToString)
         End If
 
         Dim Cod_Interno As String

@@ -778,7 +778,7 @@ Partial Public NotInheritable Class Frm_geral
                 Dim codigoInternoPedido As String = DataGridView_Pedido.Item("PEDIDO_COD_INTERNO", index).Value.ToString
                 ' PEDIDO_GRUPO shows the line when MostraLinhaNoLugarDoGrupo is on; the cart is keyed
                 ' by the item's group.
-                Dim grupoPedido As String = ClassDados.GetStructItem(codigoInternoPedido).Grupo
+                Dim grupoPedido As String = ClassDados.GetGrupoDoItem(codigoInternoPedido)
 
                 Dim codigoPrintPedido As String
                 If DataGridView_Pedido.Columns.Contains("CODIGO") Then

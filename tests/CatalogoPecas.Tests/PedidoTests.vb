@@ -222,10 +222,7 @@ Public Class PedidoTests
         Prepara()
         m_Pedido.AddItem("FLT", "101", 2, "")
         Dim proxyPadrao As IWebProxy = WebRequest.DefaultWebProxy
-        Dim ouvinte As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        ouvinte.Start()
-        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", CType(ouvinte.LocalEndpoint, IPEndPoint).Port)
-        ouvinte.Stop()
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", ServidorDeTeste.PortaFechada())
         Try
             Using mensagens As New RespostaMensagens
                 Assert.False(m_Pedido.EnviaPedidoWebEmpresa(False, "", "").DeuCerto)

@@ -25,19 +25,10 @@ Public Class ServicoWebTests
         Next
     End Sub
 
-    ''' <summary>A port of this machine where nothing listens.</summary>
-    Private Shared Function PortaFechada() As Integer
-        Dim ouvinte As New Sockets.TcpListener(IPAddress.Loopback, 0)
-        ouvinte.Start()
-        Dim porta As Integer = CType(ouvinte.LocalEndpoint, IPEndPoint).Port
-        ouvinte.Stop()
-        Return porta
-    End Function
-
     ''' <summary>Sends the first web service address to a closed port, everything else to the stand-in.</summary>
     Private Class ProxyPrimeiroEnderecoFora
         Implements IWebProxy
-        Private ReadOnly m_Fechada As Integer = PortaFechada()
+        Private ReadOnly m_Fechada As Integer = ServidorDeTeste.PortaFechada()
         Public Property Credentials As ICredentials Implements IWebProxy.Credentials
         Public Function GetProxy(destino As Uri) As Uri Implements IWebProxy.GetProxy
             Return New Uri("http://127.0.0.1:" & If(destino.Host = "203.0.113.10", m_Fechada, ServidorDeTeste.Porta))
@@ -129,13 +120,13 @@ Public Class ServicoWebTests
     Public Sub TestarConexao_PeloProxyDoFrmDownload()
         Prepara()
         Dim proxyPadrao As IWebProxy = WebRequest.DefaultWebProxy
-        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", PortaFechada())
+        WebRequest.DefaultWebProxy = New WebProxy("127.0.0.1", ServidorDeTeste.PortaFechada())
         Try
             Cliente.ProxyIP = "127.0.0.1"
             Cliente.ProxyPorta = ServidorDeTeste.Porta.ToString()
             Assert.Equal("Hello World", ClassDados.HelloWorld())
 
-            Cliente.ProxyPorta = PortaFechada().ToString()
+            Cliente.ProxyPorta = ServidorDeTeste.PortaFechada().ToString()
             Assert.Throws(Of WebException)(Function() ClassDados.HelloWorld())
         Finally
             WebRequest.DefaultWebProxy = proxyPadrao

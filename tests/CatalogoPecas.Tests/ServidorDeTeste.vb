@@ -57,6 +57,15 @@ Friend Module ServidorDeTeste
         Next
     End Sub
 
+    ''' <summary>A port of this machine where nothing listens.</summary>
+    Public Function PortaFechada() As Integer
+        Dim ouvinte As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        ouvinte.Start()
+        Dim porta As Integer = CType(ouvinte.LocalEndpoint, Net.IPEndPoint).Port
+        ouvinte.Stop()
+        Return porta
+    End Function
+
     Private Sub CopiaPasta(origem As String, destino As String)
         Directory.CreateDirectory(destino)
         For Each arquivo As String In Directory.GetFiles(origem)
