@@ -113,6 +113,10 @@ Partial Public NotInheritable Class Frm_geral
     End Sub
 
     Private Sub DataGridView_Consulta_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_Consulta.CellClick
+        ' Under Mono CellClick comes before the grid selects the clicked row, so the row is selected
+        ' here first. A click on a column header picks no item.
+        If e.RowIndex < 0 Then Return
+        DataGridView_Consulta.Rows(e.RowIndex).Selected = True
         AcionaListaConsulta()
     End Sub
 

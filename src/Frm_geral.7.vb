@@ -59,6 +59,9 @@ Partial Public NotInheritable Class Frm_geral
     End Sub
 
     Private Sub DataGridView_Consulta_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView_Consulta.SelectionChanged
+        ' While the compare window waits for an item only a click picks it: the selection also
+        ' changes when a search fills the grid.
+        If EhPesquisa Then Return
         AcionaListaConsulta()
     End Sub
 

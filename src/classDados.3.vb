@@ -142,8 +142,8 @@ Partial Public Class ClassDados
                     ListaGrupos.Add(item.Grupo + "<;>" + item.Grupo)
                 End If
                 ' A repeated CodigoInterno keeps the first line and drops later ones without
-                ' logging them.
-                If Not listaItens.ContainsKey(item.CodigoInterno) Then
+                ' logging them. A line that holds no item (code 0, as the empty last line) is not stored.
+                If item.CodigoInterno <> 0 AndAlso Not listaItens.ContainsKey(item.CodigoInterno) Then
                     listaItens.Add(item.CodigoInterno, item)
                 End If
                 ' cont counts every line, including duplicates and lines that are skipped. After
@@ -228,7 +228,7 @@ Partial Public Class ClassDados
                     dictGrupos.Add(item.Grupo)
                     ListaGrupos.Add(item.Grupo + "<;>" + item.Grupo)
                 End If
-                If Not listaItens.ContainsKey(item.CodigoInterno) Then
+                If item.CodigoInterno <> 0 AndAlso Not listaItens.ContainsKey(item.CodigoInterno) Then
                     listaItens.Add(item.CodigoInterno, item)
                     lstLinhas.Add(linha)
                 End If

@@ -1,6 +1,5 @@
 ' Stand-in for the distributor's catalogue server, which is not to be had (console program):
 '   Servidor.exe publicar <pastaDoPrograma> [pastaDados] [empresa]  installs the sample catalogue in the program folder
-'   Servidor.exe conferir <pastaDoPrograma> [pastaDados] [empresa]  reads the installed files back with the program's readers
 '   Servidor.exe servir <porta> [pastaDados] [pastaRecebidos]        serves the catalogue on 127.0.0.1:<porta>
 ' pastaDados defaults to stubs/dados, pastaRecebidos (orders, counters, history received) to stubs/recebidos.
 ' The program reaches the server through http_proxy=http://127.0.0.1:<porta>.
@@ -10,19 +9,16 @@ Module Principal
         Dim modo As String = If(args.Length > 0, args(0).ToLowerInvariant(), "")
         Try
             Select Case modo
-                Case "publicar", "conferir"
+                Case "publicar"
                     If args.Length < 2 Then Return Uso()
                     Dim pastaPrograma As String = Path.GetFullPath(args(1))
                     Dim publicacao As New Publicacao(PastaDados(args, 2))
                     MostraAvisos(publicacao)
                     Dim empresa As String = If(args.Length > 3, args(3).ToUpperInvariant(), publicacao.ConteudoGrupo.Keys.First())
-                    If modo = "publicar" Then
-                        For Each instalado As String In publicacao.Instala(pastaPrograma, empresa)
-                            Console.WriteLine("instalado " & instalado)
-                        Next
-                        Return 0
-                    End If
-                    Return If(Conferencia.Confere(pastaPrograma, publicacao, empresa), 0, 1)
+                    For Each instalado As String In publicacao.Instala(pastaPrograma, empresa)
+                        Console.WriteLine("instalado " & instalado)
+                    Next
+                    Return 0
                 Case "servir"
                     If args.Length < 2 Then Return Uso()
                     Dim pastaDadosServidor As String = PastaDados(args, 2)
@@ -52,7 +48,6 @@ Module Principal
 
     Private Function Uso() As Integer
         Console.Error.WriteLine("uso: Servidor.exe publicar <pastaDoPrograma> [pastaDados] [empresa]")
-        Console.Error.WriteLine("     Servidor.exe conferir <pastaDoPrograma> [pastaDados] [empresa]")
         Console.Error.WriteLine("     Servidor.exe servir <porta> [pastaDados] [pastaRecebidos]")
         Return 1
     End Function

@@ -87,6 +87,14 @@ Public Class ComparativoTests
         Digita(6, "117")
         Dispara(frm, "OnActivated", EventArgs.Empty)
         Assert.Equal("117", Texto("TXT_COD_ITEM6"))
+
+        ' A search filling the main window's grid changes its selection: that picks no item.
+        EhPesquisa = True
+        Using geral As New Frm_geral
+            GetType(Frm_geral).GetMethod("DataGridView_Consulta_SelectionChanged", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(geral, {geral, EventArgs.Empty})
+        End Using
+        Assert.True(EhPesquisa)
+        EhPesquisa = False
     End Sub
 
 End Class

@@ -15,6 +15,7 @@ Public Class InicioTests
         Assert.True(ClassDados.CarregaListaItens(""))
 
         Assert.True(ListaObjetosItem.Count >= 30)
+        Assert.False(ListaObjetosItem.ContainsKey(0))
         Assert.Contains("FLT", ClassDados.GetListaTodosGrupos())
         Dim item As CatalogoClass.MyStructItem = ListaObjetosItem(101)
         Assert.False(String.IsNullOrEmpty(item.Nome))
