@@ -367,7 +367,10 @@ Public Class CatalogoClass
 
         ' The promotional price is a final price: it replaces the client's price only when lower, so
         ' the callers that drop a promotion above that price get lines that add up.
+        ' GetPrecoPromocional hands the best tier price as the promotion, for display; the tier of
+        ' this quantity is applied above, so only the item's own promotion counts here.
         Dim promocao As Decimal = Tr.TransformaCurrency(precoPromocional)
+        If promocao > 0 Then promocao = If(item.PrecoProm > 0, Math.Max(promocao, item.PrecoProm), 0D)
         If TemPromocoes AndAlso Cliente.TemPromocao AndAlso promocao > 0 AndAlso promocao < preco Then preco = promocao
 
         Return Tr.FormatMoney(Math.Round(preco, 2) * CDec(quantidade), False, 2)
@@ -577,15 +580,20 @@ Public Class CatalogoClass
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The searches not sent yet are kept in the settings store, so a reload of the settings or the
+    ''' end of the program loses none: the next send carries them.
+    ''' </summary>
     Public Sub InicializaBufferContador()
         SyncLock TravaContador
-            m_NumeroConsultas = 0
+            m_NumeroConsultas = Tr.TransformaInteger(CarregaConfiguracao("CONTADOR_CONSULTAS", "0"))
         End SyncLock
     End Sub
 
     Public Sub IncrementaContador()
         SyncLock TravaContador
             m_NumeroConsultas += 1
+            SalvaConfiguracao("CONTADOR_CONSULTAS", m_NumeroConsultas.ToString)
         End SyncLock
     End Sub
 
@@ -604,6 +612,7 @@ Public Class CatalogoClass
                 ClassDados.SalvaClienteCatalogoEletronico(Cliente.CodigoCliente, DriveSerialNumberNew(drive), ID_EMPRESA, Environment.MachineName, Tr.GetVersion(False), consultas)
                 SyncLock TravaContador
                     m_NumeroConsultas -= consultas
+                    SalvaConfiguracao("CONTADOR_CONSULTAS", m_NumeroConsultas.ToString)
                 End SyncLock
 
                 Dim pedido As ClassPedido = m_Pedido
@@ -622,7 +631,12 @@ Public Class CatalogoClass
 
     Public Function ValidaLoginWeb(codigoCliente As Integer, senha As String, ByRef mensagemErro As String) As Boolean
         Try
-            Return ClassDados.ValidaLoginUsuario(ID_EMPRESA, codigoCliente, senha)
+            If Not ClassDados.ValidaLoginUsuario(ID_EMPRESA, codigoCliente, senha) Then Return False
+            ' Accepted by the server: the users refresh brings the client's entry, the local login
+            ' then holds the client's profile, and what depends on it is reloaded, as for a local login.
+            ClassDados.AtualizaGrupo(Nothing, Nothing, True)
+            If ClassDados.ValidaLogin(codigoCliente.ToString, senha) Then ThreadAtualizaUsuariosForcado()
+            Return True
         Catch ex As Exception
             mensagemErro = ex.Message
             Return False

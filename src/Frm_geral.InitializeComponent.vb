@@ -1906,7 +1906,7 @@ Partial Class Frm_geral
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(313, 6)
+        Me.Label16.Location = New System.Drawing.Point(3, 30)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(50, 13)
         Me.Label16.TabIndex = 5
@@ -1915,7 +1915,7 @@ Partial Class Frm_geral
         'PictureBoxOpinioes
         '
         Me.PictureBoxOpinioes.Image = My.Resources.Resources.rating0star
-        Me.PictureBoxOpinioes.Location = New System.Drawing.Point(365, 4)
+        Me.PictureBoxOpinioes.Location = New System.Drawing.Point(57, 28)
         Me.PictureBoxOpinioes.Name = "PictureBoxOpinioes"
         Me.PictureBoxOpinioes.Size = New System.Drawing.Size(80, 16)
         Me.PictureBoxOpinioes.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
@@ -1926,7 +1926,7 @@ Partial Class Frm_geral
         'LBL_VOTOS
         '
         Me.LBL_VOTOS.AutoSize = True
-        Me.LBL_VOTOS.Location = New System.Drawing.Point(450, 6)
+        Me.LBL_VOTOS.Location = New System.Drawing.Point(142, 30)
         Me.LBL_VOTOS.Name = "LBL_VOTOS"
         Me.LBL_VOTOS.Size = New System.Drawing.Size(97, 13)
         Me.LBL_VOTOS.TabIndex = 7
@@ -1939,10 +1939,10 @@ Partial Class Frm_geral
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ListView_Misto.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader2})
         Me.ListView_Misto.HideSelection = False
-        Me.ListView_Misto.Location = New System.Drawing.Point(3, 28)
+        Me.ListView_Misto.Location = New System.Drawing.Point(3, 48)
         Me.ListView_Misto.MultiSelect = False
         Me.ListView_Misto.Name = "ListView_Misto"
-        Me.ListView_Misto.Size = New System.Drawing.Size(420, 172)
+        Me.ListView_Misto.Size = New System.Drawing.Size(420, 152)
         Me.ListView_Misto.TabIndex = 8
         Me.ListView_Misto.UseCompatibleStateImageBehavior = False
         '
@@ -1964,13 +1964,13 @@ Partial Class Frm_geral
         Me.DataGridViewSaldo.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.DataGridViewSaldo.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridViewSaldo.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.COL_FILIAL_SALDO, Me.COL_SALDO})
-        Me.DataGridViewSaldo.Location = New System.Drawing.Point(427, 28)
+        Me.DataGridViewSaldo.Location = New System.Drawing.Point(427, 48)
         Me.DataGridViewSaldo.MultiSelect = False
         Me.DataGridViewSaldo.Name = "DataGridViewSaldo"
         Me.DataGridViewSaldo.ReadOnly = True
         Me.DataGridViewSaldo.RowHeadersVisible = False
         Me.DataGridViewSaldo.RowTemplate.Height = 18
-        Me.DataGridViewSaldo.Size = New System.Drawing.Size(127, 172)
+        Me.DataGridViewSaldo.Size = New System.Drawing.Size(127, 152)
         Me.DataGridViewSaldo.TabIndex = 9
         Me.DataGridViewSaldo.Visible = False
         '

@@ -53,6 +53,8 @@ Friend NotInheritable Class Frm_idu
             ThreadAtualizaForcado = New Threading.Thread(AddressOf Cat.ThreadAtualizaItensAndGruposForcado)
             ThreadAtualizaForcado.Start()
         End If
+        ' The main window's options follow the client now logged in, as at a start with that user.
+        If Cliente.UserOK Then Frm_geral.CarregaOpcoesCatalogo()
     End Sub
 
     ''' <summary>

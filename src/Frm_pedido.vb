@@ -277,10 +277,10 @@ Friend NotInheritable Class Frm_pedido
         If DataGridView_Pedido.RowCount = 0 OrElse manipulatedRow = -1 Then Exit Sub
 
         Try
-            ' SelectedCells(0) is the clicked cell only because MultiSelect is False and MouseDown
-            ' selects the hit cell first.
-            Dim rowindex As Integer = DataGridView_Pedido.SelectedCells(0).RowIndex
-            Dim columnindex As Integer = DataGridView_Pedido.SelectedCells(0).ColumnIndex
+            ' The event names the clicked cell: under Mono CellClick comes before the grid selects
+            ' it, so SelectedCells may still hold the cell clicked before.
+            Dim rowindex As Integer = e.RowIndex
+            Dim columnindex As Integer = e.ColumnIndex
             Dim colName As String = DataGridView_Pedido.Columns(columnindex).Name
             Select Case colName
                 Case "REMOVER"

@@ -315,12 +315,14 @@ Partial Public NotInheritable Class Frm_geral
 
 
     ''' <summary>
-    ''' Options are only disabled or hidden by feature flags here. Running this again does not
-    ''' re-enable MenuItem_HistoricoPedidos or TXT_NAO_CONTER.
+    ''' Options are set by feature flags and the client logged in here (again after each login).
+    ''' Running this again does not re-enable MenuItem_HistoricoPedidos or TXT_NAO_CONTER.
     ''' </summary>
-    Private Sub CarregaOpcoesCatalogo()
+    Friend Sub CarregaOpcoesCatalogo()
 
 
+        ' A search without a user disables it (ValidaConsulta); a login gives it back.
+        MenuAtualizaPrecos.Enabled = True
         OPT_FOTO.Enabled = True
         MiniaturasToolStripMenuItem1.Enabled = True
 
@@ -345,6 +347,8 @@ Partial Public NotInheritable Class Frm_geral
         If TemPromocoes = False OrElse Cliente.ExibePromocao = False Then
             CHK_PROMOCAO.Enabled = False
             MenuPromocao.Visible = False
+        Else
+            CHK_PROMOCAO.Enabled = True
         End If
 
         CHK_PROMOCAO.Visible = Cliente.ExibePromocao

@@ -69,6 +69,8 @@ Public Class CatalogoClassTests
         Dim item = Cat.GetInformacoesStruct(LinhaCompleta)
         Assert.Equal("45,00", Cat.MontaPreco("25,90", 2, 0, "22,50", item))
         Assert.Equal("51,80", Cat.MontaPreco("25,90", 2, 0, "30,00", item))
+        ' The best tier price (50 units), as GetPrecoPromocional hands it, is no promotion for 2.
+        Assert.Equal("45,00", Cat.MontaPreco("25,90", 2, 0, "21,90", item))
         Cliente.TemPromocao = False
         Assert.Equal("51,80", Cat.MontaPreco("25,90", 2, 0, "22,50", item))
     End Sub

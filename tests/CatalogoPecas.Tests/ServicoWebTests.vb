@@ -106,6 +106,7 @@ Public Class ServicoWebTests
             Assert.Equal("Usuário 1005 não encontrado no arquivo", MensagemLoginInvalido)
 
             Assert.True(Cat.ValidaLoginWeb(1005, "NOVO55", mensagem))
+            Assert.Equal("AUTO ELETRICA NOVA ERA", Cliente.RazaoSocial)
             Assert.False(Cat.ValidaLoginWeb(1005, "NOVO56", mensagem))
         Finally
             File.WriteAllText(grupos, original)
