@@ -533,6 +533,14 @@ Public Class CatalogoClass
     Public Sub ThreadAtualizaUsuariosForcado()
         Try
             ClassDados.AtualizaGrupo(Nothing, Nothing, True)
+            RecarregaDadosDoCliente()
+        Catch ex As Exception
+            GravaMensagemLogCataloto("ThreadAtualizaUsuariosForcado -> " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub RecarregaDadosDoCliente()
+        Try
             ClassDados.CarregaVendedores()
             Televendas = New StructRepresentanteTelevendas
             ClassDados.CarregaTelevendas()
@@ -541,7 +549,7 @@ Public Class CatalogoClass
             Cliente.PercentualAdicionalSobrePreco = 0
             ClassDados.CarregaTabelaCluster()
         Catch ex As Exception
-            GravaMensagemLogCataloto("ThreadAtualizaUsuariosForcado -> " & ex.Message)
+            GravaMensagemLogCataloto("RecarregaDadosDoCliente -> " & ex.Message)
         End Try
     End Sub
 
@@ -635,7 +643,7 @@ Public Class CatalogoClass
             ' Accepted by the server: the users refresh brings the client's entry, the local login
             ' then holds the client's profile, and what depends on it is reloaded, as for a local login.
             ClassDados.AtualizaGrupo(Nothing, Nothing, True)
-            If ClassDados.ValidaLogin(codigoCliente.ToString, senha) Then ThreadAtualizaUsuariosForcado()
+            If ClassDados.ValidaLogin(codigoCliente.ToString, senha) Then RecarregaDadosDoCliente()
             Return True
         Catch ex As Exception
             mensagemErro = ex.Message

@@ -450,8 +450,7 @@ Friend Class Frm_aplicacao
 
         resultCarrega = ClassDados.CarregaInformacoesItem(codigoItem)
 
-        ' Under Mono Value does not yet hold the digits typed in the box here: it takes them first.
-        Me.TXT_QTD.Value = Math.Min(Tr.TransformaInteger(Me.TXT_QTD.Text), Me.TXT_QTD.Maximum)
+        Tr.AssumeValorDigitado(Me.TXT_QTD)
         qtd_pedido = Tr.TransformaInteger(Me.TXT_QTD.Value.ToString)
 
         ' Zero removes the item from the order instead of adding it, as in the other item windows.
@@ -484,8 +483,7 @@ Friend Class Frm_aplicacao
     Private Sub TXT_QTD_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_QTD.Leave
 
         If String.IsNullOrWhiteSpace(m_codigoItem) Then Exit Sub
-        ' Under Mono Value does not yet hold the digits typed in the box here: it takes them first.
-        Me.TXT_QTD.Value = Math.Min(Tr.TransformaInteger(Me.TXT_QTD.Text), Me.TXT_QTD.Maximum)
+        Tr.AssumeValorDigitado(Me.TXT_QTD)
         ' The quantity must be a multiple of the sales pack. With a pack of 6, a quantity of 10
         ' gives 10 Mod 6 = 4, so the message shows and the quantity is reset to 6.
         If (Me.TXT_QTD.Value Mod Me.TXT_QTD.Increment) <> 0 Then

@@ -336,8 +336,7 @@ Public Class Frm_componente
     ''' box is reset to 6 and nothing is saved. Zero removes the item from the order.
     ''' </summary>
     Private Sub AddItem()
-        ' Under Mono Value does not yet hold the digits typed in the box here: it takes them first.
-        TXT_QTD.Value = Math.Min(Tr.TransformaInteger(TXT_QTD.Text), TXT_QTD.Maximum)
+        Tr.AssumeValorDigitado(TXT_QTD)
         Dim qtd As Integer = Tr.TransformaInteger(TXT_QTD.Value.ToString)
         If TXT_QTD.Increment > 1 Then
 

@@ -83,8 +83,7 @@ Friend NotInheritable Class Frm_incluir
     End Sub
 
     Private Sub AddItem()
-        ' Under Mono Value does not yet hold the digits typed in the box here: it takes them first.
-        Me.TXT_QTD.Value = Math.Min(Tr.TransformaInteger(Me.TXT_QTD.Text), Me.TXT_QTD.Maximum)
+        Tr.AssumeValorDigitado(Me.TXT_QTD)
         m_Pedido.AddItem(Me.LBL_GRUPO.Text, Me.TXT_CODIGO.Text, Tr.TransformaInteger(Me.TXT_QTD.Value.ToString), m_RefAcesso, True)
         Me.Close()
     End Sub
@@ -135,8 +134,7 @@ Friend NotInheritable Class Frm_incluir
     End Sub
 
     Private Sub TXT_QTD_Leave(sender As Object, e As EventArgs) Handles TXT_QTD.Leave
-        ' Under Mono Value does not yet hold the digits typed in the box here: it takes them first.
-        Me.TXT_QTD.Value = Math.Min(Tr.TransformaInteger(Me.TXT_QTD.Text), Me.TXT_QTD.Maximum)
+        Tr.AssumeValorDigitado(Me.TXT_QTD)
         ' Quantity must be a whole number of sales packages. With a package of 6, typing 10 gives
         ' 10 Mod 6 = 4, so the value is reset to 6.
         If Me.TXT_QTD.Value Mod Me.TXT_QTD.Increment <> 0 Then

@@ -660,6 +660,14 @@ Partial Public Class Tr
         Thread.CurrentThread.CurrentCulture = New CultureInfo("pt-BR", False)
     End Sub
 
+    ''' <summary>
+    ''' Under Mono a NumericUpDown's Value does not yet hold the digits typed in it inside KeyDown or
+    ''' Leave: it takes them here (up to Maximum), raising ValueChanged as the edit would.
+    ''' </summary>
+    Public Shared Sub AssumeValorDigitado(caixa As NumericUpDown)
+        caixa.Value = Math.Min(TransformaInteger(caixa.Text), caixa.Maximum)
+    End Sub
+
     Public Shared Function VerificaNumerico(ByVal auxE As Char, ByVal myTexto As String, Optional ByVal aceitaDecimal As Boolean = False) As Boolean
         If aceitaDecimal Then
             If myTexto.LastIndexOf(",", StringComparison.OrdinalIgnoreCase) <> -1 AndAlso Asc(auxE) = 44 Then Return False

@@ -244,8 +244,7 @@ Friend NotInheritable Class frm_imagem
 
     Private Sub AddItem()
 
-        ' Under Mono Value does not yet hold the digits typed in the box here: it takes them first.
-        Me.TXT_QTD.Value = Math.Min(Tr.TransformaInteger(Me.TXT_QTD.Text), Me.TXT_QTD.Maximum)
+        Tr.AssumeValorDigitado(Me.TXT_QTD)
         Dim iqtd As Integer = Tr.TransformaInteger(Me.TXT_QTD.Value.ToString)
 
         If Me.TXT_QTD.Increment > 1 Then
@@ -317,8 +316,7 @@ Friend NotInheritable Class frm_imagem
 
     Private Sub TXT_QTD_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TXT_QTD.Leave
 
-        ' Under Mono Value does not yet hold the digits typed in the box here: it takes them first.
-        Me.TXT_QTD.Value = Math.Min(Tr.TransformaInteger(Me.TXT_QTD.Text), Me.TXT_QTD.Maximum)
+        Tr.AssumeValorDigitado(Me.TXT_QTD)
         ' Example with a pack of 6: a value of 10 leaves 10 Mod 6 = 4, so the value is reset to 6.
         ' That reset reaches the order through ValueChanged.
         If Me.TXT_QTD.Value Mod Me.TXT_QTD.Increment <> 0 Then
