@@ -327,7 +327,7 @@ Partial Class Frm_componente
         Me.LNK_DESCRICAO.TabIndex = 320
         Me.LNK_DESCRICAO.TabStop = True
         Me.LNK_DESCRICAO.Text = "LNK_DESCRICAO"
-        Me.LNK_DESCRICAO.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LNK_DESCRICAO.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'LBL_GRUPO
         '

@@ -150,6 +150,7 @@ Public Class Frm_componente
 
         ' Starts from the quantity already in the order for this item.
         TXT_QTD.Text = qtd.ToString ' indica qtd do pedido 
+        Tr.AssumeValorDigitado(TXT_QTD)
 
         ' The step is the sales packaging unit, which AddItem and the +/- buttons rely on.
         TXT_QTD.Increment = Tr.TransformaCurrency(resultado.embalagemVenda)

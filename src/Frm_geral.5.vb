@@ -248,6 +248,10 @@ Partial Public NotInheritable Class Frm_geral
     SplitContainer_BarraLateral.Panel2Collapsed = True
     Me.Refresh()
 
+    ' The cards of an earlier call go, so the new ones (with the current client's prices) show alone.
+    While Panel_Destaque.Controls.Count > 0
+      Panel_Destaque.Controls(0).Dispose()
+    End While
     Dim dmc As New DestaqueMestre
     With dmc
       .Parent = Me.Panel_Destaque

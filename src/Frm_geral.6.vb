@@ -46,7 +46,9 @@ Partial Public NotInheritable Class Frm_geral
         ' Takes over the whole cell paint. The order matters: the background first, then the
         ' highlight rectangles, then PaintContent last so the text is drawn on top of the yellow.
         e.Handled = True
-        e.PaintBackground(e.CellBounds, True)
+        ' What PaintBackground(e.CellBounds, True) paints, selection background included (Mono's
+        ' PaintBackground leaves the selection out, under the selected row's white text).
+        e.Paint(e.CellBounds, DataGridViewPaintParts.Background Or DataGridViewPaintParts.SelectionBackground Or DataGridViewPaintParts.Border)
 
         Dim palavras() As String = Tr.Split(conteudoBusca, " ")
         For Each itemPalavra In palavras

@@ -248,14 +248,15 @@ Friend NotInheritable Class Frm_idu
             LBL_STATUS.Text = "X"
         Else
             ' ValidaLogin logs the typed client in (and loads its branch); the status only shows it, so
-            ' the session is put back and changes only through OK (second password, open order).
+            ' the session is put back and changes only through OK (second password, open order). ValidaLogin
+            ' pumps messages, so an OK clicked meanwhile may already have logged in and closed the form.
             Dim ClienteAtual As StructCliente = Cliente, FilialAtual As String = SIGLA_FILIAL
             If ClassDados.ValidaLogin(TXT_USER.Text, TXT_PWD.Text) Then
                 LBL_STATUS.Text = "OK"
             Else
                 LBL_STATUS.Text = "X"
             End If
-            Cliente = ClienteAtual : SIGLA_FILIAL = FilialAtual
+            If Me.Visible Then Cliente = ClienteAtual : SIGLA_FILIAL = FilialAtual
         End If
 
     End Sub
@@ -277,7 +278,7 @@ Friend NotInheritable Class Frm_idu
             Else
                 LBL_STATUS.Text = "X"
             End If
-            Cliente = ClienteAtual : SIGLA_FILIAL = FilialAtual
+            If Me.Visible Then Cliente = ClienteAtual : SIGLA_FILIAL = FilialAtual
         End If
     End Sub
 

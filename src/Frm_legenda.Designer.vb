@@ -19,6 +19,7 @@ Partial Class Frm_legenda
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_legenda))
         Me.COR_PROMOCAO = New System.Windows.Forms.Label()
         Me.LBL_PROMOCAO = New System.Windows.Forms.Label()
         Me.LBL_DESC_PROMOCAO = New System.Windows.Forms.Label()
@@ -31,9 +32,11 @@ Partial Class Frm_legenda
         Me.COR_PESQUISA = New System.Windows.Forms.Label()
         Me.LBL_PESQUISA = New System.Windows.Forms.Label()
         Me.LBL_DESC_PESQUISA = New System.Windows.Forms.Label()
+        Me.ICONE_COMPONENTE = New System.Windows.Forms.PictureBox()
         Me.LBL_COMPONENTE = New System.Windows.Forms.Label()
         Me.LBL_DESC_COMPONENTE = New System.Windows.Forms.Label()
         Me.OK_Button = New System.Windows.Forms.Button()
+        CType(Me.ICONE_COMPONENTE, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'COR_PROMOCAO
@@ -140,6 +143,15 @@ Partial Class Frm_legenda
         Me.LBL_DESC_PESQUISA.TabIndex = 11
         Me.LBL_DESC_PESQUISA.Text = "Palavras pesquisadas destacadas em Descrição, Aplicação e Código"
         '
+        'ICONE_COMPONENTE
+        '
+        Me.ICONE_COMPONENTE.Image = CType(resources.GetObject("ICONE_COMPONENTE.Image"), System.Drawing.Image)
+        Me.ICONE_COMPONENTE.Location = New System.Drawing.Point(15, 180)
+        Me.ICONE_COMPONENTE.Name = "ICONE_COMPONENTE"
+        Me.ICONE_COMPONENTE.Size = New System.Drawing.Size(30, 24)
+        Me.ICONE_COMPONENTE.SizeMode = System.Windows.Forms.PictureBoxSizeMode.CenterImage
+        Me.ICONE_COMPONENTE.TabStop = False
+        '
         'LBL_COMPONENTE
         '
         Me.LBL_COMPONENTE.AutoSize = True
@@ -185,6 +197,7 @@ Partial Class Frm_legenda
         Me.Controls.Add(Me.COR_PESQUISA)
         Me.Controls.Add(Me.LBL_PESQUISA)
         Me.Controls.Add(Me.LBL_DESC_PESQUISA)
+        Me.Controls.Add(Me.ICONE_COMPONENTE)
         Me.Controls.Add(Me.LBL_COMPONENTE)
         Me.Controls.Add(Me.LBL_DESC_COMPONENTE)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -194,6 +207,7 @@ Partial Class Frm_legenda
         Me.ShowIcon = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
         Me.Text = "Legendas"
+        CType(Me.ICONE_COMPONENTE, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -210,6 +224,7 @@ Partial Class Frm_legenda
     Private WithEvents COR_PESQUISA As Label
     Private WithEvents LBL_PESQUISA As Label
     Private WithEvents LBL_DESC_PESQUISA As Label
+    Private WithEvents ICONE_COMPONENTE As PictureBox
     Private WithEvents LBL_COMPONENTE As Label
     Private WithEvents LBL_DESC_COMPONENTE As Label
     Private WithEvents OK_Button As Button

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The colours are the ones the grids paint: the promotional price and short stock in the cart
 ''' (Frm_pedido.ColorirDatagrid, same images as its status bar legends) and the searched words in
-''' the result grid (Frm_geral.AuxDestacaIndicePalavra).
+''' the result grid (Frm_geral.AuxDestacaIndicePalavra), whose components icon is shown as well.
 ''' </summary>
 Friend NotInheritable Class Frm_legenda
 

@@ -253,7 +253,7 @@ Partial NotInheritable Class Frm_pedido
         Me.LNK_LIMPA_PEDIDO.TabIndex = 15
         Me.LNK_LIMPA_PEDIDO.TabStop = True
         Me.LNK_LIMPA_PEDIDO.Text = "Limpar Pedido"
-        Me.LNK_LIMPA_PEDIDO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LNK_LIMPA_PEDIDO.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'LNK_ENVIAR_PEDIDO
         '
@@ -267,7 +267,7 @@ Partial NotInheritable Class Frm_pedido
         Me.LNK_ENVIAR_PEDIDO.TabIndex = 14
         Me.LNK_ENVIAR_PEDIDO.TabStop = True
         Me.LNK_ENVIAR_PEDIDO.Text = "Enviar Pedido Empresa"
-        Me.LNK_ENVIAR_PEDIDO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LNK_ENVIAR_PEDIDO.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'LNK_IMPRIME_PEDIDO
         '
@@ -282,7 +282,7 @@ Partial NotInheritable Class Frm_pedido
         Me.LNK_IMPRIME_PEDIDO.TabIndex = 13
         Me.LNK_IMPRIME_PEDIDO.TabStop = True
         Me.LNK_IMPRIME_PEDIDO.Text = "Imprimir Pedido"
-        Me.LNK_IMPRIME_PEDIDO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LNK_IMPRIME_PEDIDO.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'ContextMenuImprimir
         '
@@ -398,7 +398,7 @@ Partial NotInheritable Class Frm_pedido
         Me.LNK_PEDIDO_REPR.TabIndex = 272
         Me.LNK_PEDIDO_REPR.TabStop = True
         Me.LNK_PEDIDO_REPR.Text = "Enviar p/ Representante"
-        Me.LNK_PEDIDO_REPR.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LNK_PEDIDO_REPR.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'SplitContainer1
         '
@@ -709,7 +709,7 @@ Partial NotInheritable Class Frm_pedido
         Me.LNK_HISTORICO.TabIndex = 436
         Me.LNK_HISTORICO.TabStop = True
         Me.LNK_HISTORICO.Text = "Histórico"
-        Me.LNK_HISTORICO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LNK_HISTORICO.TextAlign = System.Drawing.ContentAlignment.TopLeft
         '
         'TimerRepresentante
         '

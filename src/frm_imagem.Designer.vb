@@ -195,7 +195,7 @@ Partial Class frm_imagem
         Me.LNK_DESCRICAO.TabIndex = 320
         Me.LNK_DESCRICAO.TabStop = True
         Me.LNK_DESCRICAO.Text = "LNK_DESCRICAO"
-        Me.LNK_DESCRICAO.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.LNK_DESCRICAO.TextAlign = System.Drawing.ContentAlignment.TopLeft
         Me.ToolTip1.SetToolTip(Me.LNK_DESCRICAO, "Mostra Aplicações e Itens Equivalentes")
         '
         'Panel1

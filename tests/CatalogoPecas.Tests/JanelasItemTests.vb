@@ -77,8 +77,16 @@ Public Class JanelasItemTests
         ' Opening the window puts nothing in the order.
         Assert.Equal(0, m_Pedido.Count)
         Assert.Equal({"101", "109", "104"}, grade.Rows.Cast(Of DataGridViewRow).Select(Function(l) l.Cells("CODIGO_INTERNO").Value.ToString))
-        SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 2
+        Dim quantidade = SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD")
+        quantidade.Value = 2
         Assert.Equal(2, m_Pedido.GetQuantidadePedido("101"))
+        ' Back from the next child, the quantity and the total are the first child's again.
+        For Each linha In {1, 0}
+            grade.ClearSelection() : grade.Rows(linha).Selected = True
+            Dispara(grade, "OnCellClick", New DataGridViewCellEventArgs(0, linha))
+        Next
+        Assert.Equal(2D, quantidade.Value)
+        Assert.Equal(2 * Tr.TransformaCurrency(SessaoTests.Controle(Of Label)(frm, "LBL_PRECO").Text), Tr.TransformaCurrency(SessaoTests.Controle(Of Label)(frm, "LBL_TOTAL").Text))
         frm.Close()
     End Sub
 

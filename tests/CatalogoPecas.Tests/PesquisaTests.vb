@@ -209,14 +209,24 @@ Public Class PesquisaTests
     <Fact>
     Public Sub J15_CartaoDeDestaqueComPrecoConformeOLogin()
         Assert.InRange(ClassDados.GetItensDestaque.Count, 1, 9)
-        Dim cartao As New DestaqueItem
-        cartao.CarregaProduto("118")
-        Assert.StartsWith("R$", cartao.Controls.Find("LBL_PRECO", True)(0).Text)
+        Using geral = JanelaPrincipal()
+            Dim destaque = Menu(geral.MainMenuStrip, "ItensEmDestaqueToolStripMenuItem")
+            Dim painel = SessaoTests.Controle(Of Panel)(geral, "Panel_Destaque")
+            ' The panel's show timer, without the tick that would show the form.
+            GetType(Frm_geral).GetField("dpTimerDestaque", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(geral, New System.Windows.Forms.Timer)
+            Dim preco = Function() As String
+                            destaque.PerformClick()
+                            ' The cards are made when the panel loads, as when it is shown.
+                            Dispara(painel.Controls(painel.Controls.Count - 1), "OnLoad", EventArgs.Empty)
+                            Return painel.Controls.Find("LBL_PRECO", True)(0).Text
+                        End Function
+            Assert.StartsWith("R$", preco())
 
-        Assert.True(ClassDados.ValidaLogin("1004", "FREIO4"))
-        cartao = New DestaqueItem
-        cartao.CarregaProduto("118")
-        Assert.Equal("Consulte Preço", cartao.Controls.Find("LBL_PRECO", True)(0).Text)
+            ' After a login the panel holds only the new cards, with the client's prices.
+            Assert.True(ClassDados.ValidaLogin("1004", "FREIO4"))
+            Assert.Equal("Consulte Preço", preco())
+            Assert.Single(painel.Controls)
+        End Using
     End Sub
 
     ''' <summary>
