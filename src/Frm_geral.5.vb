@@ -778,6 +778,8 @@ Partial Public NotInheritable Class Frm_geral
         Frm_pedido.WindowState = FormWindowState.Normal
       End If
       Frm_pedido.Focus()
+      ' Focus alone leaves an open cart window behind this one under Mono.
+      Frm_pedido.Activate()
 
     Catch ex As Exception
 
