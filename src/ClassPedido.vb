@@ -670,7 +670,7 @@ Public Class ClassPedido
         ' The item leaves the saved order before the grid row is removed.
         m_Pedido.RemoveItem(Grupo, Cod_Interno)
 
-        dataGridView.Rows.RemoveAt(linhaAtual)
+        CType(dataGridView.Rows(linhaAtual).DataBoundItem, DataRowView).Delete()
     End Sub
 
     Public Sub RemoveItem(ByVal grupo As String, ByVal codigo As String)

@@ -772,11 +772,12 @@ Partial Public NotInheritable Class Frm_geral
 
     Private Sub DataGridView_Pedido_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView_Pedido.CellClick
 
-        If DataGridView_Pedido.RowCount = 0 Then Return
+        If DataGridView_Pedido.RowCount = 0 OrElse e.RowIndex < 0 Then Return
 
-        ' Row and column come from the first selected cell, not from the event arguments.
-        Dim index As Integer = DataGridView_Pedido.SelectedCells.Item(0).RowIndex
-        Dim colunaSelecionada As String = DataGridView_Pedido.Columns(DataGridView_Pedido.SelectedCells.Item(0).ColumnIndex).Name
+        ' The event names the clicked cell: under Mono CellClick comes before the grid selects
+        ' it, so SelectedCells may still hold the cell clicked before, or none after a removal.
+        Dim index As Integer = e.RowIndex
+        Dim colunaSelecionada As String = DataGridView_Pedido.Columns(e.ColumnIndex).Name
 
         Select Case colunaSelecionada
             Case "REMOVER"
@@ -802,7 +803,7 @@ Partial Public NotInheritable Class Frm_geral
                 m_Pedido.RemoveItem(grupoPedido, codigoInternoPedido)
                 ' The row is removed from the grid in place, matching the removal from m_Pedido,
                 ' without rebinding.
-                DataGridView_Pedido.Rows.RemoveAt(index)
+                CType(DataGridView_Pedido.Rows(index).DataBoundItem, DataRowView).Delete()
 
             Case Else
 

@@ -306,7 +306,7 @@ Friend NotInheritable Class Frm_pedido
         m_Pedido.RemoveItem(Grupo, codInterno)
         ' Only the row is removed here. The item count and total label are recomputed on the next
         ' MostraDatagridPedidos call, for example when the form is activated again.
-        DataGridView_Pedido.Rows.RemoveAt(indicelinha)
+        CType(DataGridView_Pedido.Rows(indicelinha).DataBoundItem, DataRowView).Delete()
     End Sub
 
     Private Sub DiminuirQuantidadeItem(ByVal indicelinha As Integer, ByVal indiceColuna As Integer)
@@ -321,7 +321,7 @@ Friend NotInheritable Class Frm_pedido
         Dim Qtd As Integer = m_Pedido.DiminuiItem(codInterno, Embalagem)
         If Qtd < 1 Then
             Engine.RemoveItemPedido(Grupo, codInterno)
-            DataGridView_Pedido.Rows.RemoveAt(indicelinha)
+            CType(DataGridView_Pedido.Rows(indicelinha).DataBoundItem, DataRowView).Delete()
         Else
             Engine.AtuatizaItemPedido2(Qtd, Grupo, codInterno)
             DataGridView_Pedido.Rows(CInt(indicelinha)).Cells("QUANTIDADE").Value = Qtd

@@ -95,7 +95,7 @@ Public Class PedidoTests
         Prepara()
         m_Pedido.AddItem("FLT", "101", 2, "")
         m_Pedido.AddItem("MTP", "134", 1, "")
-        Using grade As New DataGridView With {.DataSource = m_Pedido.CreateDataSource_Pedido()}
+        Using grade As New DataGridView With {.AllowUserToAddRows = False, .DataSource = m_Pedido.CreateDataSource_Pedido()}
             Using janela As New Form
                 janela.Controls.Add(grade)
                 janela.Show()
@@ -104,6 +104,8 @@ Public Class PedidoTests
                 Using mensagens As New RespostaMensagens(DialogResult.Yes)
                     m_Pedido.ExcluirFromDatagrid(grade)
                 End Using
+                Assert.Equal(1, grade.RowCount)
+                Assert.Equal("134", grade.Item("PEDIDO_COD_INTERNO", 0).Value.ToString)
             End Using
         End Using
 
