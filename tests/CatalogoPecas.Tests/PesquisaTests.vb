@@ -220,7 +220,8 @@ Public Class PesquisaTests
                             Dispara(painel.Controls(painel.Controls.Count - 1), "OnLoad", EventArgs.Empty)
                             Return painel.Controls.Find("LBL_PRECO", True)(0).Text
                         End Function
-            Assert.StartsWith("R$", preco())
+            ' The cards are random picks; a promotion item shows "De: R$... Por: R$...".
+            Assert.Contains("R$", preco())
 
             ' After a login the panel holds only the new cards, with the client's prices.
             Assert.True(ClassDados.ValidaLogin("1004", "FREIO4"))
