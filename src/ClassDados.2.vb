@@ -28,7 +28,7 @@ Partial Public Class ClassDados
         ' internal code, both against descricao, then internal code and manufacturer code against
         ' codigoItem. HashPesquisaMatch must already exist, since this method only adds to it.
         For Each kvp As KeyValuePair(Of Integer, CatalogoClass.MyStructItem) In ListaObjetosItem
-            If (kvp.Value.CodigoItemUsuario = camposPesquisa.descricao) Then
+            If (String.IsNullOrEmpty(camposPesquisa.descricao) = False AndAlso kvp.Value.CodigoItemUsuario = camposPesquisa.descricao) Then
                 AdicionaSePuderNaListaMatch(kvp.Key, camposPesquisa, camposPesquisa.descricao)
             ElseIf (kvp.Value.CodigoInterno.ToString = camposPesquisa.descricao) Then
                 AdicionaSePuderNaListaMatch(kvp.Key, camposPesquisa, camposPesquisa.descricao)
@@ -181,8 +181,11 @@ Partial Public Class ClassDados
                     Dim X As Integer = (result_bm.Width - watermark_bitmap.Width) \ 2
                     Dim Y As Integer = (result_bm.Height - watermark_bitmap.Height) \ 3
                     DrawWatermark(watermark_bitmap, result_bm, X, Y)
+                    watermark_bitmap.Dispose()
 
+                    Dim imagemAnterior As Image = camposFiltro.picImagem.Image
                     camposFiltro.picImagem.Image = result_bm
+                    imagemAnterior?.Dispose()
 
                     marcaDaguaAdicionada = True
                 End If
@@ -464,8 +467,10 @@ Partial Public Class ClassDados
             ' 80. Every pixel of that exact colour becomes fully transparent.
             watermark_bm.MakeTransparent(watermark_bm.GetPixel(0, 0))
             gr = Graphics.FromImage(result_bm)
-            ' This draws into result_bm itself. The caller uses the same bitmap afterwards.
-            gr.DrawImage(watermark_bm, x, y)
+            Using gr
+                ' This draws into result_bm itself. The caller uses the same bitmap afterwards.
+                gr.DrawImage(watermark_bm, x, y)
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -568,7 +573,7 @@ Partial Public Class ClassDados
             state.response?.Close()
 
             Dim retorno As RetornoWebRequest = GetConteudoFromAsyncRequest(webRequest, asyncResult, nomeResult)
-            If (retorno.TextoRetorno = "WebException") Then
+            If (retorno.Retorno = "WebException") Then
                 ' Falls over to the full address list only when two different addresses were
                 ' given.
                 If (urlWebService1 <> urlWebService2) Then
@@ -576,7 +581,7 @@ Partial Public Class ClassDados
                     Return ChamaWebserviceWebRequest(soapEnvelope, action, nomeResult, listaEnderecos)
                 End If
                 Return retorno
-            ElseIf (retorno.TextoRetorno.StartsWith("ERRO: ")) Then
+            ElseIf (retorno.Retorno?.StartsWith("ERRO: ")) Then
                 If (urlWebService1 <> urlWebService2) Then
                     Dim listaEnderecos As List(Of String) = GetListaEnderecosWebservices()
                     Return ChamaWebserviceWebRequest(soapEnvelope, action, nomeResult, listaEnderecos)
