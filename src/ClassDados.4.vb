@@ -120,11 +120,14 @@ Partial Public Class ClassDados
                 Cliente.ExibePreco = False
             End If
 
-            ' Any exception from here up, such as a duplicate group in a list, is swallowed. The
-            ' function then returns whatever ValidaLogin held, and the remaining fields are left
+            ' Any exception from here up, such as a duplicate group in a list, is logged. The
+            ' function then returns False, and the remaining fields are left
             ' unset.
             clientes = ""
         Catch EX As Exception
+            Cat.GravaMensagemLogCataloto("ValidaLogin. ERRO: " & EX.Message)
+            Cliente.UserOK = False
+            ValidaLogin = False
         End Try
 
 
