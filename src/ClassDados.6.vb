@@ -364,12 +364,18 @@ Partial Public Class ClassDados
             End If
         End If
 
-        ' Retries every 5 seconds until the write succeeds, for example while another process
+        ' Retries every 5 seconds, up to 3 attempts, for example while another process
         ' holds the file. DoEvents keeps the window responsive in the meantime.
+        Dim tentativasGravacao As Integer = 0
         Do
             Try
                 File.WriteAllBytes(arquivoComPathLocal, descompactado)
             Catch ex2 As Exception
+                tentativasGravacao += 1
+                If tentativasGravacao >= 3 Then
+                    Cat.GravaMensagemLogCataloto("AtualizaGrupo->ERRO AO GRAVAR ARQUIVO: " & ex2.Message)
+                    Return False
+                End If
                 Thread.Sleep(5000)
                 Application.DoEvents()
                 Continue Do
@@ -628,12 +634,15 @@ Partial Public Class ClassDados
             Return False
         End If
 
-        ' Retries every 5 seconds until the file can be written, logging each failure.
+        ' Retries every 5 seconds, up to 3 attempts, logging each failure.
+        Dim tentativasGravacao As Integer = 0
         Do
             Try
                 File.WriteAllBytes(arquivoComPathLocal, descompactado)
             Catch ex2 As Exception
                 Cat.GravaMensagemLogCataloto("AtualizaItensWebService: CRIA O ARQUIVO. ERRO: " & ex2.Message)
+                tentativasGravacao += 1
+                If tentativasGravacao >= 3 Then Return False
                 Thread.Sleep(5000)
                 Application.DoEvents()
                 Continue Do
