@@ -126,11 +126,14 @@ Partial Public Class ClassDados
                 Return False
             End If
             Dim caminhoArquivoSaldo As String = IO.Path.Combine(Tr.GetPath(), "CatalogoSaldo.dll")
+            Dim tentativas As Integer = 0
             Do
                 Try
                     IO.File.WriteAllBytes(caminhoArquivoSaldo, myBytes)
                     Exit Do
                 Catch ex As Exception
+                    tentativas += 1
+                    If tentativas >= 5 Then Throw
                     Threading.Thread.Sleep(5000)
                 End Try
                 Application.DoEvents()
@@ -238,11 +241,14 @@ Partial Public Class ClassDados
         End If
 
         'salva no disco o local o arquivo baixado e descomprimido
+        Dim tentativas As Integer = 0
         Do
             Try
                 IO.File.WriteAllBytes(caminhoArquivoInformacoesFilial, myInfoFilialBytesUncompress)
             Catch ex As Exception
                 Cat.GravaMensagemLogCataloto("Falha ao salvar o arquivo de informacoes da filial: " & ex.Message)
+                tentativas += 1
+                If tentativas >= 5 Then Return False
                 Threading.Thread.Sleep(5000)
                 Application.DoEvents()
                 Continue Do
@@ -358,10 +364,14 @@ Partial Public Class ClassDados
         End If
 
         'salva no disco o local o arquivo baixado e descomprimido
+        Dim tentativas As Integer = 0
         Do
             Try
                 IO.File.WriteAllBytes(caminhoArquivoPrecos, bytesArquivoUncompress)
             Catch ex As Exception
+                Cat.GravaMensagemLogCataloto("Falha ao salvar o arquivo de precos: " & ex.Message)
+                tentativas += 1
+                If tentativas >= 5 Then Return False
                 Threading.Thread.Sleep(5000)
                 Application.DoEvents()
                 Continue Do
@@ -410,11 +420,17 @@ Partial Public Class ClassDados
 
     Private Shared Sub ExcluiArquivoTemporarioVersao()
         Dim caminhoOld As String = IO.Path.Combine(Tr.GetPath(), "CatalogoPecas.exe.old")
+        Dim tentativas As Integer = 0
         Do
             If IO.File.Exists(caminhoOld) = False Then Exit Sub
             Try
                 IO.File.Delete(caminhoOld)
             Catch ex As Exception
+                tentativas += 1
+                If tentativas >= 5 Then
+                    Cat.GravaMensagemLogCataloto("Falha ao excluir o arquivo temporario da versao: " & ex.Message)
+                    Exit Sub
+                End If
                 Tr.Sleep(5000)
                 Continue Do
             End Try
