@@ -259,6 +259,7 @@ Public Class ClassEngine
 
         Dim local As String = Cat.GetCaminhoArquivoVotos()
         If Not System.IO.File.Exists(local) Then
+            LoadHashVotosTemp()
             Exit Sub
         End If
 
