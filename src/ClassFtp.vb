@@ -202,8 +202,9 @@ Public Class ClassFtp
 
             Dim emailDestinoCC As String = ""
             Try
-                ' AdicionaContatosCC reports a bad address itself and returns without throwing, so
-                ' addresses after the first bad one are left out and the send continues.
+                ' With messages shown, AdicionaContatosCC reports a bad address itself and returns
+                ' without throwing, so addresses after the first bad one are left out and the send
+                ' continues. Without messages, a single bad address throws and ends up here.
                 If Not String.IsNullOrWhiteSpace(parametros.cc) Then
                     AdicionaContatosCC(parametros.cc, email, exibeMensagem)
                 End If
@@ -388,6 +389,8 @@ Public Class ClassFtp
                     End If
 
                     FgMsgBoxVB(msg, "AdicionaContatosCC->" & emails)
+                Else
+                    Throw
                 End If
             End Try
         End If
@@ -509,9 +512,11 @@ Public Class ClassFtp
             Dim myHtml = ""
             Dim requestResponse As WebRequest = Nothing
             requestResponse = WebRequest.Create(myUrl)
-            Dim readStream As New IO.StreamReader(requestResponse.GetResponse().GetResponseStream())
-            myHtml = readStream.ReadToEnd()
-            readStream.Close()
+            Using resposta As WebResponse = requestResponse.GetResponse()
+                Using readStream As New IO.StreamReader(resposta.GetResponseStream())
+                    myHtml = readStream.ReadToEnd()
+                End Using
+            End Using
             Return myHtml
 
         Catch ex As Exception
@@ -576,14 +581,16 @@ Public Class ClassFtp
             request.Proxy = GetProxy()
             ' ContentLength is -1 when the header is absent, so only an explicit zero length skips
             ' reading and leaves Dados empty.
-            If request.GetResponse().ContentLength <> 0 Then
-                Using stream As Stream = request.GetResponse().GetResponseStream()
-                    ' The body is always decoded as UTF-8, whatever charset the server declares.
-                    Using streamReader As StreamReader = New StreamReader(stream, Encoding.UTF8)
-                        resposta = streamReader.ReadToEnd()
+            Using response As WebResponse = request.GetResponse()
+                If response.ContentLength <> 0 Then
+                    Using stream As Stream = response.GetResponseStream()
+                        ' The body is always decoded as UTF-8, whatever charset the server declares.
+                        Using streamReader As StreamReader = New StreamReader(stream, Encoding.UTF8)
+                            resposta = streamReader.ReadToEnd()
+                        End Using
                     End Using
-                End Using
-            End If
+                End If
+            End Using
 
             Return New RetornoOpenUrl With {
                 .DeuCerto = True,
