@@ -55,7 +55,7 @@ Public Class ClassImagem
             formatPixel = System.Drawing.Imaging.PixelFormat.Format24bppRgb
         End If
 
-        Dim bmPhoto As System.Drawing.Bitmap = New System.Drawing.Bitmap(width, height, formatPixel)
+        Dim bmPhoto As System.Drawing.Bitmap = New System.Drawing.Bitmap(width, height, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         bmPhoto.SetResolution(imgPhoto.HorizontalResolution, imgPhoto.VerticalResolution)
 
         Dim grPhoto As Graphics = Graphics.FromImage(bmPhoto)
@@ -69,6 +69,11 @@ Public Class ClassImagem
                           GraphicsUnit.Pixel)
         grPhoto.Dispose()
 
+        If usar8Bits Then
+            Dim bm8 As System.Drawing.Bitmap = bmPhoto.Clone(New Rectangle(0, 0, width, height), formatPixel)
+            bmPhoto.Dispose()
+            Return bm8
+        End If
         Return bmPhoto
     End Function
     Private m_diretorioImagens As String
@@ -146,8 +151,9 @@ Public Class ClassImagem
             ' The colour of the top-left pixel becomes fully transparent everywhere, so the
             ' watermark's background drops out.
             watermark_bm.MakeTransparent(watermark_bm.GetPixel(0, 0))
-            Dim pagina_gr As Graphics = Graphics.FromImage(result_bm)
-            pagina_gr.DrawImage(watermark_bm, x, y)
+            Using pagina_gr As Graphics = Graphics.FromImage(result_bm)
+                pagina_gr.DrawImage(watermark_bm, x, y)
+            End Using
             Return True
         Catch ex As Exception
             Return False
@@ -222,15 +228,17 @@ Public Class ClassImagem
             Dim arquivoByteEncriptado = File.ReadAllBytes(localArquivo)
             Dim arquivoByteDesencriptado = Tr.DesCriptografaBytesToBytes(arquivoByteEncriptado, Tr.GetAESPwd2)
             Using ms = New MemoryStream(arquivoByteDesencriptado)
-                If resolucao = ResolucaoImagem.Baixa165 Then
-                    ' Stretches to 165x165 without keeping the aspect ratio, unlike the FixedSize
-                    ' path in CriaImagemBinarioPicture.
-                    Return New Bitmap(New Bitmap(ms), 165, 165)
-                ElseIf resolucao = ResolucaoImagem.UltraBaixa60 Then
-                    Return New Bitmap(New Bitmap(ms), 60, 60)
-                Else
-                    Return New Bitmap(ms)
-                End If
+                Using src = New Bitmap(ms)
+                    If resolucao = ResolucaoImagem.Baixa165 Then
+                        ' Stretches to 165x165 without keeping the aspect ratio, unlike the FixedSize
+                        ' path in CriaImagemBinarioPicture.
+                        Return New Bitmap(src, 165, 165)
+                    ElseIf resolucao = ResolucaoImagem.UltraBaixa60 Then
+                        Return New Bitmap(src, 60, 60)
+                    Else
+                        Return New Bitmap(src)
+                    End If
+                End Using
             End Using
         Catch ex As Exception
             ' Any failure here, including a decryption or decoding error, deletes the file from
@@ -257,14 +265,16 @@ Public Class ClassImagem
         End Try
         Dim arquivoByteDesencriptado = Tr.DesCriptografaBytesToBytes(arquivoByteEncriptado, Tr.GetAESPwd2)
         Using ms = New MemoryStream(arquivoByteDesencriptado)
-            If (resolucao = ResolucaoImagem.Baixa165) Then
-                pictureBox1.Image = FixedSize(New Bitmap(ms), 165, 165)
-            ElseIf resolucao = ResolucaoImagem.UltraBaixa60 Then
-                'usa 8 bits pra diminuir tamanho
-                pictureBox1.Image = FixedSize(New Bitmap(ms), 60, 60, usar8Bits:=True)
-            Else
-                pictureBox1.Image = New Bitmap(ms)
-            End If
+            Using src = New Bitmap(ms)
+                If (resolucao = ResolucaoImagem.Baixa165) Then
+                    pictureBox1.Image = FixedSize(src, 165, 165)
+                ElseIf resolucao = ResolucaoImagem.UltraBaixa60 Then
+                    'usa 8 bits pra diminuir tamanho
+                    pictureBox1.Image = FixedSize(src, 60, 60, usar8Bits:=True)
+                Else
+                    pictureBox1.Image = New Bitmap(src)
+                End If
+            End Using
         End Using
         Return True
     End Function
@@ -290,14 +300,16 @@ Public Class ClassImagem
 
     Public Function ConverteBytesEmImagem(ByRef vetorBytes As Byte(), Optional ByVal utilizarBaixaResolucao As Boolean = False) As Bitmap
         Using ms = New MemoryStream(vetorBytes)
-            Dim fullImage = New Bitmap(ms)
-            If (utilizarBaixaResolucao = True) Then
-                ' Stretches to 165x165 regardless of aspect ratio.
-                Dim thumbnail As Image = fullImage.GetThumbnailImage(165, 165, Nothing, IntPtr.Zero)
-                Return New Bitmap(thumbnail)
-            Else
-                Return fullImage
-            End If
+            Using fullImage = New Bitmap(ms)
+                If (utilizarBaixaResolucao = True) Then
+                    ' Stretches to 165x165 regardless of aspect ratio.
+                    Using thumbnail As Image = fullImage.GetThumbnailImage(165, 165, Nothing, IntPtr.Zero)
+                        Return New Bitmap(thumbnail)
+                    End Using
+                Else
+                    Return New Bitmap(fullImage)
+                End If
+            End Using
         End Using
     End Function
 
@@ -404,7 +416,9 @@ Public Class ClassImagem
         End Try
         Dim arquivoByteDesencriptado = Tr.DesCriptografaBytesToBytes(arquivoByteEncriptado, Tr.GetAESPwd2)
         Using ms = New MemoryStream(arquivoByteDesencriptado)
-            Return Image.FromStream(ms)
+            Using img = Image.FromStream(ms)
+                Return New Bitmap(img)
+            End Using
         End Using
     End Function
     ''' <summary>
