@@ -65,8 +65,8 @@ Public Class DestaqueItem
 
         If Not Imagem.CarregaImagemCatalogo(pathArquivoExibe, Me.PictureBox1, False, ClassImagem.ResolucaoImagem.Baixa165) Then
             ' The placeholder stays unless the background download succeeds and replaces it.
-            ThreadAtualizaFoto.Start()
             Me.PictureBox1.Image = Imagem.ImagemNaoDisponivel
+            ThreadAtualizaFoto.Start()
         Else
             ' The watermark goes only on a loaded photo, never on a placeholder.
             If TemWaterMark Then
@@ -81,10 +81,13 @@ Public Class DestaqueItem
         ' Runs on ThreadAtualizaFoto; on failure nothing changes.
         Dim resultadoDownload = Cat.TryDownloadPictureCatalogoFromSQLite(Me.m_CodigoItem, 1)
 
-        If resultadoDownload.DeuCerto Then
-            If Imagem.CarregaImagemCatalogo(resultadoDownload.PathArquivoDownload, Me.PictureBox1, False, ClassImagem.ResolucaoImagem.Baixa165) Then
-                If TemWaterMark Then Me.PictureBox1.Image = Imagem.AplicaWaterMarkPicture(Me.PictureBox1, PictureBoxMarcaDagua)
-            End If
+        ' A card that is not shown, or no longer, has no handle to show the photo on.
+        If resultadoDownload.DeuCerto AndAlso IsHandleCreated Then
+            Me.Invoke(New MethodInvoker(Sub()
+                If Imagem.CarregaImagemCatalogo(resultadoDownload.PathArquivoDownload, Me.PictureBox1, False, ClassImagem.ResolucaoImagem.Baixa165) Then
+                    If TemWaterMark Then Me.PictureBox1.Image = Imagem.AplicaWaterMarkPicture(Me.PictureBox1, PictureBoxMarcaDagua)
+                End If
+            End Sub))
         End If
 
     End Sub
