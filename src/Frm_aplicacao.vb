@@ -406,17 +406,20 @@ Friend Class Frm_aplicacao
 
         resultadoDownload = Cat.TryDownloadPictureCatalogoFromSQLite(m_codigoItem, 1)
 
-        If resultadoDownload.DeuCerto Then
+        ' A window closed before the download ends has no handle left to show the photo on.
+        If resultadoDownload.DeuCerto AndAlso IsHandleCreated Then
 
-            If Imagem.CarregaImagemCatalogo(resultadoDownload.PathArquivoDownload, PictureBox1, False, ClassImagem.ResolucaoImagem.Normal) Then
+            Me.BeginInvoke(New MethodInvoker(Sub()
+                If Imagem.CarregaImagemCatalogo(resultadoDownload.PathArquivoDownload, PictureBox1, False, ClassImagem.ResolucaoImagem.Normal) Then
 
-                If TemWaterMark Then
+                    If TemWaterMark Then
 
-                    PictureBox1.Image = Imagem.AplicaWaterMarkPicture(Me.PictureBox1, PictureBoxMarcaDagua)
+                        PictureBox1.Image = Imagem.AplicaWaterMarkPicture(Me.PictureBox1, PictureBoxMarcaDagua)
+
+                    End If
 
                 End If
-
-            End If
+            End Sub))
 
         End If
 
@@ -554,7 +557,9 @@ Friend Class Frm_aplicacao
     End Sub
 
     Private Sub BT_AUMENTA_Click(sender As Object, e As EventArgs) Handles BT_AUMENTA.Click
-        Me.TXT_QTD.Value += Me.TXT_QTD.Increment
+        If Me.TXT_QTD.Value + Me.TXT_QTD.Increment <= Me.TXT_QTD.Maximum Then
+            Me.TXT_QTD.Value += Me.TXT_QTD.Increment
+        End If
     End Sub
 
     Private Sub BT_DIMINUI_Click(sender As Object, e As EventArgs) Handles BT_DIMINUI.Click

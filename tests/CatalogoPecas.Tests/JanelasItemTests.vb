@@ -64,6 +64,10 @@ Public Class JanelasItemTests
 
         SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 3
         Assert.Equal(3, m_Pedido.GetQuantidadePedido("123"))
+        ' + stops at the box's maximum instead of raising past it.
+        SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD").Value = 9999
+        Dispara(SessaoTests.Controle(Of Button)(frm, "BT_AUMENTA"), "OnClick", EventArgs.Empty)
+        Assert.Equal(9999, m_Pedido.GetQuantidadePedido("123"))
         frm.Close()
     End Sub
 
