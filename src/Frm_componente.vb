@@ -7,7 +7,7 @@ Public Class Frm_componente
     Private ReadOnly ThreadAtualizaFotoPai As New Threading.Thread(AddressOf AtualizaFotoItemPai)
 
     ' ESSA SUB EXECUTA A THREAD PARA DOWNLOAD DA IMAGENS DO ITEM COMPONENTE 
-    Private ReadOnly ThreadAtualizaFotoComponente As New Threading.Thread(AddressOf AtualizaFotoItemComponente)
+    Private ThreadAtualizaFotoComponente As New Threading.Thread(AddressOf AtualizaFotoItemComponente)
 
     ''' <summary>
     ''' Entry point for the form. It loads the parent item, its price and picture, then fills the
@@ -172,7 +172,7 @@ Public Class Frm_componente
     Private Sub CarregaImagemPai(ByVal codigoItem As String, ByVal numeroImagem As Integer)
         Dim PathImagem As String
         Dim Atraso As Boolean = False
-        If String.IsNullOrEmpty(TXT_CODIGO.Text) Then Exit Sub
+        If String.IsNullOrEmpty(codigoItem) Then Exit Sub
         PictureBox1.Image = My.Resources.CarregandoImagem
         ' Pumps pending messages so the loading picture is painted before the blocking load below.
         ' Other queued events can also run here.
@@ -195,16 +195,16 @@ Public Class Frm_componente
     Private Sub CarregaImagemComponente(ByVal codigoItem As String, ByVal numeroImagem As Integer)
         Dim PathImagem As String
         Dim Atraso As Boolean = False
-        If String.IsNullOrEmpty(TXT_CODIGO.Text) Then Exit Sub
+        If String.IsNullOrEmpty(codigoItem) Then Exit Sub
         PictureBoxComponente.Image = My.Resources.CarregandoImagem
         Application.DoEvents()
         PathImagem = Imagem.GetPathImagemCatalogo(codigoItem, numeroImagem)
         If Imagem.CarregaImagemCatalogo(PathImagem, PictureBoxComponente, False, ClassImagem.ResolucaoImagem.Normal) Then
         Else
             Try
-                ' Same one-shot rule as the parent thread. The worker reads m_codigoItem when it
-                ' runs, so it fetches whatever component is current at that moment, not
-                ' necessarily codigoItem.
+                ' Each missing picture starts a new download thread. The worker reads m_codigoItem
+                ' when it runs and shows the result only if that component is still the current one.
+                ThreadAtualizaFotoComponente = New Threading.Thread(AddressOf AtualizaFotoItemComponente)
                 ThreadAtualizaFotoComponente.Start()
             Catch ex As Exception
             End Try
@@ -219,21 +219,29 @@ Public Class Frm_componente
         ' Runs on the background thread and reads m_codigoInternoItemPai, which RecebeItem sets
         ' before any picture is loaded.
         ReturnDown = Cat.TryDownloadPictureCatalogoFromSQLite(m_codigoInternoItemPai, 1)
-        If ReturnDown.DeuCerto Then
-            If Imagem.CarregaImagemCatalogo(ReturnDown.PathArquivoDownload, PictureBox1, False, ClassImagem.ResolucaoImagem.Normal) Then
-                If TemWaterMark Then PictureBox1.Image = Imagem.AplicaWaterMarkPicture(PictureBox1, PictureBoxMarcaDagua)
-            End If
+        ' A window closed before the download ends has no handle left to show the photo on.
+        If ReturnDown.DeuCerto AndAlso IsHandleCreated Then
+            Me.BeginInvoke(New MethodInvoker(Sub()
+                                                 If Imagem.CarregaImagemCatalogo(ReturnDown.PathArquivoDownload, PictureBox1, False, ClassImagem.ResolucaoImagem.Normal) Then
+                                                     If TemWaterMark Then PictureBox1.Image = Imagem.AplicaWaterMarkPicture(PictureBox1, PictureBoxMarcaDagua)
+                                                 End If
+                                             End Sub))
         End If
     End Sub
 
     ' SUB CHAMADA PELO THREAD PARA DOWNLOAD DAS IMAGENS
     Private Sub AtualizaFotoItemComponente()
         Dim ReturnDown As CatalogoClass.ResultDownloadPicture
-        ReturnDown = Cat.TryDownloadPictureCatalogoFromSQLite(m_codigoItem, 1)
-        If ReturnDown.DeuCerto Then
-            If Imagem.CarregaImagemCatalogo(ReturnDown.PathArquivoDownload, PictureBoxComponente, False, ClassImagem.ResolucaoImagem.Normal) Then
-                If TemWaterMark Then PictureBoxComponente.Image = Imagem.AplicaWaterMarkPicture(PictureBoxComponente, PictureBoxMarcaDagua)
-            End If
+        Dim codigoItem As String = m_codigoItem
+        ReturnDown = Cat.TryDownloadPictureCatalogoFromSQLite(codigoItem, 1)
+        ' A window closed before the download ends has no handle left to show the photo on.
+        If ReturnDown.DeuCerto AndAlso IsHandleCreated Then
+            Me.BeginInvoke(New MethodInvoker(Sub()
+                                                 If codigoItem <> m_codigoItem Then Exit Sub
+                                                 If Imagem.CarregaImagemCatalogo(ReturnDown.PathArquivoDownload, PictureBoxComponente, False, ClassImagem.ResolucaoImagem.Normal) Then
+                                                     If TemWaterMark Then PictureBoxComponente.Image = Imagem.AplicaWaterMarkPicture(PictureBoxComponente, PictureBoxMarcaDagua)
+                                                 End If
+                                             End Sub))
         End If
     End Sub
 
