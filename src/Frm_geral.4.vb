@@ -122,6 +122,7 @@ Partial Public Class Frm_geral
             CarregaOpcoesCatalogo()
         Catch ex As Exception
             Dim w_erro = ex.Message
+            Cat.GravaMensagemLogCataloto("OpcoesDoProgramaToolStripMenuItem_click->" + w_erro)
         End Try
         Consultar(True)
     End Sub
@@ -217,11 +218,11 @@ Partial Public Class Frm_geral
                 'exibe o telefone da empresa no catálogo (canto superior direito)
                 LBL_DDD.Text = Tr.GetDDD(w_fone)
                 LBL_FONE.Text = GetDigitosTelefoneSemDdd(w_fone)
-                ' Eight or more characters without a dash get one between the first and second
-                ' group of four, e.g. "12345678" becomes "1234-5678". Only positions 1 to 8 are
-                ' kept.
+                ' Eight or more characters without a dash get one before the last four, e.g.
+                ' "12345678" becomes "1234-5678" and "912345678" becomes "91234-5678". All
+                ' characters are kept.
                 If LBL_FONE.Text.Length >= 8 AndAlso Not LBL_FONE.Text.Contains("-") Then
-                    LBL_FONE.Text = Tr.Mid(LBL_FONE.Text, 1, 4) + "-" + Tr.Mid(LBL_FONE.Text, 5, 4)
+                    LBL_FONE.Text = Tr.Mid(LBL_FONE.Text, 1, LBL_FONE.Text.Length - 4) + "-" + Tr.Mid(LBL_FONE.Text, LBL_FONE.Text.Length - 3, 4)
                 End If
                 PictureBoxTelefone.Visible = True
             Else
