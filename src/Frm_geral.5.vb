@@ -597,7 +597,9 @@ Partial Public NotInheritable Class Frm_geral
     ' Each call replaces the list's ImageList with a new 165x165 one. Images are shown at that
     ' size.
     Dim imageList As New ImageList With {.TransparentColor = Color.Transparent, .ColorDepth = ColorDepth.Depth24Bit, .ImageSize = New System.Drawing.Size(165, 165)}
+    Dim imageListAnterior As ImageList = Me.ListView_Misto.LargeImageList
     Me.ListView_Misto.LargeImageList = imageList
+    If imageListAnterior IsNot Nothing Then imageListAnterior.Dispose()
     Me.ListView_Misto.Items.Clear()
     Dim pic As New PictureBox
     Dim pathImagem As String
@@ -650,7 +652,9 @@ Partial Public NotInheritable Class Frm_geral
   Private Sub CarregaImagemNovo(codigoItem As String, numeroImagem As Integer, tentaAtualizarImagemWeb As Boolean)
 
     Dim imageList As New ImageList With {.TransparentColor = Color.Transparent, .ColorDepth = ColorDepth.Depth24Bit, .ImageSize = New System.Drawing.Size(165, 165)}
+    Dim imageListAnterior As ImageList = Me.ListView_Misto.LargeImageList
     Me.ListView_Misto.LargeImageList = imageList
+    If imageListAnterior IsNot Nothing Then imageListAnterior.Dispose()
     Me.ListView_Misto.Items.Clear()
     Dim pic As New PictureBox
     Dim pathImagem As String
