@@ -152,9 +152,6 @@ Partial Public NotInheritable Class Frm_geral
         End If
 
         Try
-            ' The current search is stored before the fields are overwritten, so the back button
-            ' can restore it.
-            GuardaPesquisaHistorico()
             ' Reads the first selected row. With no selected row this throws, and the Catch leaves
             ' the search as it was.
             idx = DataGridView_Equiv.SelectedRows.Item(0).Index
@@ -162,6 +159,9 @@ Partial Public NotInheritable Class Frm_geral
             sCodigo = DataGridView_Equiv("EQUIV_CODIGO", idx).Value.ToString
             sCodigoUser = DataGridView_Equiv("EQUIV_COD_USER", idx).Value.ToString
             sEmbalagem = DataGridView_Equiv("EQUIV_EMBALAGEM", idx).Value.ToString
+            ' The current search is stored before the fields are overwritten, so the back button
+            ' can restore it.
+            GuardaPesquisaHistorico()
 
             ' The group is switched only when a group filter is already chosen. Otherwise the
             ' search stays across all groups.
@@ -180,6 +180,7 @@ Partial Public NotInheritable Class Frm_geral
             ' Puts the cursor back in case the failure left it in another state.
             Me.Cursor = Cursors.Default
             Dim erro = ex.Message
+            Cat.GravaMensagemLogCataloto("DataGridView_Equiv_CellClick->" & erro)
         End Try
 
     End Sub
