@@ -17,6 +17,9 @@ Friend NotInheritable Class Frm_pedido
         DataGridView_Pedido.DataSource = m_Pedido.CreateDataSource_Pedido()
         If DataGridView_Pedido.Rows.Count = 0 Then
             LBL_INFO.Visible = True
+            TemAlgumConteudoIPI = False
+            TemAlgumConteudoST = False
+            LEGENDA_SALDO_INSUFICIENTE.Visible = False
         Else
             LBL_INFO.Visible = False
             If TemST = False Then DataGridView_Pedido.Columns("PEDIDO_PERC_ST").Visible = False
@@ -82,9 +85,13 @@ Friend NotInheritable Class Frm_pedido
         imgList.ColorDepth = ColorDepth.Depth32Bit
         imgList.Images.Add(pb.Image)
 
+        Dim imgRemover As Image = imgList.Images(0)
         For i As Integer = 0 To DataGridView_Pedido.RowCount - 1
-            DataGridView_Pedido.Item("REMOVER", i).Value = imgList.Images(0)
+            DataGridView_Pedido.Item("REMOVER", i).Value = imgRemover
         Next
+        imgList.Dispose()
+        pb.Image.Dispose()
+        pb.Dispose()
 
     End Sub
 
@@ -293,6 +300,7 @@ Friend NotInheritable Class Frm_pedido
                     Engine.MostraAplicacao(DataGridView_Pedido, False)
             End Select
         Catch ex As Exception
+            Cat.GravaMensagemLogCataloto("Erro ao alterar item do pedido -> " & ex.Message)
         End Try
     End Sub
 

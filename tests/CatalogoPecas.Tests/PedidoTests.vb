@@ -134,6 +134,11 @@ Public Class PedidoTests
             Assert.Equal(Color.LightCoral, grade.Item("PEDIDO_PRECO", 0).Style.ForeColor)
             Assert.NotEqual(Color.PaleGoldenrod, grade.Rows(0).DefaultCellStyle.BackColor)
             Assert.Equal(Color.PaleGoldenrod, grade.Rows(1).DefaultCellStyle.BackColor)
+
+            ' Emptied, the window drops the short-stock legend.
+            m_Pedido.Clear()
+            GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(janela, {EventArgs.Empty})
+            Assert.False(CType(GetType(Frm_pedido).GetProperty("LEGENDA_SALDO_INSUFICIENTE", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(janela), ToolStripItem).Available)
         End Using
     End Sub
 
