@@ -904,10 +904,8 @@ Module Module1
         th.Join()
 
         Dim structRetorno As New RetornoDownload
-        ' Nothing is found when DownloadNovoFromWebService leaves early on a non-Base64 reply,
-        ' because that path never writes to HashRetornoDownloads. TryGetValue then leaves
-        ' structRetorno as the default (DeuCerto False, MensagemErro Nothing), unless an entry for
-        ' the same URL remains from an earlier call.
+        ' DownloadNovoFromWebService writes the entry for this URL before it ends, including
+        ' after a non-Base64 reply, so TryGetValue reads the result of this call.
         HashRetornoDownloads.TryGetValue(downloadHttpUrl, structRetorno)
         Return structRetorno
 
@@ -937,21 +935,21 @@ Module Module1
             Try
                 Dim httpString As String
                 httpString = ClassDados.GetConteudoBase64CompactadoDatacenter(myStructParametros.downloadHttpUrl)
-                ' Exit Sub still runs the Finally block, but it skips the result bookkeeping at
-                ' the end of this sub.
+                ' Exit Do still runs the Finally block, and the result bookkeeping at the end of
+                ' this sub records the failure.
                 If Not ClassDados.IsBase64String(httpString) Then
-                    Exit Sub
+                    mstr_Error = httpString
+                    Exit Do
                 End If
-                ' deuCerto is set before the bytes are decoded and written, and write errors below
-                ' are ignored. So DeuCerto only means a Base64 reply arrived, not that
-                ' pathFileDestino was written.
-                deuCerto = True
+                ' deuCerto is only set once pathFileDestino was written. A write error is kept in
+                ' mstr_Error.
                 Dim arrayBase64 As Byte() = Convert.FromBase64String(httpString)
                 Dim arrayDescompactado As Byte() = Tr.UnzipAsBytes(arrayBase64)
                 Try
                     System.IO.File.WriteAllBytes(myStructParametros.pathFileDestino, arrayDescompactado)
+                    deuCerto = True
                 Catch ex As Exception
-
+                    mstr_Error = ex.Message
                 End Try
 
             Catch ex As Exception
@@ -1031,6 +1029,7 @@ Module Module1
                 ' an empty password therefore goes out with no credentials.
                 If Not String.IsNullOrEmpty(username) AndAlso Not String.IsNullOrEmpty(pwd) Then
                     myRequest.Credentials = New NetworkCredential(username, pwd)
+                    If myRequest.Proxy IsNot Nothing Then myRequest.Proxy.Credentials = New NetworkCredential(username, pwd)
                 End If
                 Dim headers As WebHeaderCollection = myRequest.Headers
                 headers.Set("Cache-Control", "no-cache")
