@@ -43,15 +43,17 @@ Public Class RotinasCompartilhadas
             ' these lines filter the resource
             Dim resource_name As String = resource_container & "." & resourceName
 
-            Dim reader As Stream = _assembly.GetManifestResourceStream(resource_name)
-            If reader Is Nothing Then
-                Return False
-            End If
+            Using reader As Stream = _assembly.GetManifestResourceStream(resource_name)
+                If reader Is Nothing Then
+                    Return False
+                End If
 
-            ' FileMode.Create replaces any existing file at this path.
-            Dim writer As New FileStream(diretorioDestino, FileMode.Create, FileAccess.Write)
+                ' FileMode.Create replaces any existing file at this path.
+                Using writer As New FileStream(diretorioDestino, FileMode.Create, FileAccess.Write)
 
-            ReadWriteStream(reader, writer)
+                    ReadWriteStream(reader, writer)
+                End Using
+            End Using
 
             Return True
 
