@@ -4,9 +4,9 @@ Imports System.IO
 Partial Public Class Tr
     Public Shared Sub CriaArquivo(ByVal valorEscrita As String, ByVal pathFile As String)
         Try
-            Dim fileStream As New StreamWriter(pathFile)
-            fileStream.WriteLine(valorEscrita)
-            fileStream.Close()
+            Using fileStream As New StreamWriter(pathFile)
+                fileStream.WriteLine(valorEscrita)
+            End Using
         Catch ex As System.UnauthorizedAccessException
             Dim auxMensagem = "NÃO FOI POSSÍVEL OBTER ACESSO AO DIRETÓRIO: " + IO.Path.GetDirectoryName(pathFile) + Environment.NewLine + Environment.NewLine
             auxMensagem &= ex.Message + Environment.NewLine + Environment.NewLine
