@@ -76,9 +76,9 @@ Partial Public Class Tr
     Public Shared Function CarregaConfiguracaoRegistro(nome As String, Optional defaultValue As String = "") As String
 
         Try
-            Dim auxValor As String = Registry.GetValue("HKEY_CURRENT_USER\Software\Dordetec", nome, String.Empty)?.ToString
+            Dim auxValor As String = Registry.GetValue("HKEY_CURRENT_USER\Software\Dordetec", nome, defaultValue)?.ToString
             If auxValor Is Nothing Then
-                auxValor = ""
+                auxValor = defaultValue
             End If
 
             Return auxValor
@@ -190,6 +190,14 @@ Partial Public Class Tr
         'Cria o backup do executável
         '----------------------------
         Dim backupName As String = arquivoAtual & ".old"
+        If serialBuffer.Length <= 1 OrElse bytes Is Nothing OrElse bytes.Length = 0 Then
+            ApagaArquivosTemporariosAtualizacaoVersao(resultCriaPlaceholder)
+            Cat.GravaMensagemLogCataloto("Falha ao atualizar o programa")
+            If exibeMensagemFalha Then
+                FgMsgBoxVB("Falha ao atualizar o programa", "Dordetec Update")
+            End If
+            Return False
+        End If
         File.Replace(resultCriaPlaceholder.ArquivoExecutavelTemporario, arquivoAtual, backupName)
 
         ApagaArquivosTemporariosAtualizacaoVersao(resultCriaPlaceholder)
