@@ -18,7 +18,7 @@ Partial Public Class Tr
                 Return ""
             End If
         Catch ex As Exception
-            Return ex.Message
+            Return ""
         End Try
     End Function
 
