@@ -421,7 +421,7 @@ Partial Public Class Tr
                     Case AscW("ú") To AscW("ü")
                         NewWord = NewWord.Substring(0, i) & "u" & Right(newPalavra, tamanho - i - 1)
                     Case 144, 147
-                        NewWord = NewWord.Substring(0, i) & Right(newPalavra, tamanho - i - 1)
+                        NewWord = NewWord.Substring(0, i) & GetChar(26) & Right(newPalavra, tamanho - i - 1)
                     Case 146
                         NewWord = NewWord.Substring(0, i) & " " & Right(newPalavra, tamanho - i - 1)
                     Case 150
@@ -438,6 +438,7 @@ Partial Public Class Tr
             End Try
         Next
 
+        NewWord = NewWord.Replace(GetChar(26), "")
         Return NewWord
     End Function
 
