@@ -169,7 +169,13 @@ Public Class frm_cotit
 
         Dim streamBoleto As String = DataGridViewTitulos.Item("STREAM_BOLETO", row).Value.ToString()
 
-        Dim nomeArquivo = GetGeraRelatorioCotacaoPDF(streamBoleto)
+        Dim nomeArquivo As String
+        Try
+            nomeArquivo = GetGeraRelatorioCotacaoPDF(streamBoleto)
+        Catch ex As System.Net.WebException
+            Tr.FgMsgBoxVB(ex.Message, "Atenção")
+            Return
+        End Try
 
         Dim rt As CatalogoClass.RetornoSalvaArquivo64 = Cat.SalvaArquivoBase64(nomeArquivo, "arquivo.pdf")
 
