@@ -562,11 +562,9 @@ Partial Public NotInheritable Class Frm_geral
         End If
 
 
-        ' Previous is disabled when the page holds fewer than 50 items, or when the page read from
-        ' ListView_Imagens.Tag is zero or below, which means the first page.
-        If (ListView_Imagens.Items.Count < 50) Then
-            LNK_ANTERIOR.Enabled = False
-        End If
+        ' Previous is disabled when the page read from ListView_Imagens.Tag is zero or below,
+        ' which means the first page.
+        LNK_ANTERIOR.Enabled = True
 
         Dim PaginaInicial As Integer = Tr.TransformaInteger(ListView_Imagens.Tag.ToString)
         If PaginaInicial <= 0 Then
