@@ -112,6 +112,8 @@ Friend NotInheritable Class frm_historico_pedidos
                 Case Else
                     DataGridViewTotais.Item("COLUNA_DESTINO", var).Value = New Bitmap(1, 1)
             End Select
+            MyImageList.Dispose()
+            myPictureBox.Dispose()
         Next
     End Sub
 
