@@ -130,10 +130,10 @@ Friend NotInheritable Class frm_imagem
         Else
 
             ' The worker tries a download and replaces the photo if it succeeds. Until then the
-            ' placeholder below stays.
-            ThreadAtualizaFoto.Start()
-
+            ' placeholder set here stays.
             PictureBox1.Image = Imagem.ImagemNaoDisponivel
+
+            ThreadAtualizaFoto.Start()
 
         End If
 
@@ -143,11 +143,18 @@ Friend NotInheritable Class frm_imagem
 
         Dim ret As CatalogoClass.ResultDownloadPicture = Cat.TryDownloadPictureCatalogoFromSQLite(m_codigoItem, 1)
 
-        If ret.DeuCerto Then
-            If Imagem.CarregaImagemCatalogo(ret.PathArquivoDownload, PictureBox1, False, ClassImagem.ResolucaoImagem.Normal) Then
-                If TemWaterMark = True Then
-                    PictureBox1.Image = Imagem.AplicaWaterMarkPicture(PictureBox1, PictureBoxMarcaDagua)
-                End If
+        ' A window closed before the download ends has no handle left to show the photo on.
+        If ret.DeuCerto AndAlso IsHandleCreated Then
+            Me.BeginInvoke(New Action(Of String)(AddressOf MostraFotoBaixada), ret.PathArquivoDownload)
+        End If
+
+    End Sub
+
+    Private Sub MostraFotoBaixada(ByVal caminho As String)
+
+        If Imagem.CarregaImagemCatalogo(caminho, PictureBox1, False, ClassImagem.ResolucaoImagem.Normal) Then
+            If TemWaterMark = True Then
+                PictureBox1.Image = Imagem.AplicaWaterMarkPicture(PictureBox1, PictureBoxMarcaDagua)
             End If
         End If
 
@@ -364,7 +371,9 @@ Friend NotInheritable Class frm_imagem
 
     Private Sub BT_AUMENTA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BT_AUMENTA.Click
 
-        Me.TXT_QTD.Value += TXT_QTD.Increment
+        If Me.TXT_QTD.Value + TXT_QTD.Increment <= TXT_QTD.Maximum Then
+            Me.TXT_QTD.Value += TXT_QTD.Increment
+        End If
 
     End Sub
 

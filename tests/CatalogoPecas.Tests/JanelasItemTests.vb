@@ -45,6 +45,14 @@ Public Class JanelasItemTests
         ' Enter adds the quantity and closes; with zero nothing is left in the order.
         Dispara(quantidade, "OnKeyDown", New KeyEventArgs(Keys.Enter))
         Assert.Equal(0, m_Pedido.Count)
+        ' + stops at the box's maximum instead of raising past it.
+        Engine.MostraAplicacao("101")
+        frm = MyProject.Forms.Frm_aplicacao
+        quantidade = SessaoTests.Controle(Of NumericUpDown)(frm, "TXT_QTD")
+        quantidade.Value = 9999
+        Dispara(SessaoTests.Controle(Of Button)(frm, "BT_AUMENTA"), "OnClick", EventArgs.Empty)
+        Assert.Equal(9999, m_Pedido.GetQuantidadePedido("101"))
+        frm.Close()
     End Sub
 
     <Fact>
