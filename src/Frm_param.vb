@@ -1,7 +1,7 @@
 Friend NotInheritable Class Frm_param
 
     ''' <summary>
-    ''' Same key CarregaConfiguracaoPreco reads (ClassDados.9.vb).
+    ''' Same key CarregaConfiguracaoPreco reads (ClassDados.Tipos.vb).
     ''' </summary>
     Const CaminhoRegistroPreco As String = "HKEY_CURRENT_USER\Software\VB and VBA Program Settings\Estoque\Catalogo"
 
