@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' B1, B2, B3 and B7: the catalogue, program and stock refreshes against the stand-in server, as the
+''' The catalogue, program and stock refreshes against the stand-in server, as the
 ''' program starts them (its threads), and the rules they rest on: an equal MD5 downloads nothing, a
 ''' group file without &lt;FIM&gt; or an item file under the size check is refused.
 ''' </summary>

@@ -3,7 +3,7 @@ Imports Xunit
 Imports CatalogoPecas.My
 
 ''' <summary>
-''' J20: the compare window Frm_comparar, its slots 1-4 and 6-7, F4, F7/F8, Esc and the
+''' The compare window Frm_comparar, its slots 1-4 and 6-7, F4, F7/F8, Esc and the
 ''' search-and-return round trip through the main window.
 ''' </summary>
 Public Class ComparativoTests

@@ -2,7 +2,7 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' J21: the WhatsApp link (Cat.AcionaWhats) of the representative's and the televendas' phones
+''' The WhatsApp link (Cat.AcionaWhats) of the representative's and the televendas' phones
 ''' and the representative's Skype link in the order window.
 ''' Mono hands the address to Process.Start, which first looks for it as a program under the
 ''' current folder; a script placed at exactly that path stands for the system's handler and

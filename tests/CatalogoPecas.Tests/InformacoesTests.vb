@@ -44,7 +44,7 @@ Public Class InformacoesTests
     End Sub
 
     ''' <summary>
-    ''' J44: the titles are listed; "Gerar Boleto" gets the program's refusal where the distributor
+    ''' The titles are listed; "Gerar Boleto" gets the program's refusal where the distributor
     ''' has not contracted it, and the title's stream posted to the REST service comes back as a PDF.
     ''' </summary>
     <Fact>

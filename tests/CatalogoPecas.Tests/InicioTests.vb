@@ -1,7 +1,7 @@
 Imports Xunit
 
 ''' <summary>
-''' J1: the published sample files load as the splash screen loads them.
+''' The published sample files load as the splash screen loads them.
 ''' </summary>
 Public Class InicioTests
 

@@ -3,7 +3,7 @@ Imports Xunit
 Imports CatalogoPecas.My
 
 ''' <summary>
-''' J16 to J18: the details, image and components windows, opened as the main window opens them,
+''' The details, image and components windows, opened as the main window opens them,
 ''' and what their quantity box does to the order.
 ''' </summary>
 Public Class JanelasItemTests

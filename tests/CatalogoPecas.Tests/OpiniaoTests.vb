@@ -4,7 +4,7 @@ Imports Xunit
 Imports CatalogoPecas.My
 
 ''' <summary>
-''' J19: rating an item in Frm_opiniao, the vote files Votos.dll and VotosTemp.dll, the Opinioes tab
+''' Rating an item in Frm_opiniao, the vote files Votos.dll and VotosTemp.dll, the Opinioes tab
 ''' and the vote count the side panel shows.
 ''' </summary>
 Public Class OpiniaoTests

@@ -6,7 +6,7 @@ Imports System.Drawing
 Imports Xunit
 
 ''' <summary>
-''' J22-J33, the cart and the orders: Frm_incluir, the package steps of the side panel, removing a
+''' The cart and the orders: Frm_incluir, the package steps of the side panel, removing a
 ''' line, Frm_pedido, emptying, printing, sending to the company and to the representative against
 ''' the stand-in server, the history window, reprint and resend.
 ''' </summary>
@@ -54,7 +54,7 @@ Public Class PedidoTests
         Return File.ReadAllText(linha.Split({"AbreLinkBrowser "}, StringSplitOptions.None)(1).Split({" -> "}, StringSplitOptions.None)(0))
     End Function
 
-    ''' <summary>J22: Frm_incluir starts at one sales package, + adds another, Incluir saves the cart.</summary>
+    ''' <summary>Frm_incluir starts at one sales package, + adds another, Incluir saves the cart.</summary>
     <Fact>
     Public Sub Incluir_PorEmbalagemEGravaOPedido()
         Prepara()
@@ -72,7 +72,7 @@ Public Class PedidoTests
         Assert.Equal(24, Quantidade("114"))
     End Sub
 
-    ''' <summary>J23 and J26: + and - move by the sales package (4 for 117) and 0 leaves the cart.</summary>
+    ''' <summary>+ and - move by the sales package (4 for 117) and 0 leaves the cart.</summary>
     <Fact>
     Public Sub MaisEMenos_PassosDaEmbalagem()
         Prepara()
@@ -87,7 +87,7 @@ Public Class PedidoTests
     End Sub
 
     ''' <summary>
-    ''' J24 and J26: the cart grid shows the line (VALVAFEN) where the cart key has the group; Excluir
+    ''' The cart grid shows the line (VALVAFEN) where the cart key has the group; Excluir
     ''' and Delete still take the item out of the saved cart.
     ''' </summary>
     <Fact>
@@ -115,7 +115,7 @@ Public Class PedidoTests
     End Sub
 
     ''' <summary>
-    ''' J25: Frm_pedido lists the cart with its total; the promotion colours the price and short stock
+    ''' Frm_pedido lists the cart with its total; the promotion colours the price and short stock
     ''' (112 has none) colours its row alone.
     ''' </summary>
     <Fact>
@@ -142,7 +142,7 @@ Public Class PedidoTests
         End Using
     End Sub
 
-    ''' <summary>J27 and the empty cart: Limpar empties the saved cart; the window then shows its message and offers no sending.</summary>
+    ''' <summary>The empty cart: Limpar empties the saved cart; the window then shows its message and offers no sending.</summary>
     <Fact>
     Public Sub LimparPedido_CestaVazia()
         Prepara()
@@ -160,7 +160,7 @@ Public Class PedidoTests
         End Using
     End Sub
 
-    ''' <summary>J28: the HTML holds the lines, the total, the company and the representative.</summary>
+    ''' <summary>The HTML holds the lines, the total, the company and the representative.</summary>
     <Fact>
     Public Sub ImprimirHtml_LinhasTotalEmpresa()
         Prepara()
@@ -178,7 +178,7 @@ Public Class PedidoTests
     End Sub
 
     ''' <summary>
-    ''' J29: the company gets the cart's lines under the key the history keeps; the cart is emptied
+    ''' The company gets the cart's lines under the key the history keeps; the cart is emptied
     ''' and the next order gets the next number.
     ''' </summary>
     <Fact>
@@ -204,7 +204,7 @@ Public Class PedidoTests
         Assert.Equal({1, 2}, PedidosHistorico().Select(Function(p) m_Pedido.GetNumCotacaoFromChave(m_Pedido.GetHeaderStreamPedido(p).myCotacao)))
     End Sub
 
-    ''' <summary>J30: the representative's order travels as Base64 of gzip and lands in the history as "R".</summary>
+    ''' <summary>The representative's order travels as Base64 of gzip and lands in the history as "R".</summary>
     <Fact>
     Public Sub EnviarRepresentante_StreamCompactado()
         Prepara()
@@ -246,7 +246,7 @@ Public Class PedidoTests
     End Sub
 
     ''' <summary>
-    ''' J31-J33: frm_historico_pedidos lists the orders, newest first, with their lines; reprint
+    ''' The history window frm_historico_pedidos lists the orders, newest first, with their lines; reprint
     ''' writes the HTML of the chosen order; resend sends it again under its key and leaves the
     ''' current cart and the history as they are (the company order too).
     ''' </summary>

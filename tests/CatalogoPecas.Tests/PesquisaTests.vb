@@ -4,7 +4,7 @@ Imports System.Drawing
 Imports Xunit
 
 ''' <summary>
-''' Search and browse in the main window (J5-J15) and its display settings (J34-J40): the data sources
+''' Search and browse in the main window and its display settings: the data sources
 ''' Frm_geral binds (ClassDados.CreateDataSource_Itens for list and mixed view, CriaListViewImagens for
 ''' thumbnails) with their filter fields filled as Frm_geral fills them, the side panel's and the
 ''' featured cards' sources, the settings store the menus use, and hidden items.
@@ -88,7 +88,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J5_PesquisaPorDescricaoELinha_ComPrecoConformeOLogin()
+    Public Sub PesquisaPorDescricaoELinha_ComPrecoConformeOLogin()
         ' VALVAFEN shows lines instead of groups, so the group filter holds a line code.
         Dim tabela = Pesquisa(Campos("FILTRO OLEO", "LV"))
         Assert.Equal({101, 102, 108}, Codigos(tabela))
@@ -100,7 +100,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J6_MiniaturasEmPaginasQueNaoSeSobrepoem()
+    Public Sub MiniaturasEmPaginasQueNaoSeSobrepoem()
         For codigo As Integer = 9001 To 9060
             ListaObjetosItem(codigo) = Cat.GetInformacoesStruct("FLT<;>" & codigo & "<;>PECA DE PAGINA<;>PC<;>1.00<;>0<;>20261020<;>0<;>1<;>0<;><;>PG" & codigo & "<;><E><;><;><;>0<;>0<;>N<;><;>5<;><;><;><;><;><;><;><;><;><;>LV<;>")
         Next
@@ -115,7 +115,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J7_NovidadesAPartirDaDataDoCalendario()
+    Public Sub NovidadesAPartirDaDataDoCalendario()
         Dim c = Campos()
         c.filtroNovidades = True
         c.dataNovidade = New Date(2026, 12, 10)
@@ -123,7 +123,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J8_MiniaturasEMistoPeloMenuExibir()
+    Public Sub MiniaturasEMistoPeloMenuExibir()
         Using geral = JanelaPrincipal()
             Dim lateral = SessaoTests.Controle(Of SplitContainer)(geral, "SplitContainer_BarraLateral")
             Menu(geral.MainMenuStrip, "MiniaturasToolStripMenuItem1").PerformClick()
@@ -138,7 +138,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J9_PainelLateralDoItem()
+    Public Sub PainelLateralDoItem()
         Assert.Contains("FIAT STRADA 1.4 2005/2020", ClassDados.MontaAplicacoesNew("101"))
         Dim equivalentes As New DataGridView With {.BindingContext = New BindingContext, .AllowUserToAddRows = False}
         ClassDados.MontaEquivalenciasNew("101", equivalentes)
@@ -150,7 +150,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J11_VoltarRestauraOFiltroDeGrupoDaPesquisa()
+    Public Sub VoltarRestauraOFiltroDeGrupoDaPesquisa()
         Using geral = JanelaPrincipal()
             Dim grupo = SessaoTests.Controle(Of ComboBox)(geral, "CB_GRUPO")
             Dim descricao = SessaoTests.Controle(Of TextBox)(geral, "TXT_PESQUISA")
@@ -172,7 +172,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J12_LimparApagaFiltrosEResultados()
+    Public Sub LimparApagaFiltrosEResultados()
         Using geral = JanelaPrincipal()
             SessaoTests.Controle(Of TextBox)(geral, "TXT_PESQUISA").Text = "FILTRO"
             Executa(geral, "Consultar", True, False)
@@ -184,7 +184,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J13_InterromperParaAsMiniaturasNoItemSeguinte()
+    Public Sub InterromperParaAsMiniaturasNoItemSeguinte()
         Interromper = True
         Assert.Single(Miniaturas(Campos("FILTRO")))
         ' The flag is spent, so the next search runs in full.
@@ -193,7 +193,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J14_MaisEMenosFiltros()
+    Public Sub MaisEMenosFiltros()
         Using geral = JanelaPrincipal()
             Dim resultados = SessaoTests.Controle(Of SplitContainer)(geral, "SplitContainer_BarraInferior")
             Dim botao = SessaoTests.Controle(Of Button)(geral, "BT_MAIS_FILTROS")
@@ -207,7 +207,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J15_CartaoDeDestaqueComPrecoConformeOLogin()
+    Public Sub CartaoDeDestaqueComPrecoConformeOLogin()
         Assert.InRange(ClassDados.GetItensDestaque.Count, 1, 9)
         Using geral = JanelaPrincipal()
             Dim destaque = Menu(geral.MainMenuStrip, "ItensEmDestaqueToolStripMenuItem")
@@ -234,7 +234,7 @@ Public Class PesquisaTests
     ''' Both menus toggle the column, the twin item follows, and the choice is saved as Load reads it.
     ''' </summary>
     <Fact>
-    Public Sub J34_ColunaPelosDoisMenusGuardadaParaOReinicio()
+    Public Sub ColunaPelosDoisMenusGuardadaParaOReinicio()
         Using geral = JanelaPrincipal()
             Dim grade = SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta")
             Dim menuExibir = Menu(geral.MainMenuStrip, "MenuNCM")
@@ -251,7 +251,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J35_ListaDeCodigosOriginaisOcultaEMostrada()
+    Public Sub ListaDeCodigosOriginaisOcultaEMostrada()
         Using geral = JanelaPrincipal()
             Dim painel = SessaoTests.Controle(Of SplitContainer)(geral, "SplitContainer_Equiv_Originais")
             Menu(SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Originais").ContextMenuStrip, "ToolStripMenuItem_OcultarCOD_ALT").PerformClick()
@@ -264,7 +264,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J36_ImagensNaPesquisaConformeAOpcao()
+    Public Sub ImagensNaPesquisaConformeAOpcao()
         Using geral = JanelaPrincipal()
             Dim grade = SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta")
             Cat.SalvaConfiguracao("EXIBE_IMAGENS_PESQUISA", "0")
@@ -282,7 +282,7 @@ Public Class PesquisaTests
     ''' The option hides the blocked rows of the results on screen, the current one too.
     ''' </summary>
     <Fact>
-    Public Sub J38_OcultarBloqueadosNaGradeDaPesquisa()
+    Public Sub OcultarBloqueadosNaGradeDaPesquisa()
         Using geral = JanelaPrincipal()
             Dim grade = SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta")
             grade.DataSource = Pesquisa(Campos("FREIO"))
@@ -296,7 +296,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J39_OrdemDosResultados()
+    Public Sub OrdemDosResultados()
         OpcaoOrdenacao = MyOpcaoOrdenacao.CodigoItem
         Dim codigos = Pesquisa(Campos("FREIO")).Rows.Cast(Of DataRow).Select(Function(r) r("CODIGO").ToString).ToList()
         Assert.Equal(codigos.OrderBy(Function(c) c, StringComparer.Ordinal), codigos)
@@ -305,7 +305,7 @@ Public Class PesquisaTests
     End Sub
 
     <Fact>
-    Public Sub J40_ItensOcultosPeloGerenciadorEMostrarItensOcultos()
+    Public Sub ItensOcultosPeloGerenciadorEMostrarItensOcultos()
         Using gerenciar As New Frm_gerenciar_itens
             gerenciar.GetType().GetMethod("GravaItensOcultos", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(gerenciar, {New List(Of String), New List(Of String) From {"102"}})
         End Using

@@ -3,7 +3,7 @@ Imports System.Net
 Imports Xunit
 
 ''' <summary>
-''' B4, B5, B6, J2 and J45 against the stand-in server: photos, usage counter and history, web login,
+''' Against the stand-in server: photos, usage counter and history, web login,
 ''' the connection test with the proxy of Frm_download, and the failover to the second address of
 ''' the web service when the first can't be reached.
 ''' </summary>

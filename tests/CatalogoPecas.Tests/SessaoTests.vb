@@ -51,7 +51,7 @@ Public Class SessaoTests
         Return formulario
     End Function
 
-    ''' <summary>J2: the right password logs the client in; a wrong one is refused (locally and by the web login).</summary>
+    ''' <summary>The right password logs the client in; a wrong one is refused (locally and by the web login).</summary>
     <Fact>
     Public Sub Login_SenhaCertaEntraESenhaErradaERecusada()
         Using mensagens As New RespostaMensagens, formulario As Frm_idu = AbreLogin("1002", "PECA22")
@@ -71,7 +71,7 @@ Public Class SessaoTests
         End Using
     End Sub
 
-    ''' <summary>J2: after a change of client, the representative, titles and cluster markup are the new client's.</summary>
+    ''' <summary>After a change of client, the representative, titles and cluster markup are the new client's.</summary>
     <Fact>
     Public Sub Login_TrocaDeClienteRecarregaRepresentanteTitulosEMarkup()
         For Each login As String() In {New String() {"1001", "ABC123", "10", "5", "2"}, New String() {"1002", "PECA22", "11", "2", "1"}, New String() {"1004", "FREIO4", "10", "0", "0"}}
@@ -85,7 +85,7 @@ Public Class SessaoTests
         Next
     End Sub
 
-    ''' <summary>J2: changing the client with an open order of another asks first; No keeps order and login.</summary>
+    ''' <summary>Changing the client with an open order of another asks first; No keeps order and login.</summary>
     <Fact>
     Public Sub Login_PedidoEmAndamentoDeOutroClienteAvisa()
         Cliente.CodigoCliente = 1001
@@ -143,7 +143,7 @@ Public Class SessaoTests
     End Sub
 
     ''' <summary>
-    ''' J2 for a distributor with the second password: a missing or wrong one is refused by OK and
+    ''' For a distributor with the second password: a missing or wrong one is refused by OK and
     ''' by Enter alike, nothing is saved and nobody is logged in, not even by the status check.
     ''' </summary>
     <Fact>
@@ -176,7 +176,7 @@ Public Class SessaoTests
         End Try
     End Sub
 
-    ''' <summary>J3: with no price option saved yet, the first start uses the option it saves, as the next starts do.</summary>
+    ''' <summary>With no price option saved yet, the first start uses the option it saves, as the next starts do.</summary>
     <Fact>
     Public Sub OpcaoPreco_PrimeiraLeituraDevolveOQueGravou()
         Using chave As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\VB and VBA Program Settings\Estoque\Catalogo")
@@ -187,7 +187,7 @@ Public Class SessaoTests
         Assert.Equal("LIQUIDO", ClassDados.CarregaConfiguracaoPreco().OpcaoPreco)
     End Sub
 
-    ''' <summary>J3: the price option and the desktop icon are saved by OK and left as they were by Cancel.</summary>
+    ''' <summary>The price option and the desktop icon are saved by OK and left as they were by Cancel.</summary>
     <Fact>
     Public Sub Opcoes_OkGravaECancelarNaoMuda()
         Registry.SetValue("HKEY_CURRENT_USER\Software\VB and VBA Program Settings\Estoque\Catalogo", "PRECO" & ID_EMPRESA, "BRUTO")
