@@ -256,7 +256,6 @@ Partial Public NotInheritable Class Frm_geral
             MontaListasEspeciais()
 
         Catch ex As Exception
-            Dim erro As String = ex.Message
         End Try
 
     End Sub

@@ -236,7 +236,6 @@ Partial Public NotInheritable Class Frm_geral
       GroupBox1.Width = SplitContainer_BarraLateral.Panel2.Width - 2
 
     Catch ex As Exception
-      Dim msgErro As String = ex.Message
     End Try
 
   End Sub

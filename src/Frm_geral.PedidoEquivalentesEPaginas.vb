@@ -636,7 +636,6 @@ Partial Public NotInheritable Class Frm_geral
             Try
                 Cat.ThreadAtualizaSaldos.Start()
             Catch ex As Exception
-                Dim str = ex.Message
             End Try
         End If
 

@@ -115,7 +115,7 @@ Friend NotInheritable Class Frm_pedido
             ' LEGENDA_SALDO_INSUFICIENTE legend. The row gets a style of its own, as Mono lets the rows
             ' share the row template's style, which would colour every row.
             If (DestacaSaldoInsuficiente = True AndAlso Tr.TransformaCurrency(Qtd) > Tr.TransformaCurrency(Saldo)) Then
-                DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle = New DataGridViewCellStyle(DataGridView_Pedido.Rows(CInt(i)).DefaultCellStyle) With {.BackColor = Color.PaleGoldenrod}
+                DataGridView_Pedido.Rows(i).DefaultCellStyle = New DataGridViewCellStyle(DataGridView_Pedido.Rows(i).DefaultCellStyle) With {.BackColor = Color.PaleGoldenrod}
                 TemSaldoInsuficiente = True
             End If
 
