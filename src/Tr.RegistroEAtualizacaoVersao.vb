@@ -224,12 +224,15 @@ Partial Public Class Tr
 
         'Arquivo Download
         '-----------------------
+        Dim tentativas As Integer = 0
 TryAgain:
         fg.FgDoevents()
         If File.Exists(resultCriaPlaceholder.ArquivoDownload) Then
             Try
                 File.Delete(resultCriaPlaceholder.ArquivoDownload)
             Catch ex As Exception
+                tentativas += 1
+                If tentativas >= 5 Then Return False
                 Sleep(5000)
                 GoTo TryAgain
             End Try
@@ -237,12 +240,15 @@ TryAgain:
 
         'Arquivo Executável
         '-----------------------
+        tentativas = 0
 TryAgain2:
         fg.FgDoevents()
         If File.Exists(resultCriaPlaceholder.ArquivoExecutavelTemporario) Then
             Try
                 File.Delete(resultCriaPlaceholder.ArquivoExecutavelTemporario)
             Catch ex As Exception
+                tentativas += 1
+                If tentativas >= 5 Then Return False
                 Sleep(5000)
                 GoTo TryAgain2
             End Try
