@@ -183,13 +183,6 @@ Partial Public Class Tr
         Cat.GravaMensagemLogCataloto("DESCOMPACTA E CRIA TEMPORARIO")
 
         Dim bytes = UnzipAsBytes(bytesDescomprimidos)
-        IO.File.WriteAllBytes(resultCriaPlaceholder.ArquivoExecutavelTemporario, bytes)
-
-        Cat.GravaMensagemLogCataloto("Atualiza a versao")
-
-        'Cria o backup do executável
-        '----------------------------
-        Dim backupName As String = arquivoAtual & ".old"
         If serialBuffer.Length <= 1 OrElse bytes Is Nothing OrElse bytes.Length = 0 Then
             ApagaArquivosTemporariosAtualizacaoVersao(resultCriaPlaceholder)
             Cat.GravaMensagemLogCataloto("Falha ao atualizar o programa")
@@ -198,20 +191,19 @@ Partial Public Class Tr
             End If
             Return False
         End If
+        IO.File.WriteAllBytes(resultCriaPlaceholder.ArquivoExecutavelTemporario, bytes)
+
+        Cat.GravaMensagemLogCataloto("Atualiza a versao")
+
+        'Cria o backup do executável
+        '----------------------------
+        Dim backupName As String = arquivoAtual & ".old"
         File.Replace(resultCriaPlaceholder.ArquivoExecutavelTemporario, arquivoAtual, backupName)
 
         ApagaArquivosTemporariosAtualizacaoVersao(resultCriaPlaceholder)
 
-        If serialBuffer.Length > 1 Then
-            If exibeMensagemFim Then
-                FgMsgBoxVB(serialBuffer.Length - 1 & " Programa atualizado com sucesso", "Dordetec Update")
-            End If
-        Else
-            Cat.GravaMensagemLogCataloto("Falha ao atualizar o programa")
-            If exibeMensagemFalha Then
-                FgMsgBoxVB("Falha ao atualizar o programa", "Dordetec Update")
-            End If
-            Return False
+        If exibeMensagemFim Then
+            FgMsgBoxVB(serialBuffer.Length - 1 & " Programa atualizado com sucesso", "Dordetec Update")
         End If
         Cat.GravaMensagemLogCataloto("Fim de atualizacao")
 
