@@ -564,12 +564,8 @@ Partial Public NotInheritable Class Frm_geral
 
         ' Previous is disabled when the page read from ListView_Imagens.Tag is zero or below,
         ' which means the first page.
-        LNK_ANTERIOR.Enabled = True
-
         Dim PaginaInicial As Integer = Tr.TransformaInteger(ListView_Imagens.Tag.ToString)
-        If PaginaInicial <= 0 Then
-            LNK_ANTERIOR.Enabled = False
-        End If
+        LNK_ANTERIOR.Enabled = PaginaInicial > 0
 
         StatusBar.Text = "Itens Encontrados: " & ListView_Imagens.Items.Count
 
