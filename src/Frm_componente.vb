@@ -204,7 +204,7 @@ Public Class Frm_componente
             Try
                 ' Each missing picture starts a new download thread. The worker reads m_codigoItem
                 ' when it runs and shows the result only if that component is still the current one.
-                ThreadAtualizaFotoComponente = New Threading.Thread(AddressOf AtualizaFotoItemComponente)
+                If ThreadAtualizaFotoComponente.ThreadState <> Threading.ThreadState.Unstarted Then ThreadAtualizaFotoComponente = New Threading.Thread(AddressOf AtualizaFotoItemComponente)
                 ThreadAtualizaFotoComponente.Start()
             Catch ex As Exception
             End Try
