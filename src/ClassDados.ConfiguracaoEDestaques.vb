@@ -548,12 +548,14 @@ REGISTRO_ICONE_GRUPO:
 
         Dim precoBruto As String
 
-        ' A loaded price table replaces the wholesale price. The "Consulte" check keeps a hidden
-        ' price hidden. With a table loaded, the promotion price never becomes precoBruto.
+        ' A loaded price table replaces the wholesale price of the items it lists. The "Consulte"
+        ' check keeps a hidden price hidden. With a table loaded, the promotion price never becomes
+        ' precoBruto.
         If (Module1.ListaPrecos IsNot Nothing) AndAlso (Module1.ListaPrecos.Count > 0) AndAlso (preco <> "Consulte") Then
             Dim EstruturaPreco As New CatalogoClass.MyStructPreco
-            Module1.ListaPrecos.TryGetValue(codigoInternoInt, EstruturaPreco)
-            preco = EstruturaPreco.PrecoItem.ToString
+            If Module1.ListaPrecos.TryGetValue(codigoInternoInt, EstruturaPreco) Then
+                preco = EstruturaPreco.PrecoItem.ToString
+            End If
             precoBruto = preco
 
         ElseIf Tr.TransformaCurrency(precoPromocao) <> 0 AndAlso Module1.TemPromocoes AndAlso Module1.Cliente.TemPromocao = True Then

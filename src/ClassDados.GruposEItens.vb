@@ -22,6 +22,8 @@ Partial Public Class ClassDados
 
         Try
             Dim contents As String = ObtemConteudoArquivoMultiVersao(arquivoGrupo)
+            ' A file that can't be read or decrypted comes back empty and keeps the loaded groups.
+            If String.IsNullOrEmpty(contents) Then Return False
             Cat.GravaMensagemLogCataloto("Thread.CarregaListaGrupos#2")
             Dim linhas As String() = Tr.Split(contents, Environment.NewLine)
             ListaGrupos.Clear()
@@ -110,6 +112,7 @@ Partial Public Class ClassDados
         Dim dictGrupos As HashSet(Of String) = MontaHashGrupos()
 
         Dim contents As String = ObtemConteudoArquivoMultiVersao(arquivoItens)
+        If String.IsNullOrEmpty(contents) Then Return False
         Dim linhas() As String = Nothing
         Try
             linhas = Tr.Split(contents, Environment.NewLine)
@@ -204,6 +207,7 @@ Partial Public Class ClassDados
         Dim dictGrupos As HashSet(Of String) = MontaHashGrupos()
 
         Dim contents As String = ObtemConteudoArquivoMultiVersao(arquivoItens)
+        If String.IsNullOrEmpty(contents) Then Return False
         Dim linhas() As String = Nothing
         Try
             linhas = Tr.Split(contents, Environment.NewLine)
@@ -459,11 +463,11 @@ Partial Public Class ClassDados
 
         If ListaPrecos IsNot Nothing AndAlso ListaPrecos.Count > 0 Then
             Dim strPreco As New MyStructPreco()
-            ' When the code is not in ListaPrecos, TryGetValue leaves strPreco at its type's
-            ' default. The item's IPI and ST are then overwritten from that default, not kept.
-            ListaPrecos.TryGetValue(codigoItem, strPreco)
-            struct.PercIPI = strPreco.PercIpi
-            struct.PercST = strPreco.PercST
+            ' A code that is not in ListaPrecos keeps the item's own IPI and ST.
+            If ListaPrecos.TryGetValue(codigoItem, strPreco) Then
+                struct.PercIPI = strPreco.PercIpi
+                struct.PercST = strPreco.PercST
+            End If
         End If
 
         Return struct
@@ -532,8 +536,9 @@ Partial Public Class ClassDados
     End Sub
 
     Public Shared Sub MontaOriginaisNew(codigoItem As String, ByRef listView As ListView)
-        ' The list is cleared first, so an unknown code leaves it empty.
+        ' The list is cleared first, so an unknown, empty or non-numeric code leaves it empty.
         listView.Items.Clear()
+        If Not Tr.TemSomenteNumeros(codigoItem) Then Exit Sub
         Dim Struct As New MyStructItem()
         If Not ListaObjetosItem.TryGetValue(codigoItem, Struct) Then Exit Sub
         Dim lista As List(Of String) = DesmontaCOD_ALT(Struct.Pesquisa)

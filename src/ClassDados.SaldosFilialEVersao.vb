@@ -456,11 +456,12 @@ Partial Public Class ClassDados
             Exit Sub
         End If
         Dim caminhoApp As String = Tr.GetPath()
+        Dim md5Publicado As String = ObtemConteudoMD5Web(listaLinks)
 
         For Each link As String In listaLinks
             If String.IsNullOrEmpty(link) Then Continue For
             Try
-                Dim atualizou As Boolean = Tr.AtualizaArquivoWeb(link, False, False)
+                Dim atualizou As Boolean = Tr.AtualizaArquivoWeb(link, md5Publicado, False, False)
                 If atualizou Then
                     Exit Sub
                 End If

@@ -560,12 +560,12 @@ Partial Public Class ClassDados
         Dim subItem As CatalogoClass.MyStructItem = GetStructItem(Codigo)
         Dim strPrecoSemMult As String = subItem.PrecoAtacado.ToString
         ' When a markup price list is loaded it replaces the wholesale price. A code missing from
-        ' that list leaves precoAposMarkup at its default value, so the default PrecoItem is used,
-        ' not PrecoAtacado.
+        ' that list keeps PrecoAtacado.
         If ListaPrecos IsNot Nothing AndAlso ListaPrecos.Count > 0 Then
             Dim precoAposMarkup As CatalogoClass.MyStructPreco
-            ListaPrecos.TryGetValue(Codigo, precoAposMarkup)
-            strPrecoSemMult = precoAposMarkup.PrecoItem.ToString
+            If ListaPrecos.TryGetValue(Codigo, precoAposMarkup) Then
+                strPrecoSemMult = precoAposMarkup.PrecoItem.ToString
+            End If
         End If
 
         Dim strPreco As String = Cat.MontaPreco(strPrecoSemMult, 1.0#, multiplicador, "", subItem)

@@ -946,14 +946,13 @@ Public Class ClassPedido
             Return New RetornoEnvio With {.DeuCerto = False, .MensagemErro = msg}
         End If
 
-        ' This is captured before the history check. The key sent to the service is the one held
-        ' on entry, even when ChavePedidoAtual is renewed just below.
         Dim ChavePedidoTransmissao As String = ChavePedidoAtual
 
-        ' A key whose sequence is already in history is replaced, so the stream built below
-        ' carries a new number.
+        ' A key whose sequence is already in history is replaced, so the stream built below and
+        ' the key sent to the service carry the new number.
         If GetVerificaPedidoJaExisteHistorico(ChavePedidoAtual) Then
             ChavePedidoAtual = GeraNumeroPedido()
+            ChavePedidoTransmissao = ChavePedidoAtual
         End If
 
         If ehReenvio Then
@@ -1114,6 +1113,7 @@ Public Class ClassPedido
 
         If GetVerificaPedidoJaExisteHistorico(ChavePedidoAtual) Then
             ChavePedidoAtual = GeraNumeroPedido()
+            ChavePedidoTransmissao = ChavePedidoAtual
         End If
 
         If ehReenvio Then

@@ -483,7 +483,10 @@ Partial Public NotInheritable Class Frm_geral
         TXT_PESQUISA.Text = LstPesquisa(1)
         TXT_NAO_CONTER.Text = LstPesquisa(2)
         CHK_PROMOCAO.Checked = Tr.TransformaBoolean(LstPesquisa(3), False)
+        ' The saved search is restored without the date picker and query of checking the box.
+        RemoveHandler CHK_NOVIDADE.CheckedChanged, AddressOf CHK_NOVIDADE_CheckedChanged
         CHK_NOVIDADE.Checked = Tr.TransformaBoolean(LstPesquisa(4), False)
+        AddHandler CHK_NOVIDADE.CheckedChanged, AddressOf CHK_NOVIDADE_CheckedChanged
         LNK_SUB_CATEGORIA.Tag = LstPesquisa(5)
         LNK_MARCAS.Tag = LstPesquisa(6)
         LNK_FAIXA_PRECO.Tag = LstPesquisa(7)

@@ -976,6 +976,9 @@ Module Module1
                     myStructParametros.username = InputBox("Informe o usuário do proxy:", "Proxy Authentication")
                     If String.IsNullOrEmpty(myStructParametros.username) Then Exit Do
                     myStructParametros.pwd = InputBox("Informe a senha do proxy:", "Proxy Authentication")
+                    ' ClassFtp.GetProxy gives these to the requests of the next attempt.
+                    Cliente.ProxyUser = myStructParametros.username
+                    Cliente.ProxyPwd = myStructParametros.pwd
                     Continue Do
                 End If
             Finally

@@ -153,6 +153,7 @@ Partial Public Class Tr
 
 
     Public Shared Function AtualizaArquivoWeb(ByVal linkWeb As String,
+                                              ByVal md5Publicado As String,
                                               Optional ByVal exibeMensagemFim As Boolean = True,
                                               Optional exibeMensagemFalha As Boolean = True) As Boolean
 
@@ -183,7 +184,8 @@ Partial Public Class Tr
         Cat.GravaMensagemLogCataloto("DESCOMPACTA E CRIA TEMPORARIO")
 
         Dim bytes = UnzipAsBytes(bytesDescomprimidos)
-        If serialBuffer.Length <= 1 OrElse bytes Is Nothing OrElse bytes.Length = 0 Then
+        ' Only a program whose MD5 is the one the server publishes for it is installed.
+        If serialBuffer.Length <= 1 OrElse bytes Is Nothing OrElse bytes.Length = 0 OrElse GeraHashMD5(bytes) <> md5Publicado Then
             ApagaArquivosTemporariosAtualizacaoVersao(resultCriaPlaceholder)
             Cat.GravaMensagemLogCataloto("Falha ao atualizar o programa")
             If exibeMensagemFalha Then

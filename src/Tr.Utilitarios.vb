@@ -249,7 +249,12 @@ Partial Public Class Tr
                             mes = Integer.Parse(auxData.Substring(3, 1), CultureInfo.GetCultureInfo("pt-BR"))
                             dia = Integer.Parse(auxData.Substring(0, 2), CultureInfo.GetCultureInfo("pt-BR"))
                         Case Else
-                            Return CDate(auxData)
+                            Try
+                                Return CDate(auxData)
+                            Catch ex As Exception
+                                FgMsgBoxVB("DATA INVÁLIDA", auxData)
+                                Return DateTime.MinValue
+                            End Try
                     End Select
 
                     Try
@@ -359,7 +364,7 @@ Partial Public Class Tr
         Dim infoArquivo As New FileInfo(nomeArquivo)
         Dim tamanhoArquivo As Long = infoArquivo.Length
         Dim tamanho As Integer = Convert.ToInt32(tamanhoArquivo)
-        Dim bytes(tamanho) As Byte
+        Dim bytes(tamanho - 1) As Byte
         arquivo.Read(bytes, 0, tamanho)
         arquivo.Close()
         Return bytes

@@ -109,7 +109,8 @@ Public Class AtualizacaoTests
         Dim pastaPrecos As String = Path.Combine(ServidorDeTeste.PastaDados, ServidorDeTeste.Empresa, "MTZ", "Files")
         Directory.CreateDirectory(pastaPrecos)
         ' Enough records for the size check of the downloaded file.
-        File.WriteAllLines(Path.Combine(pastaPrecos, "1001.txt"), Enumerable.Range(101, 100).Select(Function(codigo) codigo & ";" & (codigo - 90) & ",34;5;0"))
+        ' Item 102 is left out of the table.
+        File.WriteAllLines(Path.Combine(pastaPrecos, "1001.txt"), Enumerable.Range(101, 100).Where(Function(codigo) codigo <> 102).Select(Function(codigo) codigo & ";" & (codigo - 90) & ",34;5;0"))
         Dim original As String = Publica("grupos.txt", Function(t) t.Replace("<PRECO_POR_CLIENTE>N", "<PRECO_POR_CLIENTE>S"))
         Try
             Prepara("MTZ", 1001)
@@ -119,6 +120,7 @@ Public Class AtualizacaoTests
             Assert.True(Cat.TemPrecoDiferentePorCliente())
             Assert.Equal(11.34D, ListaPrecos(101).PrecoItem)
             Assert.Equal(5D, ListaPrecos(101).PercIpi)
+            Assert.Equal(ListaObjetosItem(102).PrecoAtacado.ToString, ClassDados.CarregaInformacoesItem("102").preco)
         Finally
             Directory.Delete(pastaPrecos, True)
             File.Delete(Cat.GetCaminhoArquivoPrecos())

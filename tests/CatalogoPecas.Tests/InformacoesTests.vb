@@ -66,6 +66,10 @@ Public Class InformacoesTests
             Assert.Equal("%PDF", Text.Encoding.ASCII.GetString(File.ReadAllBytes(pdf.NomeArquivo), 0, 4))
             Dim recebido As String = Directory.GetFiles(Path.Combine(ServidorDeTeste.PastaRecebidos, "boletos")).OrderBy(Function(a) a).Last()
             Assert.Equal(fluxo, File.ReadAllText(recebido))
+
+            ' A due date of six digits gets the invalid-date message.
+            Assert.Equal(Date.MinValue, Tr.ConverteData("151226"))
+            Assert.Equal("DATA INVÁLIDA", mensagens.Textos.Last())
         End Using
     End Sub
 

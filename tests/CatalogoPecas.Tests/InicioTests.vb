@@ -1,3 +1,4 @@
+Imports System.IO
 Imports Xunit
 
 ''' <summary>
@@ -20,6 +21,13 @@ Public Class InicioTests
         Dim item As CatalogoClass.MyStructItem = ListaObjetosItem(101)
         Assert.False(String.IsNullOrEmpty(item.Nome))
         Assert.True(item.PrecoAtacado > 0)
+
+        ' A file that can't be decrypted leaves the loaded items in place.
+        Dim danificado As String = Path.Combine(Tr.GetPath(), "Danificado.dll")
+        File.WriteAllText(danificado, "arquivo danificado")
+        Assert.False(ClassDados.CarregaListaItens(danificado))
+        Assert.True(ListaObjetosItem.ContainsKey(101))
+        File.Delete(danificado)
     End Sub
 
 End Class

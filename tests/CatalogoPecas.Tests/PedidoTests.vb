@@ -48,6 +48,11 @@ Public Class PedidoTests
         Return File.ReadAllText(Directory.GetFiles(PastaPedidos, "*_" & chave & "_*").OrderBy(Function(f) f).Last())
     End Function
 
+    ''' <summary>The cart's order key, as a saved order file sets it.</summary>
+    Private Shared Sub ChaveAtual(chave As String)
+        GetType(ClassPedido).GetProperty("ChavePedidoAtual", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(m_Pedido, chave)
+    End Sub
+
     ''' <summary>The file GeraPedidoHtml wrote (on Mono no browser opens it and its path is logged).</summary>
     Private Shared Function UltimoHtml() As String
         Dim linha As String = File.ReadAllLines(Path.Combine(Tr.GetPath(), "CatalogoLog.txt")).Last(Function(l) l.Contains("AbreLinkBrowser "))
@@ -199,9 +204,12 @@ Public Class PedidoTests
         Assert.Equal(0, m_Pedido.Count)
         Assert.Equal(0, New ClassPedido().Count)
 
+        ' A cart that still holds the sent key goes out under the renewed one.
+        ChaveAtual(chave)
         m_Pedido.AddItem("FLT", "101", 1, "")
         Assert.True(m_Pedido.EnviaPedidoWebEmpresa(False, "", "").DeuCerto)
         Assert.Equal({1, 2}, PedidosHistorico().Select(Function(p) m_Pedido.GetNumCotacaoFromChave(m_Pedido.GetHeaderStreamPedido(p).myCotacao)))
+        Assert.Contains("<;>FLT<;>101<;>1<;>", RecebidoComChave(m_Pedido.GetHeaderStreamPedido(PedidosHistorico().Last()).myCotacao))
     End Sub
 
     ''' <summary>The representative's order travels as Base64 of gzip and lands in the history as "R".</summary>
@@ -221,6 +229,11 @@ Public Class PedidoTests
         Assert.Contains("<;>FLT<;>101<;>3<;>", recebido)
         Assert.Contains("<;>MTP<;>133<;>1<;>", recebido)
         Assert.Equal(0, m_Pedido.Count)
+
+        ChaveAtual(cabecalho.myCotacao)
+        m_Pedido.AddItem("FLT", "102", 2, "")
+        Assert.True(m_Pedido.EnviaPedidoWebRepresentante(False).DeuCerto)
+        Assert.Contains("<;>FLT<;>102<;>2<;>", RecebidoComChave(m_Pedido.GetHeaderStreamPedido(PedidosHistorico().Last()).myCotacao))
     End Sub
 
     ''' <summary>With the stand-in out of reach both sends give their failure message and keep the cart.</summary>

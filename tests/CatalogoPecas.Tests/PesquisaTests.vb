@@ -146,6 +146,9 @@ Public Class PesquisaTests
         Dim originais As New DataGridView With {.BindingContext = New BindingContext, .AllowUserToAddRows = False}
         ClassDados.MontaOriginaisDatagrid("101", originais)
         Assert.Contains("55223177", originais.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("ORIGINAL").Value.ToString))
+        Dim listaOriginais As New ListView
+        ClassDados.MontaOriginaisNew("", listaOriginais)
+        Assert.Empty(listaOriginais.Items)
         Assert.Equal(2, ClassDados.MontaGridPrecoQuantidade(Cat.GetListaPrecosQuantidadeFromRegistroPesquisa(ListaObjetosItem(101).Pesquisa)).Rows.Count)
     End Sub
 
@@ -168,6 +171,35 @@ Public Class PesquisaTests
             Assert.Equal("LV", grupo.SelectedValue)
             Assert.Equal("FILTRO OLEO", descricao.Text)
             Assert.Equal(3, SessaoTests.Controle(Of DataGridView)(geral, "DataGridView_Consulta").RowCount)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VoltarParaPesquisaDeNovidadesSemAbrirOCalendario()
+        Using geral = JanelaPrincipal(), fecha As New Timer With {.Interval = 50}
+            Dim calendarios As Integer = 0
+            AddHandler fecha.Tick, Sub()
+                                       For Each calendario In Application.OpenForms.OfType(Of Frm_calendario)().Where(Function(f) f.Visible).ToList()
+                                           calendarios += 1
+                                           calendario.Close()
+                                       Next
+                                   End Sub
+            fecha.Start()
+            ' The cutoff the form's Load sets.
+            GetType(Frm_geral).GetField("m_dataNovidade", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(geral, Date.Now.AddDays(-30))
+            Dim novidades = SessaoTests.Controle(Of CheckBox)(geral, "CHK_NOVIDADE")
+            Dim descricao = SessaoTests.Controle(Of TextBox)(geral, "TXT_PESQUISA")
+            descricao.Text = "FILTRO"
+            novidades.Checked = True
+            novidades.Checked = False
+            descricao.Text = "VELA"
+            Executa(geral, "GuardaPesquisaHistorico")
+
+            Executa(geral, "CarregaPesquisaVoltar")
+
+            Assert.Equal(1, calendarios)
+            Assert.True(novidades.Checked)
+            Assert.Equal("FILTRO", descricao.Text)
         End Using
     End Sub
 
