@@ -121,6 +121,7 @@ Public Class AtualizacaoTests
             Assert.Equal(11.34D, ListaPrecos(101).PrecoItem)
             Assert.Equal(5D, ListaPrecos(101).PercIpi)
             Assert.Equal(ListaObjetosItem(102).PrecoAtacado.ToString, ClassDados.CarregaInformacoesItem("102").preco)
+            Assert.Equal(5D, ClassDados.GetStructItem(102).PercIPI)
         Finally
             Directory.Delete(pastaPrecos, True)
             File.Delete(Cat.GetCaminhoArquivoPrecos())
