@@ -400,9 +400,8 @@ Partial Public Class ClassDados
         Return ""
     End Function
 
-    Private Shared Function PrecisaAtualizarVersao(ByVal listaLinks As List(Of String)) As Boolean
+    Private Shared Function PrecisaAtualizarVersao(ByVal md5web As String) As Boolean
         Try
-            Dim md5web As String = ObtemConteudoMD5Web(listaLinks)
             Dim caminhoArquivoCatalogoEXE As String = IO.Path.Combine(Tr.GetPath(), "CatalogoPecas.exe")
             Dim md5Local As String = Tr.GeraHashMD5_Arquivo(caminhoArquivoCatalogoEXE)
             If md5Local = md5web Then
@@ -450,13 +449,13 @@ Partial Public Class ClassDados
         Dim link1 As String = "http://www.fornecedor.example/Update/PackageCatalogoNew.exe"
         Dim link2 As String = "http://203.0.113.10/Update/PackageCatalogoNew.exe"
         Dim listaLinks As List(Of String) = New List(Of String) From {link0, link1, link2}
-        If PrecisaAtualizarVersao(listaLinks) = False Then Exit Sub 'sai se o md5 for o mesmo na web
+        Dim md5Publicado As String = ObtemConteudoMD5Web(listaLinks)
+        If PrecisaAtualizarVersao(md5Publicado) = False Then Exit Sub 'sai se o md5 for o mesmo na web
         If Debugger.IsAttached Then
             Cat.GravaMensagemLogCataloto("Nao vai atualizar versao pois esta na maquina de desenvolvimento")
             Exit Sub
         End If
         Dim caminhoApp As String = Tr.GetPath()
-        Dim md5Publicado As String = ObtemConteudoMD5Web(listaLinks)
 
         For Each link As String In listaLinks
             If String.IsNullOrEmpty(link) Then Continue For
